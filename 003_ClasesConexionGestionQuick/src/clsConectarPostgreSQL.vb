@@ -1,0 +1,118 @@
+Imports Npgsql
+
+''' <summary>
+''' Connection to the system's PostgreSQL database. Each caller opens it, runs one statement and
+''' closes it. The rows of the last query stay in memory, so they are read after closeConection.
+''' The connection string is section [BaseDeDatos] of config.ini, keys strConexion1, strConexion2,
+''' ... joined in order.
+''' </summary>
+Public Class clsConectarPostgreSQL
+
+    Private Declare Function GetPrivateProfileString Lib "kernel32" _
+            Alias "GetPrivateProfileStringA" ( _
+                    ByVal lpApplicationName As String, _
+                    ByVal lpKeyName As String, _
+                    ByVal lpDefault As String, _
+                    ByVal lpReturnedString As String, _
+                    ByVal nSize As Integer, _
+                    ByVal lpFileName As String) As Integer
+
+    Private conexion As NpgsqlConnection
+    Private tabla As New DataTable
+    Private intFila As Integer = 0
+    Private intTotalFilas As Long = 0
+
+    Public Function getStringConection() As String
+        Dim strConexion As String = ""
+        Dim intParte As Integer = 1
+        Do
+            Dim strValor As String = Space$(1024)
+            Dim intLargo As Integer = GetPrivateProfileString("BaseDeDatos", "strConexion" & intParte, "", _
+                                                              strValor, strValor.Length, _
+                                                              System.Windows.Forms.Application.StartupPath & "\config.ini")
+            If intLargo = 0 Then Exit Do
+            strConexion &= strValor.Substring(0, intLargo)
+            intParte += 1
+        Loop
+        Return strConexion
+    End Function
+
+    Public Function openConection() As Boolean
+        Try
+            conexion = New NpgsqlConnection(getStringConection())
+            conexion.Open()
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    Public Sub closeConection()
+        If conexion IsNot Nothing Then conexion.Close()
+    End Sub
+
+    Public Sub consultas(ByVal query As String)
+        tabla = New DataTable
+        Using adaptador As New NpgsqlDataAdapter(query, conexion)
+            adaptador.Fill(tabla)
+        End Using
+        intFila = 0
+        intTotalFilas = tabla.Rows.Count
+    End Sub
+
+    Public Function consultas_DataSet(ByVal query As String) As DataSet
+        Dim myDataSet As New DataSet
+        Using adaptador As New NpgsqlDataAdapter(query, conexion)
+            adaptador.Fill(myDataSet, "TablaMultiple")
+        End Using
+        intTotalFilas = myDataSet.Tables("TablaMultiple").Rows.Count
+        Return myDataSet
+    End Function
+
+    Public Sub insercion(ByVal query As String)
+        ejecutar(query)
+    End Sub
+
+    Public Sub actualizacion(ByVal query As String)
+        ejecutar(query)
+    End Sub
+
+    Public Sub eliminacion(ByVal query As String)
+        ejecutar(query)
+    End Sub
+
+    Private Sub ejecutar(ByVal query As String)
+        Using comando As New NpgsqlCommand(query, conexion)
+            comando.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The current row's value as text in the current culture; Nothing for NULL or when there is
+    ''' no row. The column name is looked up ignoring case.
+    ''' </summary>
+    Public Function getCampo(ByVal nombre As String) As String
+        If intFila >= tabla.Rows.Count Then Return Nothing
+        Dim valor As Object = tabla.Rows(intFila).Item(nombre)
+        If IsDBNull(valor) Then Return Nothing
+        Return Convert.ToString(valor)
+    End Function
+
+    Public Function estaVacio() As Boolean
+        Return tabla.Rows.Count = 0
+    End Function
+
+    Public Function TotalFilas() As Long
+        Return intTotalFilas
+    End Function
+
+    Public Function Siguiente() As Boolean
+        If intFila < tabla.Rows.Count Then intFila += 1
+        Return intFila < tabla.Rows.Count
+    End Function
+
+    Public Sub Primero()
+        intFila = 0
+    End Sub
+
+End Class
