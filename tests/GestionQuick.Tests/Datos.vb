@@ -1,0 +1,58 @@
+Imports Npgsql
+
+''' <summary>
+''' Rows that a test starts from, written to the test database with parameters, and reads of what
+''' the program stored.
+''' </summary>
+Public Module Datos
+    Private contador As Integer = 0
+
+    Public Function Cadena() As String
+        Return New ClasesConexionGestionQuick.clsConectarPostgreSQL().getStringConection()
+    End Function
+
+    ''' <summary>Runs sql with @p0, @p1, ... bound to valores and returns the first value.</summary>
+    Public Function Valor(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
+        Using cn As New NpgsqlConnection(Cadena())
+            cn.Open()
+            Using cmd As New NpgsqlCommand(sql, cn)
+                For i As Integer = 0 To valores.Length - 1
+                    cmd.Parameters.AddWithValue("p" & i, If(valores(i), DBNull.Value))
+                Next
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>Runs an INSERT and returns the new row's id, read from the column columna.</summary>
+    Public Function Id(ByVal columna As String, ByVal sql As String, ByVal ParamArray valores() As Object) As Long
+        Return CLng(Valor(sql & " RETURNING " & columna, valores))
+    End Function
+
+    ''' <summary>A name no other test uses.</summary>
+    Public Function Unico(ByVal prefijo As String) As String
+        contador += 1
+        Return prefijo & " " & Date.Now.Ticks & contador
+    End Function
+
+    Public Function NuevoCliente() As Long
+        Return Id("id_cliente", "INSERT INTO clientes (des_cliente, tel_cliente, fk_id_tipo_iva) VALUES (@p0, '', 1)", Unico("Cliente"))
+    End Function
+
+    Public Function NuevaHerramienta() As Long
+        Dim idModelo As Long = Id("id_herramienta_modelo", "INSERT INTO herramientas_modelos (cod_herramienta_modelo, des_herramienta_modelo) VALUES (@p0, 'Taladro')", Unico("M"))
+        Return Id("id_herramienta", "INSERT INTO herramientas (nro_serie_herramienta, fk_id_herramienta_modelo) VALUES ('S1', @p0)", idModelo)
+    End Function
+
+    Public Function NuevoTecnico() As Long
+        Return Id("id_tecnico", "INSERT INTO tecnicos (des_tecnico, habilitado) VALUES (@p0, true)", Unico("Tecnico"))
+    End Function
+
+    ''' <summary>An order in the initial state, with the given service type, promised today.</summary>
+    Public Function NuevaOrden(ByVal servicio As String, Optional ByVal idCliente As Long = 0) As Long
+        If idCliente = 0 Then idCliente = NuevoCliente()
+        Return Id("id_orden", "INSERT INTO ordenes (fk_id_herramienta, fk_id_cliente, fk_id_orden_tipo_de_servicio, fk_id_orden_estado, fec_ingreso_orden, fec_prometido_orden, prioridad_orden, des_orden_tipo_de_servicio_inicial, diag_cliente_orden) " &
+                  "VALUES (@p0, @p1, (SELECT id_orden_tipo_de_servicio FROM ordenes_tipos_de_servicios WHERE des_orden_tipo_de_servicio = @p2), (SELECT id_orden_estado FROM ordenes_estados WHERE inicial), now(), now(), '1', @p2, 'No enciende')",
+                  NuevaHerramienta(), idCliente, servicio)
+    End Function
+End Module

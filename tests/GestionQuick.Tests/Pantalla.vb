@@ -1,0 +1,123 @@
+Imports System.Threading
+Imports System.Reflection
+Imports GestionQuick
+
+''' <summary>
+''' Runs each test on one user-interface thread, as the program runs, behind the program's own
+''' login. Message boxes are answered and their texts kept; other dialogs go to the test's handler.
+''' </summary>
+Public Module Pantalla
+    Public Mensajes As New List(Of String)
+    ''' <summary>The answer given to Yes/No questions.</summary>
+    Public Respuesta As DialogResult = DialogResult.Yes
+
+    Private ReadOnly trabajos As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private hilo As Thread
+    Private manejador As Action(Of Form)
+    Private ReadOnly vistos As New List(Of Form)
+
+    Public ReadOnly Property Principal As frmMenuPrincipal
+        Get
+            Return GestionQuick.My.MyProject.Forms.frmMenuPrincipal
+        End Get
+    End Property
+
+    ''' <summary>Runs accion on the interface thread once the operator has logged in.</summary>
+    Public Sub EnPantalla(ByVal accion As Action)
+        SyncLock trabajos
+            If hilo Is Nothing Then
+                hilo = New Thread(Sub()
+                                      For Each trabajo As Action In trabajos.GetConsumingEnumerable()
+                                          trabajo()
+                                      Next
+                                  End Sub)
+                hilo.SetApartmentState(ApartmentState.STA)
+                hilo.IsBackground = True
+                hilo.Start()
+                Ejecutar(AddressOf IniciarSesion)
+            End If
+        End SyncLock
+        Ejecutar(Sub()
+                     Mensajes.Clear()
+                     Respuesta = DialogResult.Yes
+                     accion()
+                 End Sub)
+    End Sub
+
+    Private Sub Ejecutar(ByVal accion As Action)
+        Dim fallo As Exception = Nothing
+        Using listo As New ManualResetEventSlim
+            trabajos.Add(Sub()
+                             Try
+                                 accion()
+                             Catch ex As Exception
+                                 fallo = ex
+                             Finally
+                                 listo.Set()
+                             End Try
+                         End Sub)
+            listo.Wait()
+        End Using
+        If fallo IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(fallo).Throw()
+    End Sub
+
+    ''' <summary>The program's start: the main window's Load shows the login, answered here.</summary>
+    Private Sub IniciarSesion()
+        Con(Sub() Principal.Show(), Sub(f) Ingresar(CType(f, frmLogin), "admin", "admin"))
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Ingresar(ByVal login As frmLogin, ByVal usuario As String, ByVal contrasena As String)
+        login.txtNombreUsuario.Text = usuario
+        login.txtContrasena.Text = contrasena
+        login.OK.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Runs accion while a timer answers each message box and hands each other dialog, once, to
+    ''' alAbrir; a dialog that is still open then is closed.
+    ''' </summary>
+    Public Sub Con(ByVal accion As Action, Optional ByVal alAbrir As Action(Of Form) = Nothing)
+        Dim anterior As Action(Of Form) = manejador
+        manejador = alAbrir
+        Try
+            ConReloj(accion)
+        Finally
+            manejador = anterior
+        End Try
+    End Sub
+
+    ''' <summary>A timer of its own for each level, since a tick does not interrupt itself.</summary>
+    Private Sub ConReloj(ByVal accion As Action)
+        Using reloj As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler reloj.Tick, AddressOf Atender
+            reloj.Start()
+            accion()
+        End Using
+    End Sub
+
+    Private Sub Atender(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible OrElse Not f.Modal Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                If f.DialogResult <> DialogResult.None Then Continue For
+                Mensajes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                Dim botones As MessageBoxButtons = CType(f.GetType().GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), MessageBoxButtons)
+                f.DialogResult = If(botones = MessageBoxButtons.YesNo, Respuesta, DialogResult.OK)
+            ElseIf Not vistos.Contains(f) Then
+                vistos.Add(f)
+                If manejador IsNot Nothing Then
+                    Dim accion As Action(Of Form) = manejador
+                    ConReloj(Sub() accion(f))
+                End If
+                If f.Visible Then f.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Clicks a toolbar or menu item, as the user does.</summary>
+    Public Sub Pulsar(ByVal item As ToolStripItem)
+        item.PerformClick()
+        Application.DoEvents()
+    End Sub
+End Module

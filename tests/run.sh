@@ -1,0 +1,15 @@
+#!/usr/bin/env bash
+# Builds the program and runs its tests under Mono and Xvfb, against a fresh database
+# gestionquick_test (PostgreSQL is started when it is not running).
+set -euo pipefail
+cd "$(dirname "$0")/.."
+pg_ctlcluster 15 main status >/dev/null 2>&1 || pg_ctlcluster 15 main start
+bash db/create.sh gestionquick_test --recreate
+dotnet build tests/GestionQuick.Tests/GestionQuick.Tests.vbproj -nologo -v q -clp:ErrorsOnly
+out=tests/GestionQuick.Tests/bin/Debug/net48
+sed -i 's/Database=gestionquick;/Database=gestionquick_test;/' "$out/config.ini"
+# The program reads config.ini and loads libkernel32.so beside the running .exe: the runner's copy.
+packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
+cp "$packages"/xunit.runner.console/2.9.3/tools/net48/* "$out/"
+cd "$out"
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe GestionQuick.Tests.dll -parallel none -noshadow -noappdomain "$@"
