@@ -16,6 +16,13 @@ Public Class frmMenuPrincipal
     End Sub
 
     Private Sub MenuItemInformaciónDeLaEmpresa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemInformaciónDeLaEmpresa.Click
+        Try
+            Dim oForm As New frmInformacionEmpresa
+            oForm.ShowDialog()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "MenuItemInformaciónDeLaEmpresa_Click")
+        End Try
     End Sub
 
     Private Sub MenuItemACercaDe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemACercaDe.Click
