@@ -12,4 +12,12 @@ sed -i 's/Database=gestionquick;/Database=gestionquick_test;/' "$out/config.ini"
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 cp "$packages"/xunit.runner.console/2.9.3/tools/net48/* "$out/"
 cd "$out"
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe GestionQuick.Tests.dll -parallel none -noshadow -noappdomain "$@"
+# Mono's Windows Forms may fail in a finalizer as the process ends, after the summary: the
+# result is read from the summary line.
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe GestionQuick.Tests.dll \
+    -parallel none -noshadow -noappdomain "$@" 2>&1 | grep -v '^  at \|^Finalization\|^System.NullReferenceException' | tee xunit.log || true
+summary=$(grep -oE 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+' xunit.log | tail -1)
+[ -n "$summary" ] || { echo "0 passed, 1 failed"; exit 1; }
+read -r total errors failed <<<"$(echo "$summary" | grep -oE '[0-9]+' | tr '\n' ' ')"
+echo "$((total - errors - failed)) passed, $((errors + failed)) failed"
+[ "$errors" = 0 ] && [ "$failed" = 0 ]
