@@ -7,6 +7,7 @@ pg_ctlcluster 15 main status >/dev/null 2>&1 || pg_ctlcluster 15 main start
 bash db/create.sh gestionquick_test --recreate
 dotnet build tests/GestionQuick.Tests/GestionQuick.Tests.vbproj -nologo -v q -clp:ErrorsOnly
 out=tests/GestionQuick.Tests/bin/Debug/net48
+cp 001_GestionQuick/src/config.ini "$out/"
 sed -i 's/Database=gestionquick;/Database=gestionquick_test;/' "$out/config.ini"
 # The program reads config.ini and loads libkernel32.so beside the running .exe: the runner's copy.
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
@@ -15,7 +16,7 @@ cd "$out"
 # Mono's Windows Forms may fail in a finalizer as the process ends, after the summary: the
 # result is read from the summary line.
 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe GestionQuick.Tests.dll \
-    -parallel none -noshadow -noappdomain "$@" 2>&1 | grep -v '^  at \|^Finalization\|^System.NullReferenceException' | tee xunit.log || true
+    -parallel none -noshadow -noappdomain "$@" 2>&1 | grep --line-buffered -v '^  at \|^Finalization\|^System.NullReferenceException' | tee xunit.log || true
 summary=$(grep -oE 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+' xunit.log | tail -1)
 [ -n "$summary" ] || { echo "0 passed, 1 failed"; exit 1; }
 read -r total errors failed <<<"$(echo "$summary" | grep -oE '[0-9]+' | tr '\n' ' ')"

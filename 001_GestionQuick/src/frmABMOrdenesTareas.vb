@@ -123,7 +123,7 @@ Public Class frmABMOrdenesTareas
         llenarGrilla()
     End Sub
 
-    Private Sub btnAgregar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgregar.Click
+    Private Sub btnAgregar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgregar.Click, MenuFacturar.Click
         abrirNuevo()
     End Sub
 

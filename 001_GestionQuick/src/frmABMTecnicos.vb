@@ -131,7 +131,7 @@ Public Class frmABMTecnicos
         llenarGrilla()
     End Sub
 
-    Private Sub btnAgregar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgregar.Click
+    Private Sub btnAgregar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgregar.Click, MenuFacturar.Click
         abrirNuevo()
     End Sub
 
@@ -183,6 +183,8 @@ Public Class frmABMTecnicos
             Me.Cursor = Cursors.WaitCursor
             If Not IsNothing(Grilla.CurrentCell) Then
                 If MessageBox.Show("Está seguro de ELIMINAR el Tecnico: " & Chr(10) & "     " & Chr(10) & "Descripción:        " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(1).Value & Chr(10) & " " & Chr(10), "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                    clsTecnico.eliminarTecnico(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value))
+                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
                 End If
             End If
         Catch ex As Exception

@@ -115,7 +115,7 @@ Public Class frmABMUsuarios
         llenarGrilla()
     End Sub
 
-    Private Sub btnAgregar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgregar.Click
+    Private Sub btnAgregar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgregar.Click, MenuFacturar.Click
         abrirNuevo()
     End Sub
     Private Sub btnEditar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditar.Click
@@ -168,7 +168,15 @@ Public Class frmABMUsuarios
                 "     " & vbLf & _
                 "Descripción:        " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells.Item(1).Value & vbLf & _
                 " " & vbLf, "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-
+                    Dim idOperario As Long = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells.Item(0).Value)
+                    If clsRepuesto_Pedido.existeOperario_en_Pedido(idOperario) Or clsRepuesto_Ajuste_Stock.existeOperario_en_AjustesStock(idOperario) Then
+                        MessageBox.Show("Existen pedidos o ajustes de stock relacionados a este Operario", "Imposible Eliminar", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
+                    End If
+                    clsArea_x_Operario.eliminarAreas_x_Operario(idOperario)
+                    clsOperario.eliminarOperario(idOperario)
+                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
                 End If
             End If
         Catch ex As Exception

@@ -56,6 +56,7 @@ Public Class clsConectarPostgreSQL
         Using adaptador As New NpgsqlDataAdapter(query, conexion)
             adaptador.Fill(tabla)
         End Using
+        restaurarNombres(query, tabla)
         intFila = 0
         intTotalFilas = tabla.Rows.Count
     End Sub
@@ -65,9 +66,22 @@ Public Class clsConectarPostgreSQL
         Using adaptador As New NpgsqlDataAdapter(query, conexion)
             adaptador.Fill(myDataSet, "TablaMultiple")
         End Using
+        restaurarNombres(query, myDataSet.Tables("TablaMultiple"))
         intTotalFilas = myDataSet.Tables("TablaMultiple").Rows.Count
         Return myDataSet
     End Function
+
+    ''' <summary>
+    ''' PostgreSQL folds unquoted aliases to lower case ("AS ID" comes back as "id"). Each column
+    ''' takes back the case its alias has in the query, since the screens look grid columns up
+    ''' by that name.
+    ''' </summary>
+    Private Sub restaurarNombres(ByVal query As String, ByVal unaTabla As DataTable)
+        For Each columna As DataColumn In unaTabla.Columns
+            Dim coincidencia As Match = Regex.Match(query, "\bAS\s+(" & Regex.Escape(columna.ColumnName) & ")(?![\w""])", RegexOptions.IgnoreCase)
+            If coincidencia.Success Then columna.ColumnName = coincidencia.Groups(1).Value
+        Next
+    End Sub
 
     Public Sub insercion(ByVal query As String)
         ejecutar(query)

@@ -40,7 +40,7 @@ Public Module Pantalla
         Ejecutar(Sub()
                      Mensajes.Clear()
                      Respuesta = DialogResult.Yes
-                     accion()
+                     Con(accion)
                  End Sub)
     End Sub
 
@@ -114,6 +114,23 @@ Public Module Pantalla
             End If
         Next
     End Sub
+
+    ''' <summary>Opens a screen from the main menu and returns it.</summary>
+    Public Function Abrir(Of T As Form)(ByVal item As ToolStripItem) As T
+        Pulsar(item)
+        Return Principal.MdiChildren.OfType(Of T).Last()
+    End Function
+
+    ''' <summary>Makes current the grid row whose column holds valor, as a click on it does.</summary>
+    Public Sub Elegir(ByVal grilla As DataGridView, ByVal columna As String, ByVal valor As Object)
+        Dim fila As DataGridViewRow = grilla.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(columna).Value) = CStr(valor))
+        grilla.CurrentCell = fila.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+    End Sub
+
+    ''' <summary>The values of one column of a grid.</summary>
+    Public Function Columna(ByVal grilla As DataGridView, ByVal nombre As String) As List(Of String)
+        Return grilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(nombre).Value)).ToList()
+    End Function
 
     ''' <summary>Clicks a toolbar or menu item, as the user does.</summary>
     Public Sub Pulsar(ByVal item As ToolStripItem)
