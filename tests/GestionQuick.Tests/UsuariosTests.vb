@@ -137,6 +137,7 @@ Public Class UsuariosTests
                        Assert.Equal(2, Mensajes.Where(Function(m) m = "Existen pedidos o ajustes de stock relacionados a este Operario").Count())
                        Elegir(pantalla.Grilla, "ID", libre)
                        Con(Sub() Pulsar(pantalla.btnEliminar))
+                       Pulsar(pantalla.btnBuscar)
                        Dim ids As List(Of String) = Columna(pantalla.Grilla, "ID")
                        Assert.Contains(CStr(conPedido), ids)
                        Assert.Contains(CStr(conAjuste), ids)
@@ -182,6 +183,7 @@ Public Class UsuariosTests
                        Respuesta = DialogResult.Yes
                        Elegir(pantalla.Grilla, "Nombre", nombre)
                        Con(Sub() Pulsar(pantalla.btnEliminar))
+                       Pulsar(pantalla.btnBuscar)
                        Assert.DoesNotContain(nombre, Columna(pantalla.Grilla, "Nombre"))
                        Assert.Equal(0L, Valor("SELECT count(*) FROM tecnicos WHERE des_tecnico = @p0", nombre))
                        pantalla.Close()
