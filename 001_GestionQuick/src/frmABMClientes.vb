@@ -302,8 +302,8 @@ Public Class frmABMClientes
                                           Chr(10) & _
                                           "     " & Chr(10) & _
                                           "Razon Social:        " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(1).Value & Chr(10) & _
-                                          "Telefono:  " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(3).Value & Chr(10) & _
-                                          "Domicilio:      " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(5).Value & " " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(6).Value & Chr(10) & " " & Chr(10), "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                                          "Telefono:  " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(4).Value & Chr(10) & _
+                                          "Domicilio:      " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(2).Value & Chr(10) & " " & Chr(10), "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
 
                     ' A client with orders is never deleted. Exit Sub bypasses the cursor reset

@@ -256,7 +256,8 @@ Public Class frmABMOrdenes
                     "Herramienta:      " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(2).Value & " " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(6).Value & Chr(10) & _
                     " " & Chr(10) _
                     , "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                    ' ---------------
+                    clsOrden.eliminarOrden(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value))
+                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
                 End If
                 ' ---------------
             End If

@@ -181,7 +181,8 @@ Public Class frmABMOrdenesTareas
                                         "     " & Chr(10) & _
                                         "Descripción:        " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(1).Value & Chr(10) & _
                                         " " & Chr(10), "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-
+                    clsOrden_Tarea.eliminarOrdenTarea(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value))
+                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
                 End If
             End If
         Catch ex As Exception

@@ -228,8 +228,8 @@ Public Class frmABMProveedores
                 If MessageBox.Show("Está seguro de ELIMINAR el Proveedor: " & _
                                        Chr(10) & "     " & _
                                        Chr(10) & "Razon Social:        " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(1).Value & Chr(10) & _
-                                                 "Telefono:  " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(3).Value & Chr(10) & _
-                                                 "Domicilio:      " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(5).Value & " " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(6).Value & Chr(10) & _
+                                                 "Telefono:  " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(4).Value & Chr(10) & _
+                                                 "Domicilio:      " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(2).Value & Chr(10) & _
                                                  " " & Chr(10), "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     ' Deletion is refused while any purchase delivery note still refers to this
                     ' supplier ID.

@@ -5,13 +5,13 @@ Partial Public Class frmEditarOrden
         Try
             clsHerramienta.nuevaHerramienta()
             ' The shop is optional and is only set when one is selected.
-            If cboCasasVentas.SelectedValue <> Nothing Then clsHerramienta.setfk_id_casa_de_venta(CStr(cboCasasVentas.SelectedValue))
-            clsHerramienta.setfk_id_herramienta_modelo(CStr(cboHerramientasModelos.SelectedValue))
-            clsHerramienta.setnro_fac_herramienta(txtnro_factura.Text)
-            clsHerramienta.setnro_serie_herramienta(txtnro_serie.Text)
+            If cboCasasVentasAnterior.SelectedValue <> Nothing Then clsHerramienta.setfk_id_casa_de_venta(CStr(cboCasasVentasAnterior.SelectedValue))
+            clsHerramienta.setfk_id_herramienta_modelo(CStr(cboHerramientasModelosAnterior.SelectedValue))
+            clsHerramienta.setnro_fac_herramienta(txtnro_factura_anterior.Text)
+            clsHerramienta.setnro_serie_herramienta(txtnro_serie_anterior.Text)
             ' The purchase date is only sent when the picker's box is checked. CStr formats the
             ' date in the current culture.
-            If dtfec_compra.Checked = True Then clsHerramienta.setfec_com_herramienta(CStr(dtfec_compra.Value))
+            If dtfec_compra_anterior.Checked = True Then clsHerramienta.setfec_com_herramienta(CStr(dtfec_compra_anterior.Value))
             ' CLng throws on an empty or non-numeric ID, and the error is shown and logged.
             ' Because idHerramientaActual is assigned after the save, it keeps its old value when
             ' the save fails.
