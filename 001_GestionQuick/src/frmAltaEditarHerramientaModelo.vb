@@ -63,9 +63,9 @@ Public Class frmAltaEditarHerramientaModelo
                 nudGarantia.Value = clsHerramienta_Modelo.getgarantia_herramienta_modelo
                 txtprecio_neto_herramienta_modelo.Text = clsHerramienta_Modelo.getprecio_neto_herramienta_modelo
                 txtporc_iva_herramienta_modelo.Text = clsHerramienta_Modelo.getporc_iva_herramienta_modelo
-                CboMarcas.SelectedValue = clsHerramienta_Modelo.getfk_id_herramienta_modelo_marca
-                cboTipos.SelectedValue = clsHerramienta_Modelo.getfk_id_herramienta_modelo_tipo
-                cboUsos.SelectedValue = clsHerramienta_Modelo.getfk_id_herramienta_modelo_uso
+                CboMarcas.SelectedValue = CLng(clsHerramienta_Modelo.getfk_id_herramienta_modelo_marca)
+                cboTipos.SelectedValue = CLng(clsHerramienta_Modelo.getfk_id_herramienta_modelo_tipo)
+                cboUsos.SelectedValue = CLng(clsHerramienta_Modelo.getfk_id_herramienta_modelo_uso)
 
                 ' Selects the whole code so typing replaces it.
                 txtcod_herramienta_modelo.Select(0, txtcod_herramienta_modelo.Text.Length)

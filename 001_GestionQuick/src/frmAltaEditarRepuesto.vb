@@ -44,7 +44,7 @@ Public Class frmAltaEditarRepuesto
                 Me.txtporc_iva_repuesto.Text = clsRepuesto.getporc_iva_repuesto()
                 ' If the stored brand ID is not in the list, no brand is selected, and saving
                 ' stops at the brand check.
-                Me.CboMarcas.SelectedValue = clsRepuesto.getfk_id_repuesto_marca()
+                Me.CboMarcas.SelectedValue = CLng(clsRepuesto.getfk_id_repuesto_marca())
                 Me.txtstock_min_repuesto.Text = clsRepuesto.getstock_min_repuesto()
                 Me.txtstock_ide_repuesto.Text = clsRepuesto.getstock_ide_repuesto()
                 ' The location combos accept free text, so a stored value that is not in the list

@@ -102,14 +102,14 @@ Partial Public Class frmEditarOrden
             idOrdenEstadoActual = clsOrden.getfk_id_orden_estado
             ' llenarEstados has already filled the list. SelectedValue only matches an item that
             ' is already in the data source.
-            cboEstados.SelectedValue = clsOrden.getfk_id_orden_estado
+            cboEstados.SelectedValue = CLng(clsOrden.getfk_id_orden_estado)
 
             ' Trimmed so the stored value matches one of the three item texts added above.
             cboPrioridad.Text = clsOrden.getprioridad_orden.Trim
 
 
             ' Relies on llenarServicios having filled the list earlier in this method.
-            cboServicios.SelectedValue = clsOrden.getfk_id_orden_tipo_de_servicio
+            cboServicios.SelectedValue = CLng(clsOrden.getfk_id_orden_tipo_de_servicio)
 
             txtdes_orden_tipo_de_servicio_inicial.Text = clsOrden.getdes_orden_tipo_de_servicio_inicial
 
@@ -132,7 +132,7 @@ Partial Public Class frmEditarOrden
             marcarAccesorios()
 
             ' Relies on llenarClientes having filled the list earlier in this method.
-            cboClientes.SelectedValue = clsOrden.getfk_id_cliente
+            cboClientes.SelectedValue = CLng(clsOrden.getfk_id_cliente)
             llenarDatosCliente(clsOrden.getfk_id_cliente)
 
             GlobalIDHerramientaModelo = 0

@@ -100,7 +100,7 @@ Partial Public Class frmEditarOrden
             txtfec_fab_herramienta.Text = clsHerramienta.getfec_fab_herramienta()
             cboTipoHerramienta.Text = clsHerramienta.gettipo_herramienta().Trim()
             ' Selecting by value needs the model combo already bound, or nothing is selected.
-            cboHerramientasModelos.SelectedValue = clsHerramienta.getfk_id_herramienta_modelo()
+            cboHerramientasModelos.SelectedValue = CLng(clsHerramienta.getfk_id_herramienta_modelo())
             txtcod_herramienta_modelo.Text = clsHerramienta.getcod_herramienta_modelo()
             txtdes_herramienta_modelo.Text = clsHerramienta.getdes_herramienta_modelo()
             txtgarantia_herramienta_modelo.Text = clsHerramienta.getgarantia_herramienta_modelo()

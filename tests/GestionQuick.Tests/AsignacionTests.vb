@@ -71,7 +71,7 @@ Public Class AsignacionTests
                            Sub(f)
                                Dim alta As frmAltaAsginacionTecnicoOrden = CType(f, frmAltaAsginacionTecnicoOrden)
                                seleccionadas = alta.lblInfoOrdenes.Text
-                               alta.cboTecnicos.SelectedValue = CInt(idTecnico)
+                               alta.cboTecnicos.SelectedValue = idTecnico
                                alta.btnAsignar.PerformClick()
                            End Sub)
                        Assert.Equal("ORDENES SELECCIONADAS: 2", seleccionadas)

@@ -35,12 +35,19 @@ Public Module Datos
         Return prefijo & " " & Date.Now.Ticks & contador
     End Function
 
+    ''' <summary>A client with a category, as the client form requires.</summary>
     Public Function NuevoCliente() As Long
-        Return Id("id_cliente", "INSERT INTO clientes (des_cliente, tel_cliente, fk_id_tipo_iva) VALUES (@p0, '', 1)", Unico("Cliente"))
+        Dim idCategoria As Long = Id("id_cliente_categoria", "INSERT INTO clientes_categorias (des_cliente_categoria) VALUES (@p0)", Unico("Categoria"))
+        Return Id("id_cliente", "INSERT INTO clientes (des_cliente, tel_cliente, fk_id_tipo_iva, fk_id_cliente_categoria, fec_ing_cliente) VALUES (@p0, '', 1, @p1, now())", Unico("Cliente"), idCategoria)
     End Function
 
+    ''' <summary>A tool of a new model with its brand, type and use, as the model form requires.</summary>
     Public Function NuevaHerramienta() As Long
-        Dim idModelo As Long = Id("id_herramienta_modelo", "INSERT INTO herramientas_modelos (cod_herramienta_modelo, des_herramienta_modelo) VALUES (@p0, 'Taladro')", Unico("M"))
+        Dim idMarca As Long = Id("id_herramienta_modelo_marca", "INSERT INTO herramientas_modelos_marcas (des_herramienta_modelo_marca) VALUES (@p0)", Unico("Marca"))
+        Dim idTipo As Long = Id("id_herramienta_modelo_tipo", "INSERT INTO herramientas_modelos_tipos (des_herramienta_modelo_tipo) VALUES (@p0)", Unico("Tipo"))
+        Dim idUso As Long = Id("id_herramienta_modelo_uso", "INSERT INTO herramientas_modelos_usos (des_herramienta_modelo_uso) VALUES (@p0)", Unico("Uso"))
+        Dim idModelo As Long = Id("id_herramienta_modelo", "INSERT INTO herramientas_modelos (cod_herramienta_modelo, des_herramienta_modelo, fk_id_herramienta_modelo_marca, fk_id_herramienta_modelo_tipo, fk_id_herramienta_modelo_uso) VALUES (@p0, 'Taladro', @p1, @p2, @p3)",
+                                  Unico("M"), idMarca, idTipo, idUso)
         Return Id("id_herramienta", "INSERT INTO herramientas (nro_serie_herramienta, fk_id_herramienta_modelo) VALUES ('S1', @p0)", idModelo)
     End Function
 

@@ -15,6 +15,7 @@ Public Module Pantalla
     Private hilo As Thread
     Private manejador As Action(Of Form)
     Private ReadOnly vistos As New List(Of Form)
+    Private ReadOnly fallos As New List(Of Exception)
 
     Public ReadOnly Property Principal As frmMenuPrincipal
         Get
@@ -40,7 +41,16 @@ Public Module Pantalla
         Ejecutar(Sub()
                      Mensajes.Clear()
                      Respuesta = DialogResult.Yes
-                     Con(accion)
+                     fallos.Clear()
+                     Try
+                         Con(accion)
+                         If fallos.Count > 0 Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(fallos(0)).Throw()
+                     Finally
+                         Principal.btnPedidos.Checked = False
+                         For Each hijo As Form In Principal.MdiChildren
+                             hijo.Close()
+                         Next
+                     End Try
                  End Sub)
     End Sub
 
@@ -97,8 +107,11 @@ Public Module Pantalla
     End Sub
 
     Private Sub Atender(ByVal sender As Object, ByVal e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Visible OrElse Not f.Modal Then Continue For
+        Dim abiertos As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f.Modal).ToList()
+        ' A message box first: a dialog showing one from its Load is not ready for its handler.
+        Dim caja As Form = abiertos.LastOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+        If caja IsNot Nothing Then abiertos = {caja}.ToList()
+        For Each f As Form In abiertos
             If f.GetType().Name = "MessageBoxForm" Then
                 If f.DialogResult <> DialogResult.None Then Continue For
                 Mensajes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
@@ -106,11 +119,16 @@ Public Module Pantalla
                 f.DialogResult = If(botones = MessageBoxButtons.YesNo, Respuesta, DialogResult.OK)
             ElseIf Not vistos.Contains(f) Then
                 vistos.Add(f)
-                If manejador IsNot Nothing Then
-                    Dim accion As Action(Of Form) = manejador
-                    ConReloj(Sub() accion(f))
-                End If
-                If f.Visible Then f.Close()
+                Try
+                    If manejador IsNot Nothing Then
+                        Dim accion As Action(Of Form) = manejador
+                        ConReloj(Sub() accion(f))
+                    End If
+                Catch ex As Exception
+                    fallos.Add(ex)
+                Finally
+                    If f.Visible Then f.Close()
+                End Try
             End If
         Next
     End Sub

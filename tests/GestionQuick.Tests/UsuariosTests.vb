@@ -215,7 +215,7 @@ Public Class UsuariosTests
                        Con(Sub() Pulsar(Principal.MenuItemConfiguracionGeneral),
                            Sub(f)
                                Dim configuracion As frmConfiguracionSistema = CType(f, frmConfiguracionSistema)
-                               configuracion.CboMarcas.SelectedValue = CInt(marca)
+                               configuracion.CboMarcas.SelectedValue = marca
                                configuracion.nudPorcentajePrecio.Value = 10
                                configuracion.btnAplicarPorcentajePrecio.PerformClick()
                            End Sub)
