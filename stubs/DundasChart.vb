@@ -179,8 +179,9 @@ Namespace Dundas.Charting.WinControl
         End Sub
 
         ''' <summary>
-        ''' Adds one series for each column of the data other than xField, with one point per
-        ''' row: the xField value as its label and the column's value.
+        ''' Adds one series for each numeric column of the data other than xField, with one point
+        ''' per row: the xField value as its label and the column's value. Text columns, such as
+        ''' the keys a query orders by, are not plotted.
         ''' </summary>
         Public Sub DataBindTable(ByVal dataSource As System.Collections.IEnumerable, ByVal xField As String)
             Dim columnas As New Dictionary(Of String, Series)
@@ -201,7 +202,8 @@ Namespace Dundas.Charting.WinControl
         Private Sub agregarSeries(ByVal registro As System.Data.IDataRecord, ByVal xField As String, ByVal columnas As Dictionary(Of String, Series))
             For i As Integer = 0 To registro.FieldCount - 1
                 Dim nombre As String = registro.GetName(i)
-                If Not nombre.Equals(xField, StringComparison.OrdinalIgnoreCase) Then
+                Dim tipo As TypeCode = Type.GetTypeCode(registro.GetFieldType(i))
+                If Not nombre.Equals(xField, StringComparison.OrdinalIgnoreCase) AndAlso tipo >= TypeCode.SByte AndAlso tipo <= TypeCode.Decimal Then
                     Dim nuevaSerie As New Series With {.Name = nombre}
                     Series.Add(nuevaSerie)
                     columnas(nombre) = nuevaSerie
