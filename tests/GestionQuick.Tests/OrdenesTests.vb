@@ -1,0 +1,114 @@
+Imports GestionQuick
+
+''' <summary>Work orders: find, edit, deliver, print and delete; the task catalogue.</summary>
+Public Class OrdenesTests
+
+    Private Function Estado(ByVal descripcion As String) As Long
+        Return CLng(Valor("SELECT id_orden_estado FROM ordenes_estados WHERE des_orden_estado = @p0", descripcion))
+    End Function
+
+    ''' <summary>The toolbar's order box, with Buscar: returns the order screen it opened.</summary>
+    Private Function BuscarOrden(ByVal numero As String) As frmEditarOrden
+        Principal.txtIDOrden.Text = numero
+        Pulsar(Principal.btnBuscarOrden)
+        Return Principal.MdiChildren.OfType(Of frmEditarOrden).LastOrDefault()
+    End Function
+
+    <Fact>
+    Public Sub BuscaUnaOrdenPorNumero()
+        Dim idOrden As Long = NuevaOrden("Reparación")
+        Dim idCliente As Long = CLng(Valor("SELECT fk_id_cliente FROM ordenes WHERE id_orden = @p0", idOrden))
+        EnPantalla(Sub()
+                       Assert.Null(BuscarOrden("999999"))
+                       Assert.Equal("Orden no encontrada", Principal.txtIDOrden.ToolTipText)
+                       Dim orden As frmEditarOrden = BuscarOrden(CStr(idOrden))
+                       Assert.Equal("Orden Número: " & idOrden, orden.Text)
+                       Assert.Equal(idCliente, orden.cboClientes.SelectedValue)
+                       Assert.Empty(Mensajes)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CambiarElEstadoAgregaUnaFilaALaHistoria()
+        Dim idOrden As Long = NuevaOrden("Reparación")
+        EnPantalla(Sub()
+                       Dim orden As frmEditarOrden = BuscarOrden(CStr(idOrden))
+                       orden.cboEstados.SelectedValue = Estado("En Reparación")
+                       Con(Sub() orden.btnAceptar.PerformClick())
+                       Assert.Equal({"La Orden ha actualizada con éxito. "}, Mensajes)
+                       Assert.Equal(Estado("En Reparación"), Valor("SELECT fk_id_orden_estado FROM ordenes WHERE id_orden = @p0", idOrden))
+                       Assert.Equal(1L, Valor("SELECT count(*) FROM ordenes_estados_x_ordenes WHERE fk_id_orden = @p0 AND fk_id_operario = 1", idOrden))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SoloSeEntregaEnUnEstadoFinal()
+        Dim idOrden As Long = NuevaOrden("Reparación")
+        EnPantalla(Sub()
+                       Dim orden As frmEditarOrden = BuscarOrden(CStr(idOrden))
+                       Con(Sub() orden.btnEntregarOrden.PerformClick())
+                       Assert.Equal({"El Estado seleccionado no es un estado FINAL."}, Mensajes)
+                       Assert.Equal(DBNull.Value, Valor("SELECT fec_egreso_orden FROM ordenes WHERE id_orden = @p0", idOrden))
+                       orden.cboEstados.SelectedValue = Estado("Reparada")
+                       Con(Sub() orden.btnEntregarOrden.PerformClick())
+                       Assert.NotEqual(DBNull.Value, Valor("SELECT fec_egreso_orden FROM ordenes WHERE id_orden = @p0", idOrden))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LaVistaPreviaDeLaOrdenMuestraSuSeleccionYElMargen()
+        Dim idOrden As Long = NuevaOrden("Reparación")
+        EnPantalla(Sub()
+                       imprimirOrden(idOrden, True)
+                       Dim vista As frmReportes = Principal.MdiChildren.OfType(Of frmReportes).Single()
+                       Assert.Contains("Reporte: .\Reportes\Orden.rpt", vista.VistaPrevia.Text)
+                       Assert.Contains("Selección: {viewOrden.id_orden} = " & idOrden, vista.VistaPrevia.Text)
+                       Assert.Contains("Margen: " & INIAccess.GetMargenSuperiorOrden(), vista.VistaPrevia.Text)
+                       Assert.Empty(Mensajes)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EliminarUnaOrdenBorraSusFilas()
+        Dim idOrden As Long = NuevaOrden("Reparación")
+        Dim idItem As Long = Id("id_orden_item", "INSERT INTO ordenes_items (cantidad_orden_item, precio_neto_orden_item, es_presupuesto, fk_id_orden) VALUES (1, 10, false, @p0)", idOrden)
+        Valor("INSERT INTO ordenes_conceptos_x_items (fk_id_orden_item, fk_id_orden_concepto) VALUES (@p0, 1)", idItem)
+        Valor("INSERT INTO ordenes_estados_x_ordenes (fk_id_orden, fk_id_operario, fec_orden_estado_x_orden) VALUES (@p0, 1, now())", idOrden)
+        Valor("INSERT INTO ordenes_accesorios_x_ordenes (fk_id_orden, fk_id_orden_accesorio) VALUES (@p0, 1)", idOrden)
+        EnPantalla(Sub()
+                       Dim pantalla As frmABMOrdenes = Abrir(Of frmABMOrdenes)(Principal.MenuItemABMOrdenes)
+                       pantalla.btnIDOrden.PerformClick()
+                       pantalla.txtIDOrden.Text = CStr(idOrden)
+                       Pulsar(pantalla.btnBuscar)
+                       Elegir(pantalla.Grilla, "ID", idOrden)
+                       Con(Sub() Pulsar(pantalla.btnEliminar))
+                       Assert.StartsWith("Está seguro de ELIMINAR la Orden", Mensajes.Single())
+                       Assert.Equal(0L, Valor("SELECT (SELECT count(*) FROM ordenes WHERE id_orden = @p0) + (SELECT count(*) FROM ordenes_items WHERE fk_id_orden = @p0) + " &
+                                              "(SELECT count(*) FROM ordenes_conceptos_x_items WHERE fk_id_orden_item = @p1) + (SELECT count(*) FROM ordenes_estados_x_ordenes WHERE fk_id_orden = @p0) + " &
+                                              "(SELECT count(*) FROM ordenes_accesorios_x_ordenes WHERE fk_id_orden = @p0)", idOrden, idItem))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TareasAgregarDesdeElMenuYEliminar()
+        Dim nombre As String = Unico("Tarea")
+        EnPantalla(Sub()
+                       Dim pantalla As New frmABMOrdenesTareas
+                       pantalla.Show()
+                       Con(Sub() Pulsar(pantalla.MenuFacturar), Sub(f)
+                                                                    Dim alta As frmAltaEditarOrdenTarea = CType(f, frmAltaEditarOrdenTarea)
+                                                                    alta.txtdes_tarea.Text = nombre
+                                                                    alta.txtprecio_neto_tarea.Text = "100"
+                                                                    alta.txtporc_iva_tarea.Text = "21"
+                                                                    alta.btnAceptar.PerformClick()
+                                                                End Sub)
+                       Dim idTarea As Long = CLng(Valor("SELECT id_orden_tarea FROM ordenes_tareas WHERE des_orden_tarea = @p0 AND precio_neto_orden_tarea = 100", nombre))
+                       Pulsar(pantalla.btnBuscar)
+                       Elegir(pantalla.Grilla, "ID", idTarea)
+                       Con(Sub() Pulsar(pantalla.btnEliminar))
+                       Assert.Equal(0L, Valor("SELECT count(*) FROM ordenes_tareas WHERE id_orden_tarea = @p0", idTarea))
+                       pantalla.Close()
+                   End Sub)
+    End Sub
+
+End Class
