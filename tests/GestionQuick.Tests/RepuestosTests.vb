@@ -1,0 +1,96 @@
+Imports GestionQuick
+
+''' <summary>Spare parts, their computed stock and the purchase notes that add to it.</summary>
+Public Class RepuestosTests
+
+    Private Function NuevoRepuesto(ByVal codigo As String) As Long
+        Dim marca As Long = Id("id_repuesto_marca", "INSERT INTO repuestos_marcas (des_repuesto_marca) VALUES (@p0)", Unico("Marca"))
+        Return Id("id_repuesto", "INSERT INTO repuestos (cod_repuesto, des_repuesto, fk_id_repuesto_marca) VALUES (@p0, 'Carbon', @p1)", codigo, marca)
+    End Function
+
+    Private Function NuevoRemito(ByVal sucursal As Long, ByVal numero As Long) As Long
+        Dim proveedor As Long = Id("id_proveedor", "INSERT INTO proveedores (des_proveedor, fk_id_tipo_iva) VALUES (@p0, 1)", Unico("Proveedor"))
+        Return Id("id_remito_compra", "INSERT INTO remitos_compras (fec_remito_compra, nro_remito_compra, nro_suc_remito_compra, estado_remito_compra, fk_id_proveedor) VALUES (now(), @p0, @p1, 'activo', @p2)", numero, sucursal, proveedor)
+    End Function
+
+    Private Sub Comprar(ByVal idRepuesto As Long, ByVal cantidad As Integer)
+        Dim item As Long = Id("id_item_remito_compra", "INSERT INTO items_remitos_compras (can_item_remito_compra, fk_id_remito_compra) VALUES (@p0, @p1)", cantidad, NuevoRemito(9000, 1))
+        Valor("INSERT INTO repuestos_x_items_remitos_compras (fk_id_repuesto, fk_id_item_remito_compra) VALUES (@p0, @p1)", idRepuesto, item)
+    End Sub
+
+    Private Sub UsarEnOrden(ByVal idRepuesto As Long, ByVal cantidad As Integer, ByVal presupuesto As Boolean)
+        Dim idOrden As Long = NuevaOrden("Reparación")
+        Valor("UPDATE ordenes SET fec_reparado_orden = now() WHERE id_orden = @p0", idOrden)
+        Dim item As Long = Id("id_orden_item", "INSERT INTO ordenes_items (cantidad_orden_item, es_presupuesto, fk_id_orden) VALUES (@p0, @p1, @p2)", cantidad, presupuesto, idOrden)
+        Valor("INSERT INTO repuestos_x_items (fk_id_repuesto, fk_id_orden_item) VALUES (@p0, @p1)", idRepuesto, item)
+    End Sub
+
+    Private Function Stock(ByVal codigo As String) As Decimal
+        Dim pantalla As frmABMRepuestos = Abrir(Of frmABMRepuestos)(Principal.MenuItemABMRepuestos)
+        pantalla.TxtBuscar.Text = codigo
+        Pulsar(pantalla.btnBuscar)
+        Dim resultado As Decimal = CDec(pantalla.Grilla.Rows.Cast(Of DataGridViewRow).Single().Cells("Stock").Value)
+        pantalla.Close()
+        Return resultado
+    End Function
+
+    <Fact>
+    Public Sub ElStockSeCalculaDeSusCuatroFuentes()
+        Dim codigo As String = Unico("R")
+        Dim idRepuesto As Long = NuevoRepuesto(codigo)
+        Comprar(idRepuesto, 10)
+        Valor("INSERT INTO repuestos_ajustes_stock (fec_repuesto_ajuste_stock, can_repuesto_ajuste_stock, fk_id_operario, fk_id_repuesto) VALUES (now(), 5, 1, @p0)", idRepuesto)
+        Dim pedido As Long = Id("id_repuesto_pedido", "INSERT INTO repuestos_pedidos (fec_repuesto_pedido, fk_id_operario) VALUES (now(), 1)")
+        Valor("INSERT INTO repuestos_en_pedidos (fk_id_repuesto, can_repuesto, fec_repuesto_en_pedido, fk_id_repuesto_pedido) VALUES (@p0, 3, now(), @p1)", idRepuesto, pedido)
+        UsarEnOrden(idRepuesto, 2, False)
+        UsarEnOrden(idRepuesto, 4, True)
+        EnPantalla(Sub() Assert.Equal(10D, Stock(codigo)))
+    End Sub
+
+    <Fact>
+    Public Sub UnRepuestoUsadoNoSeEliminaYUnoLibreSi()
+        Dim prefijo As String = Unico("R")
+        Dim usado As Long = NuevoRepuesto(prefijo & "U")
+        Comprar(usado, 1)
+        Dim libre As Long = NuevoRepuesto(prefijo & "L")
+        EnPantalla(Sub()
+                       Dim pantalla As frmABMRepuestos = Abrir(Of frmABMRepuestos)(Principal.MenuItemABMRepuestos)
+                       pantalla.TxtBuscar.Text = prefijo
+                       Pulsar(pantalla.btnBuscar)
+                       For Each idRepuesto As Long In {usado, libre}
+                           Elegir(pantalla.Grilla, "ID", idRepuesto)
+                           Con(Sub() Pulsar(pantalla.btnEliminar))
+                       Next
+                       Assert.Equal(3, Mensajes.Count)
+                       Assert.Equal(1L, Valor("SELECT count(*) FROM repuestos WHERE id_repuesto = @p0", usado))
+                       Assert.Equal(0L, Valor("SELECT count(*) FROM repuestos WHERE id_repuesto = @p0", libre))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ElRemitoProponeLaSucursal0001YElNumeroSiguiente()
+        Dim mayor As Long = CLng(Valor("SELECT coalesce(max(nro_remito_compra), 0) FROM remitos_compras WHERE nro_suc_remito_compra = 1"))
+        NuevoRemito(1, mayor + 41)
+        EnPantalla(Sub()
+                       Dim alta As frmAltaRemitoCompra = Abrir(Of frmAltaRemitoCompra)(Principal.MenuItemAgregarRemitosCompras)
+                       Assert.Equal("0001", alta.txtnro_suc_remito_compra.Text)
+                       Assert.Equal(Format(mayor + 42, "00000000"), alta.txtnro_remito_compra.Text)
+                       Assert.Empty(Mensajes)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UnProveedorConRemitosNoSeElimina()
+        Dim idRemito As Long = NuevoRemito(9001, 1)
+        Dim proveedor As Long = CLng(Valor("SELECT fk_id_proveedor FROM remitos_compras WHERE id_remito_compra = @p0", idRemito))
+        EnPantalla(Sub()
+                       Dim pantalla As frmABMProveedores = Abrir(Of frmABMProveedores)(Principal.MenuItemABMProveedores)
+                       Pulsar(pantalla.btnBuscar)
+                       Elegir(pantalla.Grilla, "ID", proveedor)
+                       Con(Sub() Pulsar(pantalla.btnEliminar))
+                       Assert.Equal("Existen Remitos de Compras relacionadas a este Proveedor", Mensajes.Last())
+                       Assert.Equal(1L, Valor("SELECT count(*) FROM proveedores WHERE id_proveedor = @p0", proveedor))
+                   End Sub)
+    End Sub
+
+End Class
