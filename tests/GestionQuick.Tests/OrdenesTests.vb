@@ -41,6 +41,31 @@ Public Class OrdenesTests
                    End Sub)
     End Sub
 
+    Private Sub CambiarANumeroAnterior(ByVal orden As frmEditarOrden, ByVal numero As Long, ByVal idModelo As Long)
+        orden.TabOrden.SelectedTab = orden.TabHerramienta
+        orden.TabHerramientas.SelectedTab = orden.TabHerramientaNumeroAnterior
+        orden.txtIDNroAnterior.Text = CStr(numero)
+        orden.cboHerramientasModelosAnterior.SelectedValue = idModelo
+        orden.txtnro_serie_anterior.Text = "ANT-" & numero
+        orden.txtnro_factura_anterior.Text = "F-" & numero
+        orden.txtnro_serie.Text = "de la otra pestaña"
+        Con(Sub() orden.btnAceptar.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub ElNumeroAnteriorGuardaLosDatosDeSuPestana()
+        Dim idOrden As Long = NuevaOrden("Reparación")
+        Dim idModelo As Long = CLng(Valor("SELECT fk_id_herramienta_modelo FROM herramientas WHERE id_herramienta = @p0", NuevaHerramienta()))
+        EnPantalla(Sub()
+                       CambiarANumeroAnterior(BuscarOrden(CStr(idOrden)), 90000, idModelo)
+                       Assert.Equal({"El número ingresado esdemasiado alto"}, Mensajes)
+                       Mensajes.Clear()
+                       CambiarANumeroAnterior(Principal.MdiChildren.OfType(Of frmEditarOrden).Single(), 1234, idModelo)
+                       Assert.Equal({"La Orden ha actualizada con éxito. "}, Mensajes)
+                       Assert.Equal("ANT-1234|F-1234|" & idModelo & "|1234", Valor("SELECT h.nro_serie_herramienta || '|' || h.nro_fac_herramienta || '|' || h.fk_id_herramienta_modelo || '|' || o.fk_id_herramienta FROM herramientas h, ordenes o WHERE h.id_herramienta = 1234 AND o.id_orden = @p0", idOrden))
+                   End Sub)
+    End Sub
+
     <Fact>
     Public Sub SoloSeEntregaEnUnEstadoFinal()
         Dim idOrden As Long = NuevaOrden("Reparación")

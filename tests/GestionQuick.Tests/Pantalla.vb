@@ -42,15 +42,19 @@ Public Module Pantalla
                      Mensajes.Clear()
                      Respuesta = DialogResult.Yes
                      fallos.Clear()
-                     Try
-                         Con(accion)
-                         If fallos.Count > 0 Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(fallos(0)).Throw()
-                     Finally
-                         Principal.btnPedidos.Checked = False
-                         For Each hijo As Form In Principal.MdiChildren
-                             hijo.Close()
-                         Next
-                     End Try
+                     Con(Sub()
+                             Try
+                                 accion()
+                             Finally
+                                 ' Screens left open are closed, their questions answered No.
+                                 Respuesta = DialogResult.No
+                                 Principal.btnPedidos.Checked = False
+                                 For Each hijo As Form In Principal.MdiChildren
+                                     hijo.Close()
+                                 Next
+                             End Try
+                         End Sub)
+                     If fallos.Count > 0 Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(fallos(0)).Throw()
                  End Sub)
     End Sub
 
