@@ -284,26 +284,48 @@ Public Class ClientesTests
                    End Sub)
     End Sub
 
+    ''' <summary>
+    ''' One catalogue of the model form (brands, types or uses): add, edit, refuse to delete the one
+    ''' a model uses, delete another. campo is the catalogue's name in its table and columns.
+    ''' </summary>
+    Private Sub CatalogoDeModelos(ByVal pantalla As Form, ByVal grilla As DataGridView, ByVal agregar As ToolStripItem, ByVal editar As ToolStripItem,
+                                  ByVal botonEliminar As ToolStripItem, ByVal campo As String, ByVal enUsoMensaje As String)
+        Dim tabla As String = "herramientas_modelos_" & campo & "s"
+        Dim enUso As Long = Id("id_herramienta_modelo_" & campo, "INSERT INTO " & tabla & " (des_herramienta_modelo_" & campo & ") VALUES (@p0)", Unico(campo))
+        Valor("INSERT INTO herramientas_modelos (cod_herramienta_modelo, fk_id_herramienta_modelo_" & campo & ") VALUES (@p0, @p1)", Unico("C"), enUso)
+        Dim nombre As String = Unico(campo)
+        Dim escribir As Action(Of Form) = Sub(f)
+                                              CType(f.Controls.Find("txtdescripcion", True).Single(), TextBox).Text = nombre
+                                              CType(f.Controls.Find("btnAceptar", True).Single(), Button).PerformClick()
+                                          End Sub
+        pantalla.Show()
+        Con(Sub() Pulsar(agregar), escribir)
+        Dim idNuevo As Long = CLng(Valor("SELECT id_herramienta_modelo_" & campo & " FROM " & tabla & " WHERE des_herramienta_modelo_" & campo & " = @p0", nombre))
+        nombre &= " editado"
+        Elegir(grilla, "ID", idNuevo)
+        Con(Sub() Pulsar(editar), escribir)
+        Assert.Equal(nombre, Valor("SELECT des_herramienta_modelo_" & campo & " FROM " & tabla & " WHERE id_herramienta_modelo_" & campo & " = @p0", idNuevo))
+        Mensajes.Clear()
+        Eliminar(grilla, botonEliminar, "ID", enUso)
+        Assert.Equal(enUsoMensaje, Mensajes.Last())
+        Eliminar(grilla, botonEliminar, "ID", idNuevo)
+        Assert.Equal(0L, Valor("SELECT count(*) FROM " & tabla & " WHERE id_herramienta_modelo_" & campo & " = @p0", idNuevo))
+        Assert.Equal(1L, Valor("SELECT count(*) FROM " & tabla & " WHERE id_herramienta_modelo_" & campo & " = @p0", enUso))
+        pantalla.Close()
+    End Sub
+
     <Fact>
-    Public Sub TiposDeModeloAgregarYEliminarSalvoElQueEstaEnUso()
-        Dim enUso As Long = Id("id_herramienta_modelo_tipo", "INSERT INTO herramientas_modelos_tipos (des_herramienta_modelo_tipo) VALUES (@p0)", Unico("Tipo"))
-        Valor("INSERT INTO herramientas_modelos (cod_herramienta_modelo, fk_id_herramienta_modelo_tipo) VALUES (@p0, @p1)", Unico("C"), enUso)
-        Dim nombre As String = Unico("Tipo")
+    Public Sub MarcasTiposYUsosDeModeloSalvoLosQueEstanEnUso()
         EnPantalla(Sub()
-                       Dim pantalla As New frmABMHerramientasModelosTipos
-                       pantalla.Show()
-                       Con(Sub() Pulsar(pantalla.btnAgregar), Sub(f)
-                                                                  Dim alta As frmAltaEditarHerramientaModeloTipo = CType(f, frmAltaEditarHerramientaModeloTipo)
-                                                                  Assert.Equal("Default", alta.Chart1.Series(0).Name)
-                                                                  alta.txtdescripcion.Text = nombre
-                                                                  alta.btnAceptar.PerformClick()
-                                                              End Sub)
-                       Dim idTipo As Long = CLng(Valor("SELECT id_herramienta_modelo_tipo FROM herramientas_modelos_tipos WHERE des_herramienta_modelo_tipo = @p0", nombre))
-                       Eliminar(pantalla.Grilla, pantalla.btnEliminar, "ID", enUso)
-                       Assert.Equal("El Tipo de Herramienta esta relacionado a alguna Modelo de Herramienta !!", Mensajes.Last())
-                       Eliminar(pantalla.Grilla, pantalla.btnEliminar, "ID", idTipo)
-                       Assert.Equal(0L, Valor("SELECT count(*) FROM herramientas_modelos_tipos WHERE id_herramienta_modelo_tipo = @p0", idTipo))
-                       pantalla.Close()
+                       Dim tipos As New frmABMHerramientasModelosTipos
+                       CatalogoDeModelos(tipos, tipos.Grilla, tipos.btnAgregar, tipos.btnEditar, tipos.btnEliminar, "tipo",
+                                         "El Tipo de Herramienta esta relacionado a alguna Modelo de Herramienta !!")
+                       Dim marcas As New frmABMHerramientasModelosMarcas
+                       CatalogoDeModelos(marcas, marcas.Grilla, marcas.btnAgregar, marcas.btnEditar, marcas.btnEliminar, "marca",
+                                         "La Marca de Herramienta esta relacionado a alguna Modelo de Herramienta !!")
+                       Dim usos As New frmABMHerramientasModelosUsos
+                       CatalogoDeModelos(usos, usos.Grilla, usos.btnAgregar, usos.btnEditar, usos.btnEliminar, "uso",
+                                         "El Uso de Herramienta esta relacionado a alguna Modelo de Herramienta !!")
                    End Sub)
     End Sub
 
@@ -331,6 +353,17 @@ Public Class ClientesTests
                                                            End Sub)
                        Assert.Equal(2, ordenes)
                        Assert.Equal("S1", serie)
+                       Dim detalle As String = ""
+                       Con(Sub() Pulsar(pantalla.btnInfo), Sub(f)
+                                                               If TypeOf f Is ElvoRix.frmInfoHerramienta Then
+                                                                   Dim info As ElvoRix.frmInfoHerramienta = CType(f, ElvoRix.frmInfoHerramienta)
+                                                                   Elegir(info.Grilla, info.Grilla.Columns(0).Name, idOrden)
+                                                                   GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(info.Grilla, {EventArgs.Empty})
+                                                               ElseIf TypeOf f Is frmInfoOrden Then
+                                                                   detalle = CStr(CType(f, frmInfoOrden).idOrden)
+                                                               End If
+                                                           End Sub)
+                       Assert.Equal(CStr(idOrden), detalle)
                        pantalla.Close()
                    End Sub)
     End Sub
