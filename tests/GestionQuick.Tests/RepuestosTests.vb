@@ -93,4 +93,45 @@ Public Class RepuestosTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub LosMovimientosDeUnRepuestoLlevanElStock()
+        Dim idRepuesto As Long = NuevoRepuesto(Unico("R"))
+        Comprar(idRepuesto, 10)
+        Valor("INSERT INTO repuestos_ajustes_stock (fec_repuesto_ajuste_stock, can_repuesto_ajuste_stock, des_repuesto_ajuste_stock, fk_id_operario, fk_id_repuesto) VALUES (now(), -4, 'Rotura', 1, @p0)", idRepuesto)
+        EnPantalla(Sub()
+                       Dim pantalla As New frmListadoMovimientosStockRepuestos With {.idRepuesto = idRepuesto, .MdiParent = Principal}
+                       pantalla.dtpfecha_desde.Value = Date.Today.AddDays(-1)
+                       pantalla.Show()
+                       pantalla.llenarLista()
+                       Dim stocks As List(Of String) = pantalla.Lista.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(6).Text).ToList()
+                       Assert.Equal(3, stocks.Count)
+                       Assert.Equal("6", stocks.Last())
+                       Dim vista As String = ""
+                       Con(Sub() Pulsar(pantalla.btnImprimir), Sub(f) vista = CType(f, frmReportesTXT).VistaPrevia.Text)
+                       Assert.Contains("Movimiento;Fecha;Cantidad;Stock", vista)
+                       Assert.Empty(Mensajes)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ElGestorDeComprasCalculaLoQueHayQuePedir()
+        Dim codigo As String = Unico("R")
+        Dim idRepuesto As Long = NuevoRepuesto(codigo)
+        Valor("UPDATE repuestos SET stock_min_repuesto = 5, stock_ide_repuesto = 12, costo_neto_repuesto = 5 WHERE id_repuesto = @p0", idRepuesto)
+        Comprar(idRepuesto, 3)
+        Dim pedido As Long = Id("id_repuesto_pedido", "INSERT INTO repuestos_pedidos (fec_repuesto_pedido, fk_id_operario) VALUES (now(), 1)")
+        Valor("INSERT INTO repuestos_en_pedidos (fk_id_repuesto, can_repuesto, fec_repuesto_en_pedido, fk_id_repuesto_pedido) VALUES (@p0, 1, now(), @p1)", idRepuesto, pedido)
+        EnPantalla(Sub()
+                       Dim pantalla As frmListadoGestorComprasRepuestos = Abrir(Of frmListadoGestorComprasRepuestos)(Principal.MenuItemGestorComprasRepuestos)
+                       Pulsar(pantalla.BtnRepuesto)
+                       pantalla.txtRepuesto.Text = codigo
+                       Pulsar(pantalla.btnBuscar)
+                       Dim fila As DataGridViewRow = pantalla.Grilla.Rows.Cast(Of DataGridViewRow).Single()
+                       Assert.Equal(2D, CDec(fila.Cells("Stock").Value))
+                       Assert.Equal(10D, CDec(fila.Cells("Pedido").Value))
+                       Con(Sub() Pulsar(pantalla.btnVistaPrevia))
+                       Assert.Empty(Mensajes)
+                   End Sub)
+    End Sub
+
 End Class
