@@ -14,6 +14,54 @@ Public Class OrdenesTests
         Return Principal.MdiChildren.OfType(Of frmEditarOrden).LastOrDefault()
     End Function
 
+    ''' <summary>Fills in the intake form on the given tool tab and saves it, answering No to printing.</summary>
+    Private Sub Ingresar(ByVal alta As frmAltaOrden, ByVal idCliente As Long, ByVal pestana As TabPage, ByVal diagnostico As String)
+        alta.cboClientes.SelectedValue = idCliente
+        alta.cboServicios.SelectedValue = CLng(Valor("SELECT id_orden_tipo_de_servicio FROM ordenes_tipos_de_servicios WHERE des_orden_tipo_de_servicio = 'Reparación'"))
+        alta.cboPrioridad.SelectedIndex = 0
+        alta.dtfec_prometido_orden.Value = Date.Now.AddDays(3)
+        alta.txtdiag_cliente_orden.Text = diagnostico
+        alta.ListaAccesorios.Items(0).Checked = True
+        alta.TabHerramienta.SelectedTab = pestana
+        Respuesta = DialogResult.No
+        Con(Sub() alta.btnAceptar.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub IngresaUnaOrdenEnCadaPestanaDeHerramienta()
+        Dim idCliente As Long = NuevoCliente()
+        ' A tool the shop has seen before: it has an earlier order.
+        Dim existente As Long = CLng(Valor("SELECT fk_id_herramienta FROM ordenes WHERE id_orden = @p0", NuevaOrden("Reparación")))
+        Dim idModelo As Long = CLng(Valor("SELECT fk_id_herramienta_modelo FROM herramientas WHERE id_herramienta = @p0", existente))
+        Valor("INSERT INTO ordenes_accesorios (des_orden_accesorio) VALUES ('Maletin')")
+        EnPantalla(Sub()
+                       Dim alta As frmAltaOrden = Abrir(Of frmAltaOrden)(Principal.MenuItemAgregarOrden)
+                       alta.cboHerramientasModelos.SelectedValue = idModelo
+                       alta.txtnro_serie.Text = "NUEVA"
+                       Ingresar(alta, idCliente, alta.TabNueva, "")
+                       Assert.Equal("El texto ingresado no es válido.!", Mensajes.Last())
+                       Ingresar(alta, idCliente, alta.TabNueva, "No arranca")
+                       alta = Abrir(Of frmAltaOrden)(Principal.MenuItemAgregarOrden)
+                       alta.txtIDHerramienta.Text = CStr(existente)
+                       Ingresar(alta, idCliente, alta.TabExistente, "Hace ruido")
+                       alta = Abrir(Of frmAltaOrden)(Principal.MenuItemAgregarOrden)
+                       alta.txtIDNroAnterior.Text = "90000"
+                       alta.cboHerramientasModelosAnterior.SelectedValue = idModelo
+                       Ingresar(alta, idCliente, alta.TabNumeroAnterior, "Sin carbones")
+                       Assert.Equal("El número ingresado esdemasiado alto", Mensajes.Last())
+                       alta.txtIDNroAnterior.Text = "1500"
+                       Ingresar(alta, idCliente, alta.TabNumeroAnterior, "Sin carbones")
+                   End Sub)
+        Dim herramientas As String = CStr(Valor("SELECT string_agg(h.id_herramienta || ':' || h.nro_serie_herramienta, ',' ORDER BY o.id_orden) " &
+                                                "FROM ordenes o JOIN herramientas h ON h.id_herramienta = o.fk_id_herramienta WHERE o.fk_id_cliente = @p0", idCliente))
+        Dim nueva As Long = CLng(Valor("SELECT max(id_herramienta) FROM herramientas WHERE nro_serie_herramienta = 'NUEVA'"))
+        Assert.Equal(nueva & ":NUEVA," & existente & ":S1,1500:", herramientas)
+        Assert.True(nueva >= GestionQuick.mdlSistema.GlobalPrimerNumeroHerramientaCargada)
+        Assert.Equal(3L, Valor("SELECT count(*) FROM ordenes o JOIN ordenes_estados e ON e.id_orden_estado = o.fk_id_orden_estado AND e.inicial " &
+                               "WHERE o.fk_id_cliente = @p0 AND EXISTS (SELECT 1 FROM ordenes_estados_x_ordenes x WHERE x.fk_id_orden = o.id_orden) " &
+                               "AND EXISTS (SELECT 1 FROM ordenes_accesorios_x_ordenes a WHERE a.fk_id_orden = o.id_orden)", idCliente))
+    End Sub
+
     <Fact>
     Public Sub BuscaUnaOrdenPorNumero()
         Dim idOrden As Long = NuevaOrden("Reparación")

@@ -139,8 +139,9 @@ Public Module Pantalla
 
     ''' <summary>Opens a screen from the main menu and returns it.</summary>
     Public Function Abrir(Of T As Form)(ByVal item As ToolStripItem) As T
+        Dim antes As List(Of Form) = Principal.MdiChildren.ToList()
         Pulsar(item)
-        Return Principal.MdiChildren.OfType(Of T).Last()
+        Return Principal.MdiChildren.OfType(Of T).Single(Function(f) Not antes.Contains(f))
     End Function
 
     ''' <summary>Makes current the grid row whose column holds valor, as a click on it does.</summary>
