@@ -68,4 +68,20 @@ Public Class EstadisticasTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ElListadoParametrizadoBuscaYEliminaUnaOrden()
+        Dim idOrden As Long = NuevaOrden("Presupuesto")
+        EnPantalla(Sub()
+                       Dim pantalla As frmListadoOrdenesParametrizado = Abrir(Of frmListadoOrdenesParametrizado)(Principal.MenuItemListadoOrdenesParametrizado)
+                       Pulsar(pantalla.btnIDOrden)
+                       pantalla.txtIDOrden.Text = CStr(idOrden)
+                       Pulsar(pantalla.btnBuscar)
+                       Assert.Equal({CStr(idOrden)}, Columna(pantalla.Grilla, "ID"))
+                       Elegir(pantalla.Grilla, "ID", idOrden)
+                       Con(Sub() Pulsar(pantalla.btnEliminar))
+                       Assert.StartsWith("Está seguro de ELIMINAR la Orden", Mensajes.Single())
+                       Assert.Equal(0L, Valor("SELECT count(*) FROM ordenes WHERE id_orden = @p0", idOrden))
+                   End Sub)
+    End Sub
+
 End Class
