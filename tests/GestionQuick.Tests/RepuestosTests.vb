@@ -80,6 +80,36 @@ Public Class RepuestosTests
     End Sub
 
     <Fact>
+    Public Sub RegistraUnRemitoConRepuestosYConceptos()
+        Dim codigo As String = Unico("R")
+        Dim idRepuesto As Long = NuevoRepuesto(codigo)
+        Dim proveedor As Long = Id("id_proveedor", "INSERT INTO proveedores (des_proveedor, fk_id_tipo_iva) VALUES (@p0, 1)", Unico("Proveedor"))
+        EnPantalla(Sub()
+                       Dim alta As frmAltaRemitoCompra = Abrir(Of frmAltaRemitoCompra)(Principal.MenuItemAgregarRemitosCompras)
+                       alta.CboProveedores.SelectedValue = proveedor
+                       alta.btnConfirmar.PerformClick()
+                       Assert.Equal("Debe ingresar algún Item al Remito.!", Mensajes.Last())
+                       alta.CboRepuestosCodigo.SelectedValue = idRepuesto
+                       alta.txtcan_item.Text = "x"
+                       alta.btnAgregar.PerformClick()
+                       Assert.Equal("La cantidad ingresada no es correcta!. ", Mensajes.Last())
+                       alta.txtcan_item.Text = "4"
+                       alta.btnAgregar.PerformClick()
+                       alta.TabuladorRepuestos.SelectedTab = alta.TabAgregarConceptos
+                       Application.DoEvents()
+                       alta.txtdes_concepto.Text = "Flete"
+                       alta.txtcan_item.Text = "1"
+                       alta.btnAgregar.PerformClick()
+                       Assert.Equal(2, alta.ListaItems.Items.Count)
+                       Respuesta = DialogResult.No
+                       alta.btnConfirmar.PerformClick()
+                       Assert.Equal(4D, Stock(codigo))
+                   End Sub)
+        Assert.Equal("Flete", Valor("SELECT c.des_concepto_compra FROM conceptos_compras c JOIN conceptos_x_items_remitos_compras x ON x.fk_id_concepto_compra = c.id_concepto_compra " &
+                                    "JOIN items_remitos_compras i ON i.id_item_remito_compra = x.fk_id_item_remito_compra JOIN remitos_compras r ON r.id_remito_compra = i.fk_id_remito_compra WHERE r.fk_id_proveedor = @p0", proveedor))
+    End Sub
+
+    <Fact>
     Public Sub UnProveedorConRemitosNoSeElimina()
         Dim idRemito As Long = NuevoRemito(9001, 1)
         Dim proveedor As Long = CLng(Valor("SELECT fk_id_proveedor FROM remitos_compras WHERE id_remito_compra = @p0", idRemito))
