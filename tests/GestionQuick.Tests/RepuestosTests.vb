@@ -110,6 +110,34 @@ Public Class RepuestosTests
     End Sub
 
     <Fact>
+    Public Sub UnPedidoDeRepuestosSeRegistraYDescuentaElStock()
+        Dim codigo As String = Unico("R")
+        Dim idRepuesto As Long = NuevoRepuesto(codigo)
+        Comprar(idRepuesto, 10)
+        NuevoCliente()
+        EnPantalla(Sub()
+                       Principal.btnPedidos.Checked = True
+                       Application.DoEvents()
+                       Dim carrito As frmABMRepuestoPedido = Principal.MdiChildren.OfType(Of frmABMRepuestoPedido).Single()
+                       Con(Sub() Pulsar(carrito.MenuAgregar), Sub(f)
+                                                                  Dim linea As frmAltaEditarRepuestoPedido = CType(f, frmAltaEditarRepuestoPedido)
+                                                                  linea.cboRepuestos.SelectedValue = idRepuesto
+                                                                  linea.txtcan_repuesto.Text = "2"
+                                                                  linea.txtprecio_neto_repuesto.Text = "50"
+                                                                  linea.txtporc_iva_repuesto.Text = "21"
+                                                                  linea.btnAceptar.PerformClick()
+                                                              End Sub)
+                       Assert.Equal("  $ 121.00", Principal.btnPedidos.Text)
+                       Dim vista As String = ""
+                       Con(Sub() carrito.btnAceptar.PerformClick(), Sub(f) vista = CType(f, frmReportes).VistaPrevia.Text)
+                       Dim idPedido As Long = CLng(Valor("SELECT max(fk_id_repuesto_pedido) FROM repuestos_en_pedidos WHERE fk_id_repuesto = @p0", idRepuesto))
+                       Assert.Contains("{viewRepuestosPedidos.id_repuesto_pedido} = " & idPedido, vista)
+                       Assert.Equal(8D, Stock(codigo))
+                       Assert.Equal("  $ 0.00", Principal.btnPedidos.Text)
+                   End Sub)
+    End Sub
+
+    <Fact>
     Public Sub UnProveedorConRemitosNoSeElimina()
         Dim idRemito As Long = NuevoRemito(9001, 1)
         Dim proveedor As Long = CLng(Valor("SELECT fk_id_proveedor FROM remitos_compras WHERE id_remito_compra = @p0", idRemito))
