@@ -137,6 +137,43 @@ Public Class RepuestosTests
                    End Sub)
     End Sub
 
+    ''' <summary>Adds one part line, 2 x 100 plus 21% IVA, through the order's items form and confirms it.</summary>
+    Private Sub CargarItem(ByVal boton As Button, ByVal idRepuesto As Long)
+        Con(Sub() boton.PerformClick(), Sub(f)
+                                            Dim items As frmAltaItemsOrden = CType(f, frmAltaItemsOrden)
+                                            items.TabItems.SelectedTab = items.TabRepuestos
+                                            items.cboRepuestos.SelectedValue = idRepuesto
+                                            items.txtcantidad.Text = "2"
+                                            items.txtprecio_neto.Text = "100"
+                                            items.txtporc_iva.Text = "21"
+                                            items.btnAgregar.PerformClick()
+                                            items.btnConfirmar.PerformClick()
+                                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LosItemsDeReparacionTomanStockYLosDePresupuestoNo()
+        Dim codigo As String = Unico("R")
+        Dim idRepuesto As Long = NuevoRepuesto(codigo)
+        Comprar(idRepuesto, 10)
+        Dim idOrden As Long = NuevaOrden("Reparación")
+        Valor("UPDATE ordenes SET fec_reparado_orden = now() WHERE id_orden = @p0", idOrden)
+        EnPantalla(Sub()
+                       GestionQuick.My.MyProject.Forms.frmMenuPrincipal.txtIDOrden.Text = CStr(idOrden)
+                       Pulsar(Principal.btnBuscarOrden)
+                       Dim orden As frmEditarOrden = Principal.MdiChildren.OfType(Of frmEditarOrden).Single()
+                       orden.TabOrden.SelectedTab = orden.TabPresupuesto
+                       CargarItem(orden.btnAgregarEditarItemsOrdenPresupuesto, idRepuesto)
+                       Assert.Equal("242.00", orden.txtImporteTotalPresupuesto.Text)
+                       Assert.Equal(10D, Stock(codigo))
+                       orden.TabOrden.SelectedTab = orden.TabReparacion
+                       Con(Sub() orden.btnAgregarEditarItemsOrden.PerformClick(), Sub(f) CType(f, frmAltaItemsOrden).btnConfirmar.PerformClick())
+                       Assert.Contains("Desea importar los items del presupuesto.", Mensajes)
+                       Assert.Equal("242.00", orden.txtImporteTotal.Text)
+                       Assert.Equal(8D, Stock(codigo))
+                   End Sub)
+    End Sub
+
     <Fact>
     Public Sub UnProveedorConRemitosNoSeElimina()
         Dim idRemito As Long = NuevoRemito(9001, 1)
