@@ -3,11 +3,6 @@ Imports GestionQuick
 ''' <summary>Órdenes › Asignación de Ordenes a Técnicos.</summary>
 Public Class AsignacionTests
 
-    Private Function AbrirPantalla() As frmListadoOrdenesParaAsginacion
-        Pulsar(Principal.MenuItemAsginacionDeOrdenesATercnicos)
-        Return Principal.MdiChildren.OfType(Of frmListadoOrdenesParaAsginacion).Single()
-    End Function
-
     Private Function Ids(ByVal pantalla As frmListadoOrdenesParaAsginacion) As List(Of Long)
         Return pantalla.Grilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) CLng(r.Cells("ID").Value)).ToList()
     End Function
@@ -22,7 +17,7 @@ Public Class AsignacionTests
         Valor("UPDATE ordenes SET fec_prometido_orden = now() - interval '30 days' WHERE id_orden = @p0", vieja)
         Dim idHerramienta As Long = CLng(Valor("SELECT fk_id_herramienta FROM ordenes WHERE id_orden = @p0", otra))
         EnPantalla(Sub()
-                       Dim pantalla As frmListadoOrdenesParaAsginacion = AbrirPantalla()
+                       Dim pantalla As frmListadoOrdenesParaAsginacion = Abrir(Of frmListadoOrdenesParaAsginacion)(Principal.MenuItemAsginacionDeOrdenesATercnicos)
                        pantalla.BtnCliente.PerformClick()
                        pantalla.txtDesCliente.Text = cliente
                        Pulsar(pantalla.btnBuscar)
@@ -61,7 +56,7 @@ Public Class AsignacionTests
         Dim idTecnico As Long = NuevoTecnico()
         Dim tecnico As String = CStr(Valor("SELECT des_tecnico FROM tecnicos WHERE id_tecnico = @p0", idTecnico))
         EnPantalla(Sub()
-                       Dim pantalla As frmListadoOrdenesParaAsginacion = AbrirPantalla()
+                       Dim pantalla As frmListadoOrdenesParaAsginacion = Abrir(Of frmListadoOrdenesParaAsginacion)(Principal.MenuItemAsginacionDeOrdenesATercnicos)
                        pantalla.BtnCliente.PerformClick()
                        pantalla.txtDesCliente.Text = cliente
                        Pulsar(pantalla.btnBuscar)
@@ -88,7 +83,7 @@ Public Class AsignacionTests
     <Fact>
     Public Sub AsignarSinOrdenesSeleccionadasSeRechaza()
         EnPantalla(Sub()
-                       Dim pantalla As frmListadoOrdenesParaAsginacion = AbrirPantalla()
+                       Dim pantalla As frmListadoOrdenesParaAsginacion = Abrir(Of frmListadoOrdenesParaAsginacion)(Principal.MenuItemAsginacionDeOrdenesATercnicos)
                        Dim abiertos As Integer = 0
                        Con(Sub() Pulsar(pantalla.btnAsignar), Sub(f) abiertos += 1)
                        Assert.Equal({"Seleccione las Ordenes a asignar."}, Mensajes)
@@ -101,7 +96,7 @@ Public Class AsignacionTests
     Public Sub ImprimeElListadoEscritoEnElArchivo()
         Dim idOrden As Long = NuevaOrden("Reparación")
         EnPantalla(Sub()
-                       Dim pantalla As frmListadoOrdenesParaAsginacion = AbrirPantalla()
+                       Dim pantalla As frmListadoOrdenesParaAsginacion = Abrir(Of frmListadoOrdenesParaAsginacion)(Principal.MenuItemAsginacionDeOrdenesATercnicos)
                        pantalla.btnIDOrden.PerformClick()
                        pantalla.txtIDOrden.Text = CStr(idOrden)
                        pantalla.btnFechas.PerformClick()

@@ -51,10 +51,6 @@ Public Class InicioTests
                        Next
                        Assert.Equal({"frmConfiguracionSistema", "frmInformacionEmpresa", "frmSplashScreen"}, dialogos)
                        Assert.Empty(Mensajes)
-                       Principal.btnPedidos.Checked = False
-                       For Each hijo As Form In Principal.MdiChildren
-                           hijo.Close()
-                       Next
                    End Sub)
     End Sub
 

@@ -159,7 +159,7 @@ Public Class RepuestosTests
         Dim idOrden As Long = NuevaOrden("Reparación")
         Valor("UPDATE ordenes SET fec_reparado_orden = now() WHERE id_orden = @p0", idOrden)
         EnPantalla(Sub()
-                       GestionQuick.My.MyProject.Forms.frmMenuPrincipal.txtIDOrden.Text = CStr(idOrden)
+                       Principal.txtIDOrden.Text = CStr(idOrden)
                        Pulsar(Principal.btnBuscarOrden)
                        Dim orden As frmEditarOrden = Principal.MdiChildren.OfType(Of frmEditarOrden).Single()
                        orden.TabOrden.SelectedTab = orden.TabPresupuesto
