@@ -51,6 +51,12 @@ Public Module Datos
         Return Id("id_herramienta", "INSERT INTO herramientas (nro_serie_herramienta, fk_id_herramienta_modelo) VALUES ('S1', @p0)", idModelo)
     End Function
 
+    ''' <summary>A part of a brand of its own, as the parts list requires.</summary>
+    Public Function NuevoRepuesto(ByVal codigo As String) As Long
+        Dim marca As Long = Id("id_repuesto_marca", "INSERT INTO repuestos_marcas (des_repuesto_marca) VALUES (@p0)", Unico("Marca"))
+        Return Id("id_repuesto", "INSERT INTO repuestos (cod_repuesto, des_repuesto, fk_id_repuesto_marca) VALUES (@p0, 'Carbon', @p1)", codigo, marca)
+    End Function
+
     Public Function NuevoTecnico() As Long
         Return Id("id_tecnico", "INSERT INTO tecnicos (des_tecnico, habilitado) VALUES (@p0, true)", Unico("Tecnico"))
     End Function

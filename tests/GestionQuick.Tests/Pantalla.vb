@@ -54,7 +54,6 @@ Public Module Pantalla
                                  Next
                              End Try
                          End Sub)
-                     If fallos.Count > 0 Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(fallos(0)).Throw()
                  End Sub)
     End Sub
 
@@ -96,6 +95,8 @@ Public Module Pantalla
         manejador = alAbrir
         Try
             ConReloj(accion)
+            ' A dialog's failure comes first: what follows from it is only its consequence.
+            If fallos.Count > 0 Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(fallos(0)).Throw()
         Finally
             manejador = anterior
         End Try
@@ -148,6 +149,11 @@ Public Module Pantalla
     Public Sub Elegir(ByVal grilla As DataGridView, ByVal columna As String, ByVal valor As Object)
         Dim fila As DataGridViewRow = grilla.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(columna).Value) = CStr(valor))
         grilla.CurrentCell = fila.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+    End Sub
+
+    ''' <summary>Double-clicks a control, as the user does.</summary>
+    Public Sub DobleClic(ByVal control As Control)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
     ''' <summary>The values of one column of a grid.</summary>

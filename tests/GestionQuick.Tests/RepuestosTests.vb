@@ -3,11 +3,6 @@ Imports GestionQuick
 ''' <summary>Spare parts, their computed stock and the purchase notes that add to it.</summary>
 Public Class RepuestosTests
 
-    Private Function NuevoRepuesto(ByVal codigo As String) As Long
-        Dim marca As Long = Id("id_repuesto_marca", "INSERT INTO repuestos_marcas (des_repuesto_marca) VALUES (@p0)", Unico("Marca"))
-        Return Id("id_repuesto", "INSERT INTO repuestos (cod_repuesto, des_repuesto, fk_id_repuesto_marca) VALUES (@p0, 'Carbon', @p1)", codigo, marca)
-    End Function
-
     Private Function NuevoRemito(ByVal sucursal As Long, ByVal numero As Long) As Long
         Dim proveedor As Long = Id("id_proveedor", "INSERT INTO proveedores (des_proveedor, fk_id_tipo_iva) VALUES (@p0, 1)", Unico("Proveedor"))
         Return Id("id_remito_compra", "INSERT INTO remitos_compras (fec_remito_compra, nro_remito_compra, nro_suc_remito_compra, estado_remito_compra, fk_id_proveedor) VALUES (now(), @p0, @p1, 'activo', @p2)", numero, sucursal, proveedor)
