@@ -162,6 +162,8 @@ Public Class OrdenesTests
                        orden.cboEstados.SelectedValue = Estado("Reparada")
                        Con(Sub() orden.btnEntregarOrden.PerformClick())
                        Assert.NotEqual(DBNull.Value, Valor("SELECT fec_egreso_orden FROM ordenes WHERE id_orden = @p0", idOrden))
+                       orden.Close()
+                       Assert.False(BuscarOrden(CStr(idOrden)).TabGenerales.Enabled)
                    End Sub)
     End Sub
 
@@ -207,30 +209,39 @@ Public Class OrdenesTests
     End Sub
 
     <Fact>
-    Public Sub TareasAgregarDesdeElMenuYEliminar()
+    Public Sub TareasDesdeLosItemsAgregarDesdeElMenuYEliminar()
         Dim nombre As String = Unico("Tarea")
+        Dim idOrden As Long = NuevaOrden("Reparación")
         EnPantalla(Sub()
-                       Dim pantalla As New frmABMOrdenesTareas
-                       pantalla.Show()
-                       Con(Sub() Pulsar(pantalla.MenuFacturar), Sub(f)
-                                                                    Dim alta As frmAltaEditarOrdenTarea = CType(f, frmAltaEditarOrdenTarea)
-                                                                    alta.txtdes_tarea.Text = nombre
-                                                                    alta.txtprecio_neto_tarea.Text = "100"
-                                                                    alta.txtporc_iva_tarea.Text = "21"
-                                                                    alta.btnAceptar.PerformClick()
-                                                                End Sub)
-                       Dim idTarea As Long = CLng(Valor("SELECT id_orden_tarea FROM ordenes_tareas WHERE des_orden_tarea = @p0 AND precio_neto_orden_tarea = 100", nombre))
-                       Pulsar(pantalla.btnBuscar)
-                       Elegir(pantalla.Grilla, "ID", idTarea)
-                       Con(Sub() Pulsar(pantalla.btnEliminar))
-                       Assert.Equal(0L, Valor("SELECT count(*) FROM ordenes_tareas WHERE id_orden_tarea = @p0", idTarea))
-                       pantalla.Close()
+                       Dim orden As frmEditarOrden = BuscarOrden(CStr(idOrden))
+                       orden.TabOrden.SelectedTab = orden.TabPresupuesto
+                       Con(Sub() orden.btnAgregarEditarItemsOrdenPresupuesto.PerformClick(),
+                           Sub(f)
+                               Dim items As frmAltaItemsOrden = CType(f, frmAltaItemsOrden)
+                               Con(Sub() items.btnABMTareas.PerformClick(),
+                                   Sub(g)
+                                       Dim pantalla As frmABMOrdenesTareas = CType(g, frmABMOrdenesTareas)
+                                       Con(Sub() Pulsar(pantalla.MenuFacturar), Sub(h)
+                                                                                    Dim alta As frmAltaEditarOrdenTarea = CType(h, frmAltaEditarOrdenTarea)
+                                                                                    alta.txtdes_tarea.Text = nombre
+                                                                                    alta.txtprecio_neto_tarea.Text = "100"
+                                                                                    alta.txtporc_iva_tarea.Text = "21"
+                                                                                    alta.btnAceptar.PerformClick()
+                                                                                End Sub)
+                                       Dim idTarea As Long = CLng(Valor("SELECT id_orden_tarea FROM ordenes_tareas WHERE des_orden_tarea = @p0 AND precio_neto_orden_tarea = 100", nombre))
+                                       Pulsar(pantalla.btnBuscar)
+                                       Elegir(pantalla.Grilla, "ID", idTarea)
+                                       pantalla.btnEliminar.PerformClick()
+                                       Assert.Equal(0L, Valor("SELECT count(*) FROM ordenes_tareas WHERE id_orden_tarea = @p0", idTarea))
+                                   End Sub)
+                           End Sub)
                    End Sub)
     End Sub
 
     <Fact>
     Public Sub LosItemsLlevanElDescuentoGeneralYSeQuitan()
         Dim idRepuesto As Long = NuevoRepuesto(Unico("R"))
+        Dim idTarea As Long = Id("id_orden_tarea", "INSERT INTO ordenes_tareas (des_orden_tarea, precio_neto_orden_tarea, porc_iva_orden_tarea) VALUES (@p0, 100, 21)", Unico("Tarea"))
         Dim idOrden As Long = NuevaOrden("Presupuesto")
         EnPantalla(Sub()
                        Dim orden As frmEditarOrden = BuscarOrden(CStr(idOrden))
@@ -244,25 +255,29 @@ Public Class OrdenesTests
                                items.txtprecio_neto.Text = "100"
                                items.txtporc_iva.Text = "21"
                                items.btnAgregar.PerformClick()
+                               items.TabItems.SelectedTab = items.TabTareas
+                               items.cboTareas.SelectedValue = idTarea
+                               items.txtcantidad.Text = "1"
+                               items.btnAgregar.PerformClick()
                                items.TabItems.SelectedTab = items.TabConceptos
                                items.cboConceptos.Text = "Limpieza"
                                items.txtcantidad.Text = "1"
                                items.txtprecio_neto.Text = "50"
                                items.txtporc_iva.Text = "0"
                                items.btnAgregar.PerformClick()
-                               Assert.Equal("292.00", items.txtTotalGeneral.Text)
+                               Assert.Equal("413.00", items.txtTotalGeneral.Text)
                                ' Editing a line takes it out of the list and off the totals.
-                               items.ListaItems.Items(1).Selected = True
+                               items.ListaItems.Items(2).Selected = True
                                items.MenuItemListaEditarItem.PerformClick()
-                               Assert.Equal(1, items.ListaItems.Items.Count)
+                               Assert.Equal(2, items.ListaItems.Items.Count)
                                items.txtporc_desc_orden.Text = "X"
                                items.btnConfirmar.PerformClick()
                                Assert.Equal("El porcentaje de Descuento/Recargo General ingresado no es correcto!. ", Mensajes.Last())
                                items.txtporc_desc_orden.Text = "-10"
                                items.btnConfirmar.PerformClick()
                            End Sub)
-                       Assert.Equal("217.80", orden.txtImporteTotalPresupuesto.Text)
-                       Assert.Equal("1|-10", Valor("SELECT (SELECT count(*) FROM ordenes_items WHERE fk_id_orden = @p0 AND es_presupuesto) || '|' || round(porc_desc_presupuesto) FROM ordenes WHERE id_orden = @p0", idOrden))
+                       Assert.Equal("326.70", orden.txtImporteTotalPresupuesto.Text)
+                       Assert.Equal("2|-10", Valor("SELECT (SELECT count(*) FROM ordenes_items WHERE fk_id_orden = @p0 AND es_presupuesto) || '|' || round(porc_desc_presupuesto) FROM ordenes WHERE id_orden = @p0", idOrden))
                        ' An emptied list is not saved: the stored items stay.
                        Con(Sub() orden.btnAgregarEditarItemsOrdenPresupuesto.PerformClick(),
                            Sub(f)
@@ -272,7 +287,7 @@ Public Class OrdenesTests
                                items.btnConfirmar.PerformClick()
                            End Sub)
                        Assert.Equal("Debe ingresar algún Item.", Mensajes.Last())
-                       Assert.Equal(1L, Valor("SELECT count(*) FROM ordenes_items WHERE fk_id_orden = @p0", idOrden))
+                       Assert.Equal(2L, Valor("SELECT count(*) FROM ordenes_items WHERE fk_id_orden = @p0", idOrden))
                    End Sub)
     End Sub
 
