@@ -15,6 +15,8 @@ Public Module Pantalla
     Private hilo As Thread
     Private manejador As Action(Of Form)
     Private ReadOnly vistos As New List(Of Form)
+    ''' <summary>Every dialog a test has seen, disposed when the test ends.</summary>
+    Private ReadOnly dialogos As New HashSet(Of Form)
     Private ReadOnly fallos As New List(Of Exception)
 
     Public ReadOnly Property Principal As frmMenuPrincipal
@@ -52,6 +54,12 @@ Public Module Pantalla
                                  For Each hijo As Form In Principal.MdiChildren
                                      hijo.Close()
                                  Next
+                                 ' Under Mono a dialog shown with an owner and left to the
+                                 ' finalizer fails there and ends the process.
+                                 For Each dialogo As Form In dialogos
+                                     If Not dialogo.IsDisposed AndAlso Not dialogo.Visible Then dialogo.Dispose()
+                                 Next
+                                 dialogos.Clear()
                              End Try
                          End Sub)
                  End Sub)
@@ -112,11 +120,14 @@ Public Module Pantalla
     End Sub
 
     Private Sub Atender(ByVal sender As Object, ByVal e As EventArgs)
+        ' A dialog shown again (an open-file dialog is) is handed over again.
+        vistos.RemoveAll(Function(f) Not f.Visible)
         Dim abiertos As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f.Modal).ToList()
         ' A message box first: a dialog showing one from its Load is not ready for its handler.
         Dim caja As Form = abiertos.LastOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
         If caja IsNot Nothing Then abiertos = {caja}.ToList()
         For Each f As Form In abiertos
+            dialogos.Add(f)
             If f.GetType().Name = "MessageBoxForm" Then
                 If f.DialogResult <> DialogResult.None Then Continue For
                 Mensajes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))

@@ -104,32 +104,272 @@ Public Class RepuestosTests
                                     "JOIN items_remitos_compras i ON i.id_item_remito_compra = x.fk_id_item_remito_compra JOIN remitos_compras r ON r.id_remito_compra = i.fk_id_remito_compra WHERE r.fk_id_proveedor = @p0", proveedor))
     End Sub
 
+    ''' <summary>Fills in the part form with the given code and brand, 10 cost, 20 price, 21% IVA, shelf E9.</summary>
+    Private Sub LlenarRepuesto(ByVal alta As frmAltaEditarRepuesto, ByVal codigo As String, ByVal idMarca As Long)
+        alta.txtcod_repuesto.Text = codigo
+        alta.txtdes_repuesto.Text = "Inducido"
+        alta.txtcosto_neto_repuesto.Text = "10"
+        alta.txtprecio_neto_repuesto.Text = "20"
+        alta.txtporc_iva_repuesto.Text = "21"
+        alta.CboMarcas.SelectedValue = idMarca
+        alta.txtstock_min_repuesto.Text = "2"
+        alta.txtstock_ide_repuesto.Text = "5"
+        alta.cboUbiEstanterias.Text = "E9"
+        alta.cboUbiFilas.Text = "F1"
+        alta.cboUbiColumnas.Text = "C1"
+        Respuesta = DialogResult.No
+        alta.btnAceptar.PerformClick()
+    End Sub
+
     <Fact>
-    Public Sub UnPedidoDeRepuestosSeRegistraYDescuentaElStock()
+    Public Sub AltaEdicionYBusquedaDeRepuestosConSuCatalogoDeMarcas()
+        Dim codigo As String = Unico("C")
+        Dim marca As String = Unico("Marca")
+        Dim usada As Long = CLng(Valor("SELECT fk_id_repuesto_marca FROM repuestos WHERE id_repuesto = @p0", NuevoRepuesto(Unico("R"))))
+        Dim libre As Long = Id("id_repuesto_marca", "INSERT INTO repuestos_marcas (des_repuesto_marca) VALUES (@p0)", Unico("Marca"))
+        Dim idMarca As Long
+        EnPantalla(Sub()
+                       Dim pantalla As frmABMRepuestos = Abrir(Of frmABMRepuestos)(Principal.MenuItemABMRepuestos)
+                       pantalla.WindowState = FormWindowState.Maximized
+                       Con(Sub() Pulsar(pantalla.btnAgregar),
+                           Sub(f)
+                               Dim alta As frmAltaEditarRepuesto = CType(f, frmAltaEditarRepuesto)
+                               Con(Sub() alta.btnABMMarcas.PerformClick(),
+                                   Sub(g)
+                                       Dim marcas As frmABMRepuestosMarcas = CType(g, frmABMRepuestosMarcas)
+                                       Con(Sub() marcas.btnAgregar.PerformClick(), Sub(h)
+                                                                                      CType(h, frmAltaEditarRepuestoMarca).txtdescripcion.Text = marca
+                                                                                      CType(h, frmAltaEditarRepuestoMarca).btnAceptar.PerformClick()
+                                                                                  End Sub)
+                                       idMarca = CLng(Valor("SELECT id_repuesto_marca FROM repuestos_marcas WHERE des_repuesto_marca = @p0", marca))
+                                       Elegir(marcas.Grilla, "ID", idMarca)
+                                       Con(Sub() marcas.btnEditar.PerformClick(), Sub(h)
+                                                                                     CType(h, frmAltaEditarRepuestoMarca).txtdescripcion.Text = marca & " B"
+                                                                                     CType(h, frmAltaEditarRepuestoMarca).btnAceptar.PerformClick()
+                                                                                 End Sub)
+                                       Elegir(marcas.Grilla, "ID", usada)
+                                       marcas.btnEliminar.PerformClick()
+                                       Assert.Equal("La Marca esta relacionado a algun Repuesto !!", Mensajes.Last())
+                                       Elegir(marcas.Grilla, "ID", libre)
+                                       marcas.btnEliminar.PerformClick()
+                                   End Sub)
+                               LlenarRepuesto(alta, codigo, idMarca)
+                           End Sub)
+                       Con(Sub() Pulsar(pantalla.btnAgregar), Sub(f) LlenarRepuesto(CType(f, frmAltaEditarRepuesto), codigo, idMarca))
+                       Assert.Equal("El Repuesto ya está cargado !!", Mensajes.Last())
+                       Dim idRepuesto As Long = CLng(Valor("SELECT id_repuesto FROM repuestos WHERE cod_repuesto = @p0", codigo))
+                       pantalla.TxtBuscar.Text = codigo
+                       Pulsar(pantalla.btnBuscar)
+                       Elegir(pantalla.Grilla, "ID", idRepuesto)
+                       Con(Sub() Pulsar(pantalla.btnEditar), Sub(f)
+                                                                 CType(f, frmAltaEditarRepuesto).txtprecio_neto_repuesto.Text = "30"
+                                                                 CType(f, frmAltaEditarRepuesto).btnAceptar.PerformClick()
+                                                             End Sub)
+                       Assert.Equal(36.3, CDbl(pantalla.Grilla.CurrentRow.Cells("Precio Final").Value), 2)
+                       Assert.Equal(marca & " B", pantalla.Grilla.CurrentRow.Cells("Marca").Value)
+                       pantalla.TxtBuscar.Text = ""
+                       pantalla.btnUbiEstanteria.PerformClick()
+                       pantalla.cboUbiEstanterias.Text = "E9"
+                       Pulsar(pantalla.btnBuscar)
+                       Assert.Equal({idRepuesto.ToString()}, Columna(pantalla.Grilla, "ID"))
+                   End Sub)
+        Assert.Equal("El Repuesto ha sido actualizado con éxito !!.", Mensajes.Last())
+        Assert.Equal("20|21|2|5|E9|F1|C1|0", Valor("SELECT round(costo_neto_repuesto * 2) || '|' || round(porc_iva_repuesto) || '|' || round(stock_min_repuesto) || '|' || round(stock_ide_repuesto) || '|' || ubi_estanteria_repuesto || '|' || ubi_fila_repuesto || '|' || ubi_columna_repuesto || '|' || " &
+                                                    "(SELECT count(*) FROM repuestos_marcas WHERE id_repuesto_marca = @p1) FROM repuestos WHERE cod_repuesto = @p0", codigo, libre))
+    End Sub
+
+    <Fact>
+    Public Sub LosAjustesDeStockSeCarganEditanYEliminanDesdeLosMovimientos()
         Dim codigo As String = Unico("R")
         Dim idRepuesto As Long = NuevoRepuesto(codigo)
         Comprar(idRepuesto, 10)
-        NuevoCliente()
+        EnPantalla(Sub()
+                       Dim pantalla As frmListadoMovimientosStockRepuestos = Abrir(Of frmListadoMovimientosStockRepuestos)(Principal.MenuItemMovimientosStock)
+                       pantalla.cboRepuestos.ComboBox.SelectedValue = idRepuesto
+                       pantalla.dtpfecha_desde.Value = Date.Today.AddDays(-1)
+                       Pulsar(pantalla.btnActualizar)
+                       Dim ultimo = Function() pantalla.Lista.Items(pantalla.Lista.Items.Count - 1)
+                       Dim fila = Function(tipo As String) pantalla.Lista.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = tipo)
+                       Con(Sub() Pulsar(pantalla.btnAjusteStock), Sub(f)
+                                                                      Dim ajuste As frmAltaEditarRepuestoAjusteStock = CType(f, frmAltaEditarRepuestoAjusteStock)
+                                                                      ajuste.txtdes_repuesto_ajuste_stock.Text = "Rotura"
+                                                                      ajuste.txtcan_repuesto_ajuste_stock.Text = "tres"
+                                                                      ajuste.btnAceptar.PerformClick()
+                                                                      ajuste.txtcan_repuesto_ajuste_stock.Text = "-3"
+                                                                      ajuste.btnAceptar.PerformClick()
+                                                                  End Sub)
+                       Assert.Equal("-3|7", fila("Ajuste Stock").SubItems(5).Text & "|" & ultimo().SubItems(6).Text)
+                       ' A double-click on an adjustment asks to delete it; No opens it for editing.
+                       fila("Ajuste Stock").Selected = True
+                       Respuesta = DialogResult.No
+                       Con(Sub() DobleClic(pantalla.Lista), Sub(f)
+                                                                 CType(f, frmAltaEditarRepuestoAjusteStock).txtcan_repuesto_ajuste_stock.Text = "-5"
+                                                                 CType(f, frmAltaEditarRepuestoAjusteStock).btnAceptar.PerformClick()
+                                                             End Sub)
+                       Assert.Equal("5", ultimo().SubItems(6).Text)
+                       fila("Ajuste Stock").Selected = True
+                       Respuesta = DialogResult.Yes
+                       Con(Sub() DobleClic(pantalla.Lista))
+                       Assert.Equal("10", ultimo().SubItems(6).Text)
+                       ' The purchase note's own detail.
+                       fila("RemitoCompra").Selected = True
+                       Dim remito As frmInfoRemitoCompra = Nothing
+                       Con(Sub() DobleClic(pantalla.Lista), Sub(f) remito = CType(f, frmInfoRemitoCompra))
+                       Assert.NotNull(remito)
+                   End Sub)
+        Assert.Equal(0L, Valor("SELECT count(*) FROM repuestos_ajustes_stock WHERE fk_id_repuesto = @p0", idRepuesto))
+        Assert.Contains("El Ajuste de Stock ha sido agregado con éxito!!", Mensajes)
+        Assert.Contains("El Ajuste de Stock ha sido editado con éxito!!", Mensajes)
+    End Sub
+
+    <Fact>
+    Public Sub PonerElStockEnCeroAjustaCadaRepuesto()
+        Dim conStock As String = Unico("R")
+        Comprar(NuevoRepuesto(conStock), 4)
+        Dim negativo As String = Unico("R")
+        Valor("INSERT INTO repuestos_ajustes_stock (fec_repuesto_ajuste_stock, can_repuesto_ajuste_stock, des_repuesto_ajuste_stock, fk_id_operario, fk_id_repuesto) VALUES (now(), -2, 'Rotura', 1, @p0)", NuevoRepuesto(negativo))
+        EnPantalla(Sub()
+                       Dim pantalla As frmABMRepuestos = Abrir(Of frmABMRepuestos)(Principal.MenuItemABMRepuestos)
+                       Con(Sub() Pulsar(pantalla.MenuSetearStockCero))
+                       Assert.Equal("Todos los Stock quedaron en Cero!!", Mensajes.Last())
+                       pantalla.Close()
+                       Assert.Equal(0D, Stock(conStock))
+                       Assert.Equal(0D, Stock(negativo))
+                   End Sub)
+        Assert.Equal("-4,2", Valor("SELECT string_agg(round(a.can_repuesto_ajuste_stock)::text, ',' ORDER BY r.cod_repuesto) FROM repuestos_ajustes_stock a JOIN repuestos r ON r.id_repuesto = a.fk_id_repuesto " &
+                                   "WHERE r.cod_repuesto IN (@p0, @p1) AND a.des_repuesto_ajuste_stock = 'EQUILIBRIO AUTOMATICO DE STOCK'", conStock, negativo))
+    End Sub
+
+    ''' <summary>Chooses the file through the import screen's Buscar button and its open dialog.</summary>
+    Private Sub ElegirArchivo(ByVal importar As frmImportarRepuestosDesdeArchivo, ByVal ParamArray lineas() As String)
+        Dim archivo As String = IO.Path.Combine(IO.Path.GetTempPath(), Unico("repuestos").Replace(" ", "") & ".txt")
+        IO.File.WriteAllLines(archivo, lineas)
+        ' The open dialog shows the name given to it; the user presses Open.
+        importar.AbrirArchivo.FileName = archivo
+        Con(Sub() importar.btnBuscarArchivo.PerformClick(), Sub(f) f.Controls.OfType(Of Button).Single(Function(b) b.Text = "Open").PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub ImportarRepuestosAgregaLosNuevosYActualizaLosExistentes()
+        Dim existente As String = Unico("R")
+        Dim nuevo As String = Unico("N")
+        NuevoRepuesto(existente)
+        Dim idMarca As Long = Id("id_repuesto_marca", "INSERT INTO repuestos_marcas (des_repuesto_marca) VALUES (@p0)", Unico("Marca"))
+        EnPantalla(Sub()
+                       Dim importar As frmImportarRepuestosDesdeArchivo = Abrir(Of frmImportarRepuestosDesdeArchivo)(Principal.MenuItemImportarRepuestos)
+                       ElegirArchivo(importar, nuevo & ";Escobilla;15;;;9;21", existente & ";Carbon nuevo;abc;;;9;21")
+                       Assert.Equal({"Ha ocurrido el error: PRECIO INCORRECTO, COLUMNA 3 FILA: 2"}, Mensajes)
+                       Assert.False(importar.Grupo2Fase.Visible)
+                       ElegirArchivo(importar, nuevo & ";Escobilla;15;;;9;21", existente & ";Carbon nuevo;40;;;30;10.5")
+                       importar.CboMarcas.SelectedValue = idMarca
+                       importar.btnActualizarDatos.PerformClick()
+                       Assert.Equal("Agregados: 1|Actualizados: 1", importar.lblAgregados.Text & "|" & importar.lblActualizados.Text)
+                   End Sub)
+        Assert.Equal("Escobilla|15|9|21|" & idMarca & ";Carbon nuevo|40|30|10.5|", Valor("SELECT string_agg(des_repuesto || '|' || precio_neto_repuesto::float8 || '|' || costo_neto_repuesto::float8 || '|' || porc_iva_repuesto::float8 || '|' || CASE WHEN cod_repuesto = @p0 THEN fk_id_repuesto_marca::text ELSE '' END, ';' ORDER BY cod_repuesto = @p1) " &
+                                                                           "FROM repuestos WHERE cod_repuesto IN (@p0, @p1)", nuevo, existente))
+    End Sub
+
+    <Fact>
+    Public Sub UnPedidoDeRepuestosSeArmaSeRegistraYDescuentaElStock()
+        Dim codigo As String = Unico("R")
+        Dim idRepuesto As Long = NuevoRepuesto(codigo)
+        Valor("UPDATE repuestos SET precio_neto_repuesto = 50, porc_iva_repuesto = 21 WHERE id_repuesto = @p0", idRepuesto)
+        Dim otro As Long = NuevoRepuesto(Unico("R"))
+        Comprar(idRepuesto, 10)
+        Dim cliente As String = CStr(Valor("SELECT des_cliente FROM clientes WHERE id_cliente = @p0", NuevoCliente()))
         EnPantalla(Sub()
                        Principal.btnPedidos.Checked = True
                        Application.DoEvents()
                        Dim carrito As frmABMRepuestoPedido = Principal.MdiChildren.OfType(Of frmABMRepuestoPedido).Single()
+                       ' From the parts list, with the part's price and IVA.
+                       Dim lista As frmABMRepuestos = Abrir(Of frmABMRepuestos)(Principal.MenuItemABMRepuestos)
+                       lista.TxtBuscar.Text = codigo
+                       Pulsar(lista.btnBuscar)
+                       Elegir(lista.Grilla, "ID", idRepuesto)
+                       Con(Sub() Pulsar(lista.btnAgregarAPedido), Sub(f)
+                                                                      CType(f, frmAltaEditarRepuestoPedido).txtcan_repuesto.Text = "2"
+                                                                      CType(f, frmAltaEditarRepuestoPedido).btnAceptar.PerformClick()
+                                                                  End Sub)
+                       Assert.Equal("  $ 121.00", Principal.btnPedidos.Text)
+                       ' From the cart itself.
                        Con(Sub() Pulsar(carrito.MenuAgregar), Sub(f)
                                                                   Dim linea As frmAltaEditarRepuestoPedido = CType(f, frmAltaEditarRepuestoPedido)
-                                                                  linea.cboRepuestos.SelectedValue = idRepuesto
-                                                                  linea.txtcan_repuesto.Text = "2"
-                                                                  linea.txtprecio_neto_repuesto.Text = "50"
-                                                                  linea.txtporc_iva_repuesto.Text = "21"
+                                                                  linea.cboRepuestos.SelectedValue = otro
+                                                                  linea.txtcan_repuesto.Text = "1"
+                                                                  linea.txtprecio_neto_repuesto.Text = "10"
+                                                                  linea.txtporc_iva_repuesto.Text = "0"
                                                                   linea.btnAceptar.PerformClick()
                                                               End Sub)
-                       Assert.Equal("  $ 121.00", Principal.btnPedidos.Text)
+                       Assert.Equal("  $ 131.00", Principal.btnPedidos.Text)
+                       Elegir(carrito.Grilla, "ID", idRepuesto)
+                       Con(Sub() Pulsar(carrito.MenuEditar), Sub(f)
+                                                                 CType(f, frmAltaEditarRepuestoPedido).txtcan_repuesto.Text = "4"
+                                                                 CType(f, frmAltaEditarRepuestoPedido).btnAceptar.PerformClick()
+                                                             End Sub)
+                       Assert.Equal("  $ 252.00", Principal.btnPedidos.Text)
+                       Elegir(carrito.Grilla, "ID", otro)
+                       Con(Sub() Pulsar(carrito.MenuEliminar))
+                       carrito.nudPorc_Desc.Value = 10
+                       Assert.Equal("  $ 217.80", Principal.btnPedidos.Text)
+                       carrito.cboClientes.Text = cliente
                        Dim vista As String = ""
                        Con(Sub() carrito.btnAceptar.PerformClick(), Sub(f) vista = CType(f, frmReportes).VistaPrevia.Text)
                        Dim idPedido As Long = CLng(Valor("SELECT max(fk_id_repuesto_pedido) FROM repuestos_en_pedidos WHERE fk_id_repuesto = @p0", idRepuesto))
                        Assert.Contains("{viewRepuestosPedidos.id_repuesto_pedido} = " & idPedido, vista)
-                       Assert.Equal(8D, Stock(codigo))
+                       lista.Close()
+                       Assert.Equal(cliente & "|10|1", Valor("SELECT des_repuesto_pedido || '|' || round(porc_desc_repuesto_pedido) || '|' || (SELECT count(*) FROM repuestos_en_pedidos WHERE fk_id_repuesto_pedido = @p0) FROM repuestos_pedidos WHERE id_repuesto_pedido = @p0", idPedido))
+                       Assert.Equal(6D, Stock(codigo))
                        Assert.Equal("  $ 0.00", Principal.btnPedidos.Text)
                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ElListadoDePedidosFiltraInformaEditaYElimina()
+        Dim idRepuesto As Long = NuevoRepuesto(Unico("R"))
+        Dim detalle As String = Unico("Pedido")
+        Dim idPedido As Long = Id("id_repuesto_pedido", "INSERT INTO repuestos_pedidos (fec_repuesto_pedido, des_repuesto_pedido, porc_desc_repuesto_pedido, fk_id_operario) VALUES (now(), @p0, 10, 1)", detalle)
+        Valor("INSERT INTO repuestos_en_pedidos (fk_id_repuesto, can_repuesto, precio_neto_repuesto, porc_iva_repuesto, fec_repuesto_en_pedido, fk_id_repuesto_pedido) VALUES (@p0, 2, 50, 0, now() - interval '2 days', @p1)", idRepuesto, idPedido)
+        EnPantalla(Sub()
+                       Dim pantalla As frmListadoRepuestosPedidos = Abrir(Of frmListadoRepuestosPedidos)(Principal.MenuItemListadoPedidos)
+                       pantalla.BtnDetalle.PerformClick()
+                       pantalla.txtDetalle.Text = detalle
+                       Pulsar(pantalla.btnBuscar)
+                       Assert.Equal({CStr(idPedido)}, Columna(pantalla.Grilla, "ID"))
+                       Elegir(pantalla.Grilla, "ID", idPedido)
+                       Dim total As String = Nothing
+                       Con(Sub() Pulsar(pantalla.btnInfo), Sub(f) total = CType(f, frmInfoRepuestoPedido).txtTotal.Text)
+                       Assert.Equal("$ 90.00", total)
+                       Con(Sub() Pulsar(pantalla.btnEditar),
+                           Sub(f)
+                               Dim editar As frmEditarRepuestoPedido = CType(f, frmEditarRepuestoPedido)
+                               ' A line loaded on an earlier day can't be deleted.
+                               editar.btnEliminar.PerformClick()
+                               Assert.Equal("El Repuesto no se puede eliminar." & vbLf & vbLf & "La Fecha de carga es anterior.", Mensajes.Last())
+                               Respuesta = DialogResult.No
+                               Con(Sub() editar.btnAgregar.PerformClick(), Sub(g)
+                                                                               Dim agregar As frmAltaRepuestoPedidoAgregar = CType(g, frmAltaRepuestoPedidoAgregar)
+                                                                               agregar.cboRepuestos.SelectedValue = idRepuesto
+                                                                               agregar.txtcan_repuesto.Text = "1"
+                                                                               agregar.txtprecio_neto_repuesto.Text = "10"
+                                                                               agregar.txtporc_iva_repuesto.Text = "0"
+                                                                               agregar.btnAceptar.PerformClick()
+                                                                           End Sub)
+                               Assert.Equal("$ 99.00", editar.txtTotal.Text)
+                               Respuesta = DialogResult.Yes
+                               Elegir(editar.Grilla, "ID", Valor("SELECT max(id_repuesto_en_pedido) FROM repuestos_en_pedidos WHERE fk_id_repuesto_pedido = @p0", idPedido))
+                               editar.btnEliminar.PerformClick()
+                               Assert.Equal("$ 90.00", editar.txtTotal.Text)
+                           End Sub)
+                       Elegir(pantalla.Grilla, "ID", idPedido)
+                       Dim vista As frmReportes = Abrir(Of frmReportes)(pantalla.btnVistaPrevia)
+                       Assert.Contains("{viewRepuestosPedidos.id_repuesto_pedido} = " & idPedido, vista.VistaPrevia.Text)
+                       Con(Sub() Pulsar(pantalla.btnEliminar))
+                       pantalla.dtFechaDesde.Value = Date.Today.AddDays(-10)
+                       pantalla.dtFechaHasta.Value = Date.Today.AddDays(-5)
+                       Pulsar(pantalla.btnBuscar)
+                       Assert.Empty(Columna(pantalla.Grilla, "ID"))
+                   End Sub)
+        Assert.Equal(0L, Valor("SELECT (SELECT count(*) FROM repuestos_pedidos WHERE id_repuesto_pedido = @p0) + (SELECT count(*) FROM repuestos_en_pedidos WHERE fk_id_repuesto_pedido = @p0)", idPedido))
     End Sub
 
     ''' <summary>Adds one part line, 2 x 100 plus 21% IVA, through the order's items form and confirms it.</summary>
