@@ -63,15 +63,105 @@ Public Class RepuestosTests
     End Sub
 
     <Fact>
-    Public Sub ElRemitoProponeLaSucursal0001YElNumeroSiguiente()
+    Public Sub ElRemitoProponeLaSucursal0001YElNumeroSiguienteYRechazaUnoUsado()
         Dim mayor As Long = CLng(Valor("SELECT coalesce(max(nro_remito_compra), 0) FROM remitos_compras WHERE nro_suc_remito_compra = 1"))
-        NuevoRemito(1, mayor + 41)
+        Dim proveedor As Long = CLng(Valor("SELECT fk_id_proveedor FROM remitos_compras WHERE id_remito_compra = @p0", NuevoRemito(1, mayor + 41)))
         EnPantalla(Sub()
                        Dim alta As frmAltaRemitoCompra = Abrir(Of frmAltaRemitoCompra)(Principal.MenuItemAgregarRemitosCompras)
                        Assert.Equal("0001", alta.txtnro_suc_remito_compra.Text)
                        Assert.Equal(Format(mayor + 42, "00000000"), alta.txtnro_remito_compra.Text)
                        Assert.Empty(Mensajes)
+                       alta.CboProveedores.SelectedValue = proveedor
+                       alta.txtnro_remito_compra.Text = Format(mayor + 41, "00000000")
+                       alta.btnConfirmar.PerformClick()
+                       Assert.Equal({"El remito con este número ya ha sido cargado !"}, Mensajes)
                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ElListadoDeRemitosFiltraInformaYEliminaConSusLineas()
+        Dim codigo As String = Unico("R")
+        Dim idRepuesto As Long = NuevoRepuesto(codigo)
+        Dim idRemito As Long = NuevoRemito(7, 12345)
+        Dim proveedor As String = CStr(Valor("SELECT p.des_proveedor FROM proveedores p JOIN remitos_compras r ON r.fk_id_proveedor = p.id_proveedor WHERE r.id_remito_compra = @p0", idRemito))
+        Dim itemRepuesto As Long = Id("id_item_remito_compra", "INSERT INTO items_remitos_compras (can_item_remito_compra, fk_id_remito_compra) VALUES (4, @p0)", idRemito)
+        Valor("INSERT INTO repuestos_x_items_remitos_compras (fk_id_repuesto, fk_id_item_remito_compra) VALUES (@p0, @p1)", idRepuesto, itemRepuesto)
+        Dim itemConcepto As Long = Id("id_item_remito_compra", "INSERT INTO items_remitos_compras (can_item_remito_compra, fk_id_remito_compra) VALUES (1, @p0)", idRemito)
+        Dim concepto As Long = Id("id_concepto_compra", "INSERT INTO conceptos_compras (des_concepto_compra) VALUES ('Flete')")
+        Valor("INSERT INTO conceptos_x_items_remitos_compras (fk_id_concepto_compra, fk_id_item_remito_compra) VALUES (@p0, @p1)", concepto, itemConcepto)
+        EnPantalla(Sub()
+                       Dim pantalla As frmListadoRemitosCompras = Abrir(Of frmListadoRemitosCompras)(Principal.MenuItemListadoRemitosCompras)
+                       pantalla.WindowState = FormWindowState.Maximized
+                       pantalla.BtnProveedor.PerformClick()
+                       pantalla.txtDesProveedor.Text = proveedor
+                       pantalla.btnNumero.PerformClick()
+                       pantalla.txtNroRemito.Text = "12345"
+                       Pulsar(pantalla.btnBuscar)
+                       Assert.Equal({CStr(idRemito)}, Columna(pantalla.Grilla, "ID"))
+                       Assert.StartsWith("Encontrados: 1 ", pantalla.lblInfo.Text)
+                       pantalla.btnFechas.PerformClick()
+                       pantalla.dtFechaDesde.Value = Date.Today.AddDays(-10)
+                       pantalla.dtFechaHasta.Value = Date.Today.AddDays(-5)
+                       Pulsar(pantalla.btnBuscar)
+                       Assert.Empty(Columna(pantalla.Grilla, "ID"))
+                       pantalla.btnFechas.PerformClick()
+                       Pulsar(pantalla.btnBuscar)
+                       Elegir(pantalla.Grilla, "ID", idRemito)
+                       Dim lineas As List(Of String) = Nothing
+                       Con(Sub() Pulsar(pantalla.btnInfo), Sub(f) lineas = CType(f, frmInfoRemitoCompra).ListaItems.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & " " & i.SubItems(1).Text).ToList())
+                       Assert.Equal(2, lineas.Count)
+                       Assert.StartsWith("4.00 ", lineas(0))
+                       Assert.Contains(codigo, lineas(0))
+                       Assert.Equal("1.00 Flete", lineas(1))
+                       Con(Sub() Pulsar(pantalla.btnEliminar))
+                       Assert.Empty(Columna(pantalla.Grilla, "ID"))
+                   End Sub)
+        Assert.Equal(0L, Valor("SELECT (SELECT count(*) FROM remitos_compras WHERE id_remito_compra = @p0) + (SELECT count(*) FROM items_remitos_compras WHERE fk_id_remito_compra = @p0) + " &
+                               "(SELECT count(*) FROM repuestos_x_items_remitos_compras WHERE fk_id_item_remito_compra = @p1) + (SELECT count(*) FROM conceptos_x_items_remitos_compras WHERE fk_id_item_remito_compra = @p2) + " &
+                               "(SELECT count(*) FROM conceptos_compras WHERE id_concepto_compra = @p3)", idRemito, itemRepuesto, itemConcepto, concepto))
+    End Sub
+
+    <Fact>
+    Public Sub ProveedoresDesdeElRemitoAgregarEditarYEliminar()
+        Dim nombre As String = Unico("Proveedor")
+        EnPantalla(Sub()
+                       Dim alta As frmAltaRemitoCompra = Abrir(Of frmAltaRemitoCompra)(Principal.MenuItemAgregarRemitosCompras)
+                       Con(Sub() alta.btnABMProveedores.PerformClick(),
+                           Sub(g)
+                               Dim abm As frmABMProveedores = CType(g, frmABMProveedores)
+                               Dim cargar = Sub(sinIva As Boolean)
+                                                Con(Sub() Pulsar(abm.btnAgregar), Sub(h)
+                                                                                      Dim proveedor As frmAltaEditarProveedor = CType(h, frmAltaEditarProveedor)
+                                                                                      proveedor.txtdes_proveedor.Text = nombre
+                                                                                      proveedor.txttel_proveedor.Text = "4444"
+                                                                                      If sinIva Then
+                                                                                          proveedor.cboSitIVA.SelectedIndex = -1
+                                                                                          proveedor.btnAceptar.PerformClick()
+                                                                                          Assert.Equal("Seleccione bien la Situación de IVA.", Mensajes.Last())
+                                                                                      End If
+                                                                                      proveedor.cboSitIVA.SelectedValue = 1L
+                                                                                      proveedor.btnAceptar.PerformClick()
+                                                                                  End Sub)
+                                            End Sub
+                               Respuesta = DialogResult.No
+                               cargar(True)
+                               cargar(False)
+                               Assert.Equal("El proveedor ya está cargado !!", Mensajes.Last())
+                               Dim idProveedor As Long = CLng(Valor("SELECT id_proveedor FROM proveedores WHERE des_proveedor = @p0", nombre))
+                               abm.TxtBuscar.Text = nombre
+                               Pulsar(abm.btnBuscar)
+                               Elegir(abm.Grilla, "ID", idProveedor)
+                               Con(Sub() Pulsar(abm.btnEditar), Sub(h)
+                                                                    CType(h, frmAltaEditarProveedor).txtdir_proveedor.Text = "Calle 1"
+                                                                    CType(h, frmAltaEditarProveedor).btnAceptar.PerformClick()
+                                                                End Sub)
+                               Assert.Equal("Calle 1", Valor("SELECT dir_proveedor FROM proveedores WHERE id_proveedor = @p0", idProveedor))
+                               Respuesta = DialogResult.Yes
+                               Elegir(abm.Grilla, "ID", idProveedor)
+                               Pulsar(abm.btnEliminar)
+                           End Sub)
+                   End Sub)
+        Assert.Equal(0L, Valor("SELECT count(*) FROM proveedores WHERE des_proveedor = @p0", nombre))
     End Sub
 
     <Fact>
@@ -459,7 +549,21 @@ Public Class RepuestosTests
                        Dim fila As DataGridViewRow = pantalla.Grilla.Rows.Cast(Of DataGridViewRow).Single()
                        Assert.Equal(2D, CDec(fila.Cells("Stock").Value))
                        Assert.Equal(10D, CDec(fila.Cells("Pedido").Value))
-                       Con(Sub() Pulsar(pantalla.btnVistaPrevia))
+                       pantalla.WindowState = FormWindowState.Maximized
+                       pantalla.btnMarcas.PerformClick()
+                       pantalla.cboMarcas.ComboBox.SelectedValue = CLng(Valor("SELECT fk_id_repuesto_marca FROM repuestos WHERE id_repuesto = @p0", idRepuesto))
+                       pantalla.chkConMovimientos.Checked = True
+                       pantalla.chkPedido.Checked = True
+                       Pulsar(pantalla.btnBuscar)
+                       Assert.Equal({CStr(idRepuesto)}, Columna(pantalla.Grilla, "ID"))
+                       Assert.EndsWith("Solo con movimientos. Solo el Pedido.  Costo Total: $ 50.00..", pantalla.lblInfo.Text)
+                       Dim stock As String = Nothing
+                       Con(Sub() Pulsar(pantalla.btnInfo), Sub(f) stock = CType(f, frmListadoMovimientosStockRepuestos).lblInfo.Text)
+                       Assert.Equal("Stock: 2", stock)
+                       Dim vista As String = Nothing
+                       Con(Sub() Pulsar(pantalla.btnVistaPrevia), Sub(f) vista = CType(f, frmReportesTXT).VistaPrevia.Text)
+                       Assert.Contains("Filtros:  Filtros:  Ventas entre", vista)
+                       Assert.Contains(codigo & " - Carbon;5;12;-1;1;2;10", vista)
                        Assert.Empty(Mensajes)
                    End Sub)
     End Sub
