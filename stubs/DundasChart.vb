@@ -99,7 +99,7 @@ Namespace Dundas.Charting.WinControl
 
         Public Sub SetValueXY(ByVal xValue As Object, ByVal yValue As Object)
             AxisLabel = Convert.ToString(xValue)
-            YValue = Convert.ToDouble(yValue)
+            Me.YValue = Convert.ToDouble(yValue)
         End Sub
     End Class
 
