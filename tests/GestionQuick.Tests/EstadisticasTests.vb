@@ -115,6 +115,8 @@ Public Class EstadisticasTests
             Dim idOrden As Long = OrdenDel(New Date(2024, 4, 3), "Reparación", herramienta)
             Valor("UPDATE ordenes SET fk_id_tecnico_reparacion = @p1, fec_reparado_orden = '2024-04-15', fec_egreso_orden = '2024-04-20' WHERE id_orden = @p0", idOrden, tecnico)
         Next
+        ' One of them budgeted by the technician too.
+        Valor("UPDATE ordenes SET fk_id_tecnico_presupuesto = @p0 WHERE fk_id_herramienta = @p1", tecnico, devuelta)
         ' Back for repair within three months of leaving; the other tool comes back after them,
         ' or only for a budget.
         OrdenDel(New Date(2024, 7, 20), "Reparación", devuelta)
@@ -136,6 +138,8 @@ Public Class EstadisticasTests
                        Dim devueltas As Dundas.Charting.WinControl.DataPoint = series.serie2.Points.Single(Function(p) p.AxisLabel.StartsWith(nombre & " "))
                        Assert.Equal(nombre & " (50.00 %)", reparadas.AxisLabel)
                        Assert.Equal({2.0, 1.0}, {reparadas.YValue, devueltas.YValue})
+                       pantalla.rdPresupuestoAgrupadas.Checked = True
+                       Assert.Equal({nombre & "=1"}, Filas(Pulsarlos(pantalla, {"btnListadoAgrupadas"}).Single()))
                    End Sub)
     End Sub
 

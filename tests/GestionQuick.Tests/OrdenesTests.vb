@@ -209,7 +209,7 @@ Public Class OrdenesTests
     End Sub
 
     <Fact>
-    Public Sub TareasDesdeLosItemsAgregarDesdeElMenuYEliminar()
+    Public Sub TareasDesdeLosItemsAgregarDesdeElMenuEditarYEliminar()
         Dim nombre As String = Unico("Tarea")
         Dim idOrden As Long = NuevaOrden("Reparación")
         EnPantalla(Sub()
@@ -230,6 +230,12 @@ Public Class OrdenesTests
                                                                                 End Sub)
                                        Dim idTarea As Long = CLng(Valor("SELECT id_orden_tarea FROM ordenes_tareas WHERE des_orden_tarea = @p0 AND precio_neto_orden_tarea = 100", nombre))
                                        Pulsar(pantalla.btnBuscar)
+                                       Elegir(pantalla.Grilla, "ID", idTarea)
+                                       Con(Sub() Pulsar(pantalla.btnEditar), Sub(h)
+                                                                                 CType(h, frmAltaEditarOrdenTarea).txtprecio_neto_tarea.Text = "120"
+                                                                                 CType(h, frmAltaEditarOrdenTarea).btnAceptar.PerformClick()
+                                                                             End Sub)
+                                       Assert.Equal(120D, Valor("SELECT precio_neto_orden_tarea FROM ordenes_tareas WHERE id_orden_tarea = @p0", idTarea))
                                        Elegir(pantalla.Grilla, "ID", idTarea)
                                        pantalla.btnEliminar.PerformClick()
                                        Assert.Equal(0L, Valor("SELECT count(*) FROM ordenes_tareas WHERE id_orden_tarea = @p0", idTarea))
