@@ -14,6 +14,16 @@ Public Class OrdenesTests
         Return Principal.MdiChildren.OfType(Of frmEditarOrden).LastOrDefault()
     End Function
 
+    ''' <summary>The order list (Órdenes › Listado de Ordenes) searched by number, the order's row current.</summary>
+    Private Function ListadoEnLaOrden(ByVal idOrden As Long) As frmABMOrdenes
+        Dim pantalla As frmABMOrdenes = Abrir(Of frmABMOrdenes)(Principal.MenuItemABMOrdenes)
+        pantalla.btnIDOrden.PerformClick()
+        pantalla.txtIDOrden.Text = CStr(idOrden)
+        Pulsar(pantalla.btnBuscar)
+        Elegir(pantalla.Grilla, "ID", idOrden)
+        Return pantalla
+    End Function
+
     ''' <summary>Fills in the intake form on the given tool tab and saves it, printing it directly or not.</summary>
     Private Sub Ingresar(ByVal alta As frmAltaOrden, ByVal idCliente As Long, ByVal pestana As TabPage, ByVal diagnostico As String, Optional ByVal imprimir As Boolean = False)
         alta.cboClientes.SelectedValue = idCliente
@@ -171,11 +181,7 @@ Public Class OrdenesTests
     Public Sub LaVistaPreviaDelListadoMuestraElComprobanteYElDetalle()
         Dim idOrden As Long = NuevaOrden("Reparación")
         EnPantalla(Sub()
-                       Dim pantalla As frmABMOrdenes = Abrir(Of frmABMOrdenes)(Principal.MenuItemABMOrdenes)
-                       pantalla.btnIDOrden.PerformClick()
-                       pantalla.txtIDOrden.Text = CStr(idOrden)
-                       Pulsar(pantalla.btnBuscar)
-                       Elegir(pantalla.Grilla, "ID", idOrden)
+                       Dim pantalla As frmABMOrdenes = ListadoEnLaOrden(idOrden)
                        Dim comprobante As frmReportes = Abrir(Of frmReportes)(pantalla.MenuItemVistaPreviaComprobante)
                        Assert.Contains("Reporte: .\Reportes\Orden.rpt", comprobante.VistaPrevia.Text)
                        Assert.Contains("Selección: {viewOrden.id_orden} = " & idOrden, comprobante.VistaPrevia.Text)
@@ -195,11 +201,7 @@ Public Class OrdenesTests
         Valor("INSERT INTO ordenes_estados_x_ordenes (fk_id_orden, fk_id_operario, fec_orden_estado_x_orden) VALUES (@p0, 1, now())", idOrden)
         Valor("INSERT INTO ordenes_accesorios_x_ordenes (fk_id_orden, fk_id_orden_accesorio) VALUES (@p0, 1)", idOrden)
         EnPantalla(Sub()
-                       Dim pantalla As frmABMOrdenes = Abrir(Of frmABMOrdenes)(Principal.MenuItemABMOrdenes)
-                       pantalla.btnIDOrden.PerformClick()
-                       pantalla.txtIDOrden.Text = CStr(idOrden)
-                       Pulsar(pantalla.btnBuscar)
-                       Elegir(pantalla.Grilla, "ID", idOrden)
+                       Dim pantalla As frmABMOrdenes = ListadoEnLaOrden(idOrden)
                        Con(Sub() Pulsar(pantalla.btnEliminar))
                        Assert.StartsWith("Está seguro de ELIMINAR la Orden", Mensajes.Single())
                        Assert.Equal(0L, Valor("SELECT (SELECT count(*) FROM ordenes WHERE id_orden = @p0) + (SELECT count(*) FROM ordenes_items WHERE fk_id_orden = @p0) + " &
@@ -372,11 +374,7 @@ Public Class OrdenesTests
         Valor("INSERT INTO ordenes_estados_x_ordenes (fk_id_orden, fk_id_orden_estado, fk_id_orden_tipo_de_servicio, fk_id_operario, fec_orden_estado_x_orden) SELECT id_orden, fk_id_orden_estado, fk_id_orden_tipo_de_servicio, 1, now() FROM ordenes WHERE id_orden = @p0", idOrden)
         Valor("INSERT INTO ordenes_accesorios_x_ordenes (fk_id_orden, fk_id_orden_accesorio) VALUES (@p0, @p1)", idOrden, Id("id_orden_accesorio", "INSERT INTO ordenes_accesorios (des_orden_accesorio) VALUES ('Mango')"))
         EnPantalla(Sub()
-                       Dim pantalla As frmABMOrdenes = Abrir(Of frmABMOrdenes)(Principal.MenuItemABMOrdenes)
-                       pantalla.btnIDOrden.PerformClick()
-                       pantalla.txtIDOrden.Text = CStr(idOrden)
-                       Pulsar(pantalla.btnBuscar)
-                       Elegir(pantalla.Grilla, "ID", idOrden)
+                       Dim pantalla As frmABMOrdenes = ListadoEnLaOrden(idOrden)
                        Dim segunda As String = Nothing
                        Con(Sub() pantalla.btnInfo.PerformClick(),
                            Sub(f)
