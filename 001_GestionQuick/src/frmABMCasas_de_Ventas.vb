@@ -248,7 +248,7 @@ Public Class frmABMCasas_de_Ventas
                     clsCasa_de_Venta.eliminarCasa_de_Venta(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells.Item(0).Value))
                     ' Removes the row locally instead of reloading; the count in the status bar
                     ' stays as it was until the next search.
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

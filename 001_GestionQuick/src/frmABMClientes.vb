@@ -317,7 +317,7 @@ Public Class frmABMClientes
                     clsCliente.eliminarCliente(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value))
                     ' The row is removed locally instead of reloading the grid, so the current
                     ' search stays on screen.
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

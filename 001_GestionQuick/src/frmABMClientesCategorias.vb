@@ -158,7 +158,7 @@ Public Class frmABMClientesCategorias
                     clsCliente_Categoria.eliminarCliente_Categoria(CLng(Grilla.Rows.Item(Grilla.CurrentCell.RowIndex).Cells.Item(0).Value))
                     ' The row is removed locally instead of reloading. If the delete throws, this
                     ' line is not reached and the row stays.
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

@@ -216,7 +216,7 @@ Public Class frmABMHerramientasModelos
                     End If
                     mdlDefinicionClases.clsHerramienta_Modelo.eliminarHerramientaModelo(CLng(Grilla.Rows.Item(Grilla.CurrentCell.RowIndex).Cells(0).Value))
                     ' Drops the row from the grid instead of reloading it.
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

@@ -181,7 +181,7 @@ Public Class frmABMHerramientasModelosMarcas
                     ' The record is deleted first, then only the current row is taken out of the
                     ' grid, without reloading it.
                     clsHerramienta_Modelo_Marca.eliminarHerramienta_Modelo_Marca(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value))
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

@@ -188,7 +188,7 @@ Public Class frmABMHerramientasModelosTipos
                     ' the row stays.
                     clsHerramienta_Modelo_Tipo.eliminarHerramienta_Modelo_Tipo(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value))
                     'Quita el Registro de esta Grilla.
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

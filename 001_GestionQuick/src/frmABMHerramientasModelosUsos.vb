@@ -179,7 +179,7 @@ Public Class frmABMHerramientasModelosUsos
                     clsHerramienta_Modelo_Uso.eliminarHerramienta_Modelo_Uso(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
                     ' Removes the row from the grid without reloading, so the data is not fetched
                     ' again after a delete.
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

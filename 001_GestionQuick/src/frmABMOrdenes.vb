@@ -257,7 +257,7 @@ Public Class frmABMOrdenes
                     " " & Chr(10) _
                     , "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     clsOrden.eliminarOrden(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value))
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
                 ' ---------------
             End If

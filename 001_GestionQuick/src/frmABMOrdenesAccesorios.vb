@@ -197,7 +197,7 @@ Public Class frmABMOrdenesAccesorios
                     clsOrden_Accesorio.eliminarOrdenAccesorio(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value))
                     ' Only the grid row is removed, with no reload, so the "Encontrados" count in
                     ' the status bar keeps its old value until llenarGrilla runs again.
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

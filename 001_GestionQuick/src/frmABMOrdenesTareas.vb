@@ -182,7 +182,7 @@ Public Class frmABMOrdenesTareas
                                         "Descripción:        " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(1).Value & Chr(10) & _
                                         " " & Chr(10), "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     clsOrden_Tarea.eliminarOrdenTarea(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value))
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

@@ -241,7 +241,7 @@ Public Class frmABMProveedores
                         clsProveedor.eliminarProveedor(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells("ID").Value))
                         ' Only the row is removed from the grid, with no new query. The count in
                         ' the status bar keeps its earlier value.
-                        Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                        CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                     End If
                 End If
             End If

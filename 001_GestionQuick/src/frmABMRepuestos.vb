@@ -382,7 +382,7 @@ Public Class frmABMRepuestos
                     ' again.
                     clsRepuesto.eliminarRepuesto(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
 
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

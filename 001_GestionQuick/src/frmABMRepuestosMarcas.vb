@@ -170,7 +170,7 @@ Public Class frmABMRepuestosMarcas
                     Else
                         clsRepuesto_Marca.eliminarRepuesto_Marca(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value))
                         ' The row is removed locally instead of reloading the whole grid.
-                        Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                        CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                     End If
                 End If
             End If

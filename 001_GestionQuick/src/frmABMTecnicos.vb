@@ -184,7 +184,7 @@ Public Class frmABMTecnicos
             If Not IsNothing(Grilla.CurrentCell) Then
                 If MessageBox.Show("Está seguro de ELIMINAR el Tecnico: " & Chr(10) & "     " & Chr(10) & "Descripción:        " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(1).Value & Chr(10) & " " & Chr(10), "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     clsTecnico.eliminarTecnico(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value))
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

@@ -214,7 +214,7 @@ Public Class frmABMTransportes
                             'SI NO ESTA UTILIZANDO EL TRANSPORTE ENTONCES LO BORRO...
 
                             clsTransporte.eliminarTransporte(CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value))
-                            Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                            CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                         End If
                 End Select
             End If

@@ -176,7 +176,7 @@ Public Class frmABMUsuarios
                     End If
                     clsArea_x_Operario.eliminarAreas_x_Operario(idOperario)
                     clsOperario.eliminarOperario(idOperario)
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

@@ -390,7 +390,7 @@ Public Class frmListadoOrdenesParametrizado
             If Not IsNothing(Me.Grilla.CurrentCell) Then
                 If (MessageBox.Show("Está seguro de ELIMINAR la Orden: " & Chr(10) & "     " & Chr(10) & "ID:        " & Me.Grilla.Rows(Me.Grilla.CurrentCell.RowIndex).Cells.Item(0).Value & Chr(10) & "Servicio:  " & Me.Grilla.Rows(Me.Grilla.CurrentCell.RowIndex).Cells.Item(1).Value & Chr(10) & "Herramienta:      " & Me.Grilla.Rows(Me.Grilla.CurrentCell.RowIndex).Cells.Item(2).Value & " " & Me.Grilla.Rows(Me.Grilla.CurrentCell.RowIndex).Cells.Item(6).Value & Chr(10) & " " & Chr(10), "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then
                     clsOrden.eliminarOrden(CLng(Me.Grilla.Rows(Me.Grilla.CurrentCell.RowIndex).Cells.Item(0).Value))
-                    Me.Grilla.Rows.RemoveAt(Me.Grilla.CurrentCell.RowIndex)
+                    CType(Me.Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

@@ -163,7 +163,7 @@ Public Class frmListadoRepuestosPedidos
 
                     ' The row is removed from the grid without querying again, so the count in the
                     ' status bar is not recomputed.
-                    Grilla.Rows.RemoveAt(Grilla.CurrentCell.RowIndex)
+                    CType(Grilla.CurrentRow.DataBoundItem, DataRowView).Delete()
                 End If
             End If
         Catch ex As Exception

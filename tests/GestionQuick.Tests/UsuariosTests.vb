@@ -123,11 +123,12 @@ Public Class UsuariosTests
 
     <Fact>
     Public Sub EliminarRechazaAlOperarioConPedidosOAjustesYBorraAlLibreConSusAreas()
+        ' The free one comes first in the list, so the rows after it must stay in the grid.
+        Dim libre As Long = NuevoOperario(Unico("Operario"), Unico("u"), True)
         Dim conPedido As Long = NuevoOperario(Unico("Operario"), Unico("u"))
         Valor("INSERT INTO repuestos_pedidos (fec_repuesto_pedido, fk_id_operario) VALUES (now(), @p0)", conPedido)
         Dim conAjuste As Long = NuevoOperario(Unico("Operario"), Unico("u"))
         Valor("INSERT INTO repuestos_ajustes_stock (fec_repuesto_ajuste_stock, fk_id_operario) VALUES (now(), @p0)", conAjuste)
-        Dim libre As Long = NuevoOperario(Unico("Operario"), Unico("u"), True)
         EnPantalla(Sub()
                        Dim pantalla As frmABMUsuarios = Abrir(Of frmABMUsuarios)(Principal.MenuABMOperarios)
                        For Each usado As Long In {conPedido, conAjuste}
@@ -136,12 +137,11 @@ Public Class UsuariosTests
                        Next
                        Assert.Equal(2, Mensajes.Where(Function(m) m = "Existen pedidos o ajustes de stock relacionados a este Operario").Count())
                        Elegir(pantalla.Grilla, "ID", libre)
+                       Dim restantes As List(Of String) = Columna(pantalla.Grilla, "ID").Where(Function(i) i <> CStr(libre)).ToList()
                        Con(Sub() Pulsar(pantalla.btnEliminar))
-                       Pulsar(pantalla.btnBuscar)
-                       Dim ids As List(Of String) = Columna(pantalla.Grilla, "ID")
-                       Assert.Contains(CStr(conPedido), ids)
-                       Assert.Contains(CStr(conAjuste), ids)
-                       Assert.DoesNotContain(CStr(libre), ids)
+                       Assert.Equal(restantes, Columna(pantalla.Grilla, "ID"))
+                       Assert.Contains(CStr(conPedido), restantes)
+                       Assert.Contains(CStr(conAjuste), restantes)
                        Assert.Equal(0L, Valor("SELECT count(*) FROM operarios WHERE id_operario = @p0", libre))
                        Assert.Equal(0L, Valor("SELECT count(*) FROM areas_x_operario WHERE fk_id_operario = @p0", libre))
                        pantalla.Close()
