@@ -67,9 +67,18 @@ Public Class clsConectarPostgreSQL
             adaptador.Fill(myDataSet, "TablaMultiple")
         End Using
         restaurarNombres(query, myDataSet.Tables("TablaMultiple"))
+        AddHandler myDataSet.Tables("TablaMultiple").ColumnChanging, AddressOf blancoComoVacio
         intTotalFilas = myDataSet.Tables("TablaMultiple").Rows.Count
         Return myDataSet
     End Function
+
+    ''' <summary>
+    ''' The screens write an empty value back into a grid's row as " ", as the getters give it: a
+    ''' column that is not text (a date, a number) takes it as empty.
+    ''' </summary>
+    Private Sub blancoComoVacio(ByVal sender As Object, ByVal e As DataColumnChangeEventArgs)
+        If e.Column.DataType IsNot GetType(String) AndAlso TypeOf e.ProposedValue Is String AndAlso CStr(e.ProposedValue).Trim() = "" Then e.ProposedValue = DBNull.Value
+    End Sub
 
     ''' <summary>
     ''' PostgreSQL folds unquoted aliases to lower case ("AS ID" comes back as "id"). Each column

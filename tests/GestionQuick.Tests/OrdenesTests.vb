@@ -101,6 +101,26 @@ Public Class OrdenesTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub EditarDesdeElListadoRefrescaLaFilaConFechasVacias()
+        Dim idOrden As Long = NuevaOrden("Reparación")
+        Dim idTecnico As Long = NuevoTecnico()
+        EnPantalla(Sub()
+                       Dim pantalla As frmABMOrdenes = ListadoEnLaOrden(idOrden)
+                       Con(Sub() Pulsar(pantalla.btnEditar), Sub(f)
+                                                                 Dim orden As frmEditarOrden = CType(f, frmEditarOrden)
+                                                                 orden.cboEstados.SelectedValue = Estado("En Reparación")
+                                                                 orden.TabOrden.SelectedTab = orden.TabReparacion
+                                                                 orden.cboTecnicosReparacion.SelectedValue = idTecnico
+                                                                 Con(Sub() orden.btnAceptar.PerformClick())
+                                                             End Sub)
+                       Assert.Equal({"La Orden ha actualizada con éxito. "}, Mensajes)
+                       Dim fila As DataGridViewRow = pantalla.Grilla.CurrentRow
+                       Assert.Equal({"En Reparación", CStr(Valor("SELECT des_tecnico FROM tecnicos WHERE id_tecnico = @p0", idTecnico)), ""},
+                                    {CStr(fila.Cells("Estado").Value), CStr(fila.Cells("Tecnico Reparacion").Value), fila.Cells("Fec. Factura").FormattedValue.ToString()})
+                   End Sub)
+    End Sub
+
     Private Sub CambiarANumeroAnterior(ByVal orden As frmEditarOrden, ByVal numero As Long, ByVal idModelo As Long)
         orden.TabOrden.SelectedTab = orden.TabHerramienta
         orden.TabHerramientas.SelectedTab = orden.TabHerramientaNumeroAnterior
