@@ -236,6 +236,8 @@ Public Class EstadisticasTests
                                                                  orden.txtdiag_cliente_orden.Text = "Pierde aceite"
                                                                  Con(Sub() orden.btnAceptar.PerformClick())
                                                              End Sub)
+                       ' No error box after the success message: the order's empty dates go back into the row.
+                       Assert.Equal("La Orden ha actualizada con éxito. ", Mensajes.Last())
                        Assert.Equal("Pierde aceite", pantalla.Grilla.CurrentRow.Cells("Diag. Cliente").Value)
                        Dim info As String = Nothing
                        Con(Sub() Pulsar(pantalla.btnInfo), Sub(f) info = CType(f, frmInfoOrden).txtdiag_cliente_orden.Text)
