@@ -193,9 +193,12 @@ Module INIAccess
 
         strConex = INIRead(GetArchivoConfigINI(), "BaseDeDatos", "strConexion1", "Unknown")
 
-        ' With a 20-character value this leaves 13 characters, and the next step leaves 12. With
-        ' the 7-character default "Unknown" this leaves an empty string, the next Substring gets
-        ' length -1, and it throws ArgumentOutOfRangeException.
+        ' With a 20-character value this leaves 13 characters, and the next step leaves 12. A
+        ' value shorter than 8 characters, such as the 7-character default "Unknown", gives an
+        ' empty string.
+        If strConex.Length < 8 Then
+            Return ""
+        End If
         strConex = strConex.Substring(7)
         strConex = strConex.Substring(0, strConex.Length - 1)
 
