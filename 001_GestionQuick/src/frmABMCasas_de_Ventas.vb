@@ -40,6 +40,7 @@ Public Class frmABMCasas_de_Ventas
             Dim frmNuevaCasa_de_Venta As New frmAltaEditarCasa_de_Venta
             ' The grid is not reloaded here; a new outlet appears only after the next search.
             frmNuevaCasa_de_Venta.ShowDialog()
+            frmNuevaCasa_de_Venta.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -194,6 +195,7 @@ Public Class frmABMCasas_de_Ventas
                 frmEditar_Casa_de_Venta.idCasa_de_Venta = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells.Item(0).Value)
 
                 frmEditar_Casa_de_Venta.ShowDialog()
+                frmEditar_Casa_de_Venta.Dispose()
                 ' Reloads even when the dialog was cancelled, so the grid shows what is stored.
                 Call llenarGrilla()
             End If
