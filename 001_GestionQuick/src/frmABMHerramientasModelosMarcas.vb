@@ -10,8 +10,9 @@ Public Class frmABMHerramientasModelosMarcas
     Private Sub abrirNuevo()
         Try
             Cursor = Windows.Forms.Cursors.WaitCursor
-            Dim oForm As New frmAltaEditarHerramientaModeloMarca()
-            oForm.ShowDialog()
+            Using oForm As New frmAltaEditarHerramientaModeloMarca()
+                oForm.ShowDialog()
+            End Using
             llenarGrilla()
             Cursor = Windows.Forms.Cursors.Default
         Catch ex As Exception
@@ -138,13 +139,14 @@ Public Class frmABMHerramientasModelosMarcas
 
             ' CurrentCell is Nothing when the grid has no rows, and then nothing is opened.
             If Not IsNothing(Grilla.CurrentCell) Then
-                Dim Ventana As frmAltaEditarHerramientaModeloMarca = New frmAltaEditarHerramientaModeloMarca()
-                Ventana.esAlta = False
+                Using Ventana As frmAltaEditarHerramientaModeloMarca = New frmAltaEditarHerramientaModeloMarca()
+                    Ventana.esAlta = False
 
-                ' Column 0 holds the Id, so this depends on the column order of the loaded
-                ' DataSet.
-                Ventana.idHerramientaModeloMarca = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
-                Ventana.ShowDialog()
+                    ' Column 0 holds the Id, so this depends on the column order of the loaded
+                    ' DataSet.
+                    Ventana.idHerramientaModeloMarca = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
+                    Ventana.ShowDialog()
+                End Using
                 ' The grid is reloaded whatever the dialog returned, so any saved change shows up.
                 llenarGrilla()
             End If
