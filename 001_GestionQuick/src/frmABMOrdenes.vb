@@ -201,6 +201,7 @@ Public Class frmABMOrdenes
                 frmOrdenes.idOrden = CType(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value, Long)
                 ' Entonces lo mostramos
                 frmOrdenes.ShowDialog()
+                frmOrdenes.Dispose()
 
                 ' The row is refreshed after the dialog closes, however it closed. The order is
                 ' reloaded by the same ID and each cell is rewritten, so the grid shows edits
@@ -409,6 +410,7 @@ Public Class frmABMOrdenes
                 frmOrdenes.idOrden = CType(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value, Long)
                 ' Entonces lo mostramos
                 frmOrdenes.ShowDialog()
+                frmOrdenes.Dispose()
             End If
             Me.Cursor = Cursors.Default
         Catch exc As Exception
