@@ -11,8 +11,9 @@ Public Class frmABMOrdenesAccesorios
         Try
             Me.Cursor = Cursors.WaitCursor
 
-            Dim abrirFormAcc As New frmAltaEditarOrdenAccesorio()
-            abrirFormAcc.ShowDialog()
+            Using abrirFormAcc As New frmAltaEditarOrdenAccesorio()
+                abrirFormAcc.ShowDialog()
+            End Using
 
             ' The grid is reloaded after the dialog closes, whatever its result.
             llenarGrilla()
@@ -143,12 +144,13 @@ Public Class frmABMOrdenesAccesorios
 
             ' CurrentCell is Nothing when the grid has no rows; then nothing opens.
             If Not IsNothing(Me.Grilla.CurrentCell) Then
-                Dim abrirFormAcc As New frmAltaEditarOrdenAccesorio
-                abrirFormAcc.esAlta = False
-                ' Cells(0) goes by column index, not display order, so the user reordering columns
-                ' does not change which value is read.
-                abrirFormAcc.idOrdenAccesorio = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
-                abrirFormAcc.ShowDialog()
+                Using abrirFormAcc As New frmAltaEditarOrdenAccesorio
+                    abrirFormAcc.esAlta = False
+                    ' Cells(0) goes by column index, not display order, so the user reordering columns
+                    ' does not change which value is read.
+                    abrirFormAcc.idOrdenAccesorio = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
+                    abrirFormAcc.ShowDialog()
+                End Using
 
                 llenarGrilla()
             End If
