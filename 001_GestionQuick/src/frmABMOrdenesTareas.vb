@@ -10,8 +10,9 @@ Public Class frmABMOrdenesTareas
         Try
             Me.Cursor = Cursors.WaitCursor
 
-            Dim frm As New frmAltaEditarOrdenTarea
-            frm.ShowDialog()
+            Using frm As New frmAltaEditarOrdenTarea
+                frm.ShowDialog()
+            End Using
             llenarGrilla()
 
             Me.Cursor = Cursors.Default
