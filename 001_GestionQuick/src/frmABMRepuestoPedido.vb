@@ -267,9 +267,9 @@ Public Class frmABMRepuestoPedido
                 forEditar.porcIVARepuesto = Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells("% IVA").Value
 
                 ' The row is removed before the dialog opens, so the edited item only comes back
-                ' if that dialog adds it again. The grid row index is used as the table row index,
-                ' which holds only while the grid shows the table in its own order.
-                GlobalDatasetItemsPedido.Tables("Items").Rows(Grilla.CurrentCell.RowIndex).Delete()
+                ' if that dialog adds it again. The table row is taken from the grid row that is
+                ' bound to it, so it holds whatever order the grid shows.
+                CType(Grilla.Rows(Grilla.CurrentCell.RowIndex).DataBoundItem, DataRowView).Row.Delete()
 
                 frmMenuPrincipal.actualizarImportePedido()
 
@@ -297,9 +297,9 @@ Public Class frmABMRepuestoPedido
             ' With no current cell nothing is deleted.
             If Not IsNothing(Grilla.CurrentCell) Then
                 If MessageBox.Show("Está seguro de ELIMINAR el Repuesto del pedido: " & Chr(10) & "     " & Chr(10) & "Repuesto:        " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells("Repuesto").Value & Chr(10) & "Cantidad:  " & Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells("Cantidad").Value & Chr(10) & " " & Chr(10), "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                    ' Same rule as in abrirEditar: the grid row index must match the table row
-                    ' index.
-                    GlobalDatasetItemsPedido.Tables("Items").Rows(Grilla.CurrentCell.RowIndex).Delete()
+                    ' Same rule as in abrirEditar: the table row is the one bound to the grid
+                    ' row.
+                    CType(Grilla.Rows(Grilla.CurrentCell.RowIndex).DataBoundItem, DataRowView).Row.Delete()
                     frmMenuPrincipal.actualizarImportePedido()
                 End If
             End If
