@@ -28,6 +28,8 @@ Public Class frmABMTransportes
             Me.Cursor = Cursors.WaitCursor
             Dim frmAltaEditar As New frmAltaEditarTransporte
             frmAltaEditar.ShowDialog()
+            'actualizar la Grilla
+            llenarGrilla()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
