@@ -15,8 +15,9 @@ Public Class frmABMUsuarios
     Private Sub abrirNuevo()
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim frm As New frmAltaEditarUsuario
-            frm.ShowDialog()
+            Using frm As New frmAltaEditarUsuario
+                frm.ShowDialog()
+            End Using
             llenarGrilla()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
@@ -130,12 +131,13 @@ Public Class frmABMUsuarios
             Me.Cursor = Cursors.WaitCursor
             ' CurrentCell is Nothing when the grid has no rows, so nothing opens.
             If Not IsNothing(Grilla.CurrentCell) Then
-                Dim frm As New frmAltaEditarUsuario
-                frm.esAlta = False
-                ' Column 0 is the hidden id column. CLng throws on an empty or non-numeric cell,
-                ' and the Catch reports it.
-                frm.idOperario = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells.Item(0).Value)
-                frm.ShowDialog()
+                Using frm As New frmAltaEditarUsuario
+                    frm.esAlta = False
+                    ' Column 0 is the hidden id column. CLng throws on an empty or non-numeric cell,
+                    ' and the Catch reports it.
+                    frm.idOperario = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells.Item(0).Value)
+                    frm.ShowDialog()
+                End Using
                 ' The grid reloads however the dialog was closed, so changes made there appear.
                 Me.llenarGrilla()
             End If
