@@ -426,8 +426,9 @@ Public Class frmAltaEditarRepuesto
     Private Sub btnABMMarcas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnABMMarcas.Click
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim frmRepuestosMarca As New frmABMRepuestosMarcas
-            frmRepuestosMarca.ShowDialog(Me)
+            Using frmRepuestosMarca As New frmABMRepuestosMarcas
+                frmRepuestosMarca.ShowDialog(Me)
+            End Using
             ' The brand list is reloaded after the brand dialog closes, so brands added there can
             ' be picked at once.
             llenarMarcas()
