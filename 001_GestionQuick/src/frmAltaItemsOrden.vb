@@ -678,15 +678,15 @@ Public Class frmAltaItemsOrden
     End Sub
 
     ''' <summary>
-    ''' Takes the selected row's amounts off the totals, using quantity × unit net and IVA % from
+    ''' Takes the selected row's amounts off the totals, splitting the line total by the IVA % from
     ''' the displayed columns. It must run while that row is still in the list.
     ''' </summary>
     Private Sub restarItem_a_Totales()
         Try
             'pone el cursor de espera(reloj de arena)
             Me.Cursor = Cursors.WaitCursor
-            dblTotalNeto = dblTotalNeto - (CDbl(ListaItems.Items(indiceListaItemsSeleccionado).SubItems(1).Text) * CDbl(ListaItems.Items(indiceListaItemsSeleccionado).SubItems(3).Text))
-            dblTotalIVA = dblTotalIVA - (CDbl(ListaItems.Items(indiceListaItemsSeleccionado).SubItems(4).Text) * (CDbl(ListaItems.Items(indiceListaItemsSeleccionado).SubItems(1).Text) * CDbl(ListaItems.Items(indiceListaItemsSeleccionado).SubItems(3).Text))) / 100
+            dblTotalNeto = dblTotalNeto - (CDbl(ListaItems.Items(indiceListaItemsSeleccionado).SubItems(5).Text) / ((100 + CDbl(ListaItems.Items(indiceListaItemsSeleccionado).SubItems(4).Text)) / 100))
+            dblTotalIVA = dblTotalIVA - (CDbl(ListaItems.Items(indiceListaItemsSeleccionado).SubItems(5).Text) - (CDbl(ListaItems.Items(indiceListaItemsSeleccionado).SubItems(5).Text) / ((100 + CDbl(ListaItems.Items(indiceListaItemsSeleccionado).SubItems(4).Text)) / 100)))
             dblTotalOrden = dblTotalOrden - CDbl(ListaItems.Items(indiceListaItemsSeleccionado).SubItems(5).Text)
             'vuelve el cursor a su forma original
             Me.Cursor = Cursors.Default
@@ -801,6 +801,7 @@ Public Class frmAltaItemsOrden
                     Case TabConceptos.Name
                         cboConceptos.Text = ListaItems.Items(indiceListaItemsSeleccionado).SubItems(2).Text
                         TabItems.SelectedTab = TabConceptos
+                        txtprecio_neto.Text = Format(CDbl(ListaItems.Items(indiceListaItemsSeleccionado).SubItems(3).Text), "0.00")
                     Case Else
                 End Select
                 'vuelve a aplicar el desc_rec. general a la nueva lista
@@ -1020,6 +1021,7 @@ Public Class frmAltaItemsOrden
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "guardarItemsOrden")
+            Throw
         End Try
         'vuelve el cursor a su forma original
         Me.Cursor = Cursors.Default
