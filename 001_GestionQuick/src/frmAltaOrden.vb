@@ -489,11 +489,17 @@ Public Class frmAltaOrden
                 Exit Sub
             End If
 
-            ' Runs whatever tab is selected and always uses the Nueva tab's store and invoice
-            ' fields. With no store chosen, CLng(Nothing) gives 0.
-            If clsHerramienta.existeNumeroFactura_Repetido(CLng(cboCasasVentas.SelectedValue), txtnro_factura.Text.Trim) Then
+            ' Runs whatever tab is selected. The old-number tab uses its own store and invoice
+            ' fields; the other tabs use the Nueva tab's. With no store chosen, CLng(Nothing) gives 0.
+            Dim _casaVenta As Long = CLng(cboCasasVentas.SelectedValue)
+            Dim _txtFactura As TextBox = txtnro_factura
+            If TabHerramienta.SelectedTab.Name = TabNumeroAnterior.Name Then
+                _casaVenta = CLng(cboCasasVentasAnterior.SelectedValue)
+                _txtFactura = txtnro_factura_anterior
+            End If
+            If clsHerramienta.existeNumeroFactura_Repetido(_casaVenta, _txtFactura.Text.Trim) Then
                 MessageBox.Show(clsHerramienta.getMensajedeError, "Número Factura Repetido", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                txtnro_factura.Focus()
+                _txtFactura.Focus()
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -506,8 +512,6 @@ Public Class frmAltaOrden
                     agregarHerramienta()
                 Case TabExistente.Name
                     idHerramienta = CLng(txtIDHerramienta.Text)
-                    'Como no se usan Herramientas en la orden se eliminan las que no poseen orden
-                    clsHerramientas.eliminarHerramientasSinOrdenes()
                 Case TabNumeroAnterior.Name
                     agregarHerramientaAnterior()
                 Case Else
@@ -533,6 +537,10 @@ Public Class frmAltaOrden
             ' accessory rows below are linked to this value, so keep this read directly after
             ' guardarOrden.
             idOrden = CLng(mdlDefinicionClases.clsOrdenes.MaximoValor())
+            If TabHerramienta.SelectedTab.Name = TabExistente.Name Then
+                'Como no se usan Herramientas en la orden se eliminan las que no poseen orden
+                clsHerramientas.eliminarHerramientasSinOrdenes()
+            End If
             'Ahora guardo el Ordenestadoxorden
             mdlDefinicionClases.clsOrden_Estado_x_Orden.nuevoOrdenEstado_x_Orden()
             ' The first state row records the current operator, today's date, and the same state
@@ -619,6 +627,7 @@ Public Class frmAltaOrden
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "agregarHerramienta")
+            Throw
         End Try
     End Sub
     ''' <summary>
@@ -644,6 +653,7 @@ Public Class frmAltaOrden
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "agregarHerramientaAnterior")
+            Throw
         End Try
     End Sub
 
