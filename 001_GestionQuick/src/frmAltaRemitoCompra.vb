@@ -361,10 +361,10 @@ Public Class frmAltaRemitoCompra
 
                     If Me.ListaItems.Items.Count > 0 Then
                         For i = 0 To Me.ListaItems.Items.Count - 1
-                            ' Compares the current combo position with the stored position. VB
-                            ' converts the subitem text to a number here. Each matching row asks
-                            ' the question again, and the first No cancels the add.
-                            If (Me.CboRepuestosCodigo.SelectedIndex = Me.ListaItems.Items(i).SubItems(3).Text) Then
+                            ' Compares the selected spare part ID with the stored ID of each spare
+                            ' part row. Each matching row asks the question again, and the first
+                            ' No cancels the add.
+                            If (Me.ListaItems.Items(i).SubItems(2).Text = "repuesto" AndAlso CStr(Me.CboRepuestosCodigo.SelectedValue) = Me.ListaItems.Items(i).SubItems(4).Text) Then
                                 If (System.Windows.Forms.MessageBox.Show("El repuesto que intenta agregar ya fué cargado." & ControlChars.Lf & ControlChars.Lf & "Desea agregarlo de todas formas", "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No) Then
                                     Me.Cursor = Cursors.Default
                                     Exit Sub
@@ -431,10 +431,9 @@ Public Class frmAltaRemitoCompra
                         Me.txtdes_concepto.Text = Me.ListaItems.Items(indiceListaItemsSeleccionado).SubItems(1).Text
                         Me.TabuladorRepuestos.SelectedTab = Me.TabAgregarConceptos
                     Case "repuesto"
-                        ' Subitem 3 is the combo position at the time the line was added. It names
-                        ' the same spare part only while the combo keeps that row order.
-                        ' llenarRepuestos rebinds the combo after the spare part dialog.
-                        Me.CboRepuestosCodigo.SelectedIndex = CLng(Me.ListaItems.Items(indiceListaItemsSeleccionado).SubItems(3).Text)
+                        ' Selects by subitem 4, the spare part ID, so the right part is found
+                        ' even after llenarRepuestos rebinds the combo.
+                        Me.CboRepuestosCodigo.SelectedValue = CLng(Me.ListaItems.Items(indiceListaItemsSeleccionado).SubItems(4).Text)
                         Me.TabuladorRepuestos.SelectedTab = Me.TabAgregarRepuestos
                     Case Else
                 End Select
