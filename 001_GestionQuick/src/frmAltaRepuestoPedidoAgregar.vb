@@ -19,6 +19,7 @@ Public Class frmAltaRepuestoPedidoAgregar
             ' Reloads the list after the maintenance dialog closes, so parts created or edited
             ' there can be picked.
             Call llenarRepuestos()
+            Call llenarDatosRepuesto()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             MessageBox.Show(ex.Message, _
