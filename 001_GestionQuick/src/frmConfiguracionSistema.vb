@@ -46,6 +46,7 @@ Public Class frmConfiguracionSistema
         Catch ex As Exception
             Windows.Forms.MessageBox.Show(ex.Message, "Error", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "btnGuardar_Click")
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -72,6 +73,7 @@ Public Class frmConfiguracionSistema
         Catch ex As Exception
             Windows.Forms.MessageBox.Show(ex.Message, "Error", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "btnAplicarPorcentajePrecio_Click")
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 End Class
