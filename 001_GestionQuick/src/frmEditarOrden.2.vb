@@ -9,11 +9,11 @@ Partial Public Class frmEditarOrden
     Private Sub frmEditarOrden_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             Cursor = Cursors.WaitCursor
-            ' The prompt only appears when there are pending changes. e.Cancel is never set, so
-            ' the form closes whether the user answers Yes or No, and also when saving throws.
+            ' The prompt only appears when there are pending changes. The form closes whether the
+            ' user answers Yes or No, but stays open when saving fails.
             If hayCambios Then
                 If MessageBox.Show("Guardar Cambios en Orden.", "Editar Orden", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                    aplicarCambios()
+                    e.Cancel = Not aplicarCambios()
                 End If
             End If
             Cursor = Cursors.Default
@@ -169,7 +169,7 @@ Partial Public Class frmEditarOrden
 
             llenarTecnicosReparacion()
             txtobs_importe.Text = clsOrden.getobs_importe
-            cboTecnicosReparacion.Text = clsOrden.getdes_tecnico_reparacion
+            cboTecnicosReparacion.Text = clsOrden.getdes_tecnico_reparacion.Trim()
             If Trim(clsOrden.getfec_reparado_orden) <> "" Then
                 dtfec_reparado_orden.Checked = True
                 dtfec_reparado_orden.Value = clsOrden.getfec_reparado_orden
