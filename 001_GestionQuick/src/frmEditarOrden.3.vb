@@ -321,6 +321,7 @@ Partial Public Class frmEditarOrden
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "aplicarCambios")
+            Cursor = Cursors.Default
         End Try
     End Function
 End Class
