@@ -97,6 +97,7 @@ Public Class frmEditarRepuestoPedido
             ' The add form gets this order's id to attach new parts to it.
             frmAlta.idRepuestoPedido = idPedido
             Call frmAlta.ShowDialog(CType(Me, IWin32Window))
+            frmAlta.Dispose()
             ' Reloads whatever the dialog result was, so added parts show up and the total is
             ' recomputed.
             llenarGrilla()
