@@ -77,7 +77,7 @@ Public Class frmEstadisticaListado
     Private Sub crearArchivoTXT()
         Try
             ' False overwrites the file on every preview.
-            Dim myWriter As New System.IO.StreamWriter(getCarpetaReportesTXTTemp() & GetDatosListadoEstadisticas, False)
+            Using myWriter As New System.IO.StreamWriter(getCarpetaReportesTXTTemp() & GetDatosListadoEstadisticas, False)
             Dim strSeparador As String = getSeparadorReportesTXT()
             Dim strLinea As String = "Detalle"
             strLinea &= strSeparador
@@ -97,9 +97,11 @@ Public Class frmEstadisticaListado
 
             Next
             myWriter.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             escribirLineaError(ex.message & Space(1) & Me.Name & Space(1) & "crearArchivoTXT")
+            Throw
         End Try
     End Sub
 
