@@ -67,6 +67,7 @@ Public Class frmEstadisticasGrafico
             conn = New NpgsqlConnection(strConn)
             comm = New NpgsqlCommand(query, conn)
             comm.Connection.Open()
+            Try
             ' With CloseConnection, closing the reader also closes the connection.
             reader = comm.ExecuteReader(CommandBehavior.CloseConnection)
 
@@ -94,7 +95,9 @@ Public Class frmEstadisticasGrafico
             Chart1.Series.Item(1).LabelFormat = "0"
 
             reader.Close()
+            Finally
             conn.Close()
+            End Try
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
