@@ -214,9 +214,7 @@ Public Class frmEstadisticasModelosHerramientas
             query = query & "date_part('month', o.fec_ingreso_orden) "
 
             query = query & "ORDER BY "
-            query = query & "to_char(o.fec_ingreso_orden, 'yy') "
-            query = query & "|| '/' || "
-            query = query & "date_part('month', o.fec_ingreso_orden) "
+            query = query & "MIN(o.fec_ingreso_orden) "
 
             Dim fGrafico As New frmEstadisticasGrafico
             fGrafico.query = query
