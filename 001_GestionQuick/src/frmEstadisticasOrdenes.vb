@@ -337,8 +337,9 @@ Public Class frmEstadisticasOrdenes
             query += "|| '/' || "
             query += "to_char(o.fec_ingreso_orden, 'yy') "
             query += " as " & Chr(34) & "Meses" & Chr(34) & ", "
-            ' numeromesano, for example "24/3" for March 2024, gives the rows their order. The
-            ' "Meses" label, such as "MAR/24", would only sort alphabetically.
+            ' numeromesano, for example "24/3" for March 2024, is kept alongside the label; the rows
+            ' are ordered by the earliest date in each month. The "Meses" label, such as
+            ' "MAR/24", would only sort alphabetically.
             query += "to_char(o.fec_ingreso_orden, 'yy') "
             query += "|| '/' || "
             query += "date_part('month', o.fec_ingreso_orden) "
@@ -385,9 +386,7 @@ Public Class frmEstadisticasOrdenes
             query += "|| '/' || "
             query += "date_part('month', o.fec_ingreso_orden) "
             query += "ORDER BY "
-            query += "to_char(o.fec_ingreso_orden, 'yy') "
-            query += "|| '/' || "
-            query += "date_part('month', o.fec_ingreso_orden) "
+            query += "MIN(o.fec_ingreso_orden) "
 
 
             Dim frmGrafico As New frmEstadisticasGrafico
