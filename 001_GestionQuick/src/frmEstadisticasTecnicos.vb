@@ -184,7 +184,7 @@ Public Class frmEstadisticasTecnicos
             query += "|| '/' || "
             query += "to_char(o.fec_ingreso_orden, 'yy') "
             query += " as ""Meses"", "
-            ' Grouping and ordering key in "yy/month" form, e.g. 24/3 for Mar/2024. It is kept
+            ' Grouping key in "yy/month" form, e.g. 24/3 for Mar/2024. It is kept
             ' apart from the Spanish label.
             query += "to_char(o.fec_ingreso_orden, 'yy') "
             query += "|| '/' || "
@@ -229,9 +229,7 @@ Public Class frmEstadisticasTecnicos
             query += "|| '/' || "
             query += "date_part('month', o.fec_ingreso_orden) "
             query += "ORDER BY "
-            query += "to_char(o.fec_ingreso_orden, 'yy') "
-            query += "|| '/' || "
-            query += "date_part('month', o.fec_ingreso_orden) "
+            query += "MIN(o.fec_ingreso_orden) "
 
             Dim frmGrafico As New frmEstadisticasGrafico
             frmGrafico.query = query
