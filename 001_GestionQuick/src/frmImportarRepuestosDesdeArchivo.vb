@@ -41,6 +41,8 @@ Public Class frmImportarRepuestosDesdeArchivo
                     If tieneRegistrosConsistentes = True Then
                         Me.lblPorcentaje.Text = "0 %"
                         Me.Grupo2Fase.Visible = True
+                    Else
+                        Me.Grupo2Fase.Visible = False
                     End If
                 End If
             End If
@@ -132,8 +134,13 @@ Public Class frmImportarRepuestosDesdeArchivo
             ' Stays False on every early exit, leaving the reason in strError.
             validarFila = False
 
-            ' Only the fields present are checked. A row with fewer than seven fields passes here
-            ' and fails later in actualizarDatos when a missing index is read.
+            ' A row with fewer than seven fields is rejected here, since actualizarDatos reads up
+            ' to index 6.
+            If fila.Length < 7 Then
+                strError = "CANTIDAD DE COLUMNAS INCORRECTA"
+                Exit Function
+            End If
+
             For Each Columna As String In fila
                 ' contCampo is 1-based, so it matches the column numbers quoted in strError.
                 ' Columns 4, 5 and 8 to 12 are accepted unchecked.
