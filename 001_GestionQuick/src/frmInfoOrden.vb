@@ -26,16 +26,16 @@ Public Class frmInfoOrden
 
             'Creo el set
             myDatasetItemsPresup.Tables.Add("Items")
-            ' These columns are added without a type, so they hold strings. Sorting the grid by "$
-            ' Total" is therefore textual, and "100.00" sorts before "20.00".
+            ' The "$ Total" column is typed as Double, so sorting the grid by it is numeric. The
+            ' other columns are added without a type and hold strings.
             myDatasetItemsPresup.Tables("Items").Columns.Add("Cantidad")
             myDatasetItemsPresup.Tables("Items").Columns.Add("Descripcion")
-            myDatasetItemsPresup.Tables("Items").Columns.Add("$ Total")
+            myDatasetItemsPresup.Tables("Items").Columns.Add("$ Total", GetType(Double))
 
             myDatasetItems.Tables.Add("Items")
             myDatasetItems.Tables("Items").Columns.Add("Cantidad")
             myDatasetItems.Tables("Items").Columns.Add("Descripcion")
-            myDatasetItems.Tables("Items").Columns.Add("$ Total")
+            myDatasetItems.Tables("Items").Columns.Add("$ Total", GetType(Double))
 
             ' The order must be loaded before any of the clsOrden getters below are read.
             clsOrden.getOrden(idOrden)
@@ -234,7 +234,7 @@ Public Class frmInfoOrden
                 If (Not IsDBNull(myDataset.Tables("TablaMultiple").Rows(i).Item("DesTarea"))) Then cadena = cadena & myDataset.Tables("TablaMultiple").Rows(i).Item("DesTarea")
                 If (Not IsDBNull(myDataset.Tables("TablaMultiple").Rows(i).Item("DesConcepto"))) Then cadena = cadena & myDataset.Tables("TablaMultiple").Rows(i).Item("DesConcepto")
 
-                ' The "$ Total" cell is stored as text formatted to two decimals. The running sum
+                ' The "$ Total" cell is stored as the total rounded to two decimals. The running sum
                 ' uses the unrounded value, so the grand total can differ by cents from the sum of
                 ' the lines shown.
                 myDatasetItemsPresup.Tables("Items").Rows.Add(myDataset.Tables("TablaMultiple").Rows(i).Item("Cantidad"), cadena, Format(CType(myDataset.Tables("TablaMultiple").Rows(i).Item("Total"), Double), "0.00"))
@@ -249,6 +249,7 @@ Public Class frmInfoOrden
             grillaPresupuesto.Columns(1).Width = 200
             grillaPresupuesto.Columns(2).Width = 80
             grillaPresupuesto.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            grillaPresupuesto.Columns(2).DefaultCellStyle.Format = "0.00"
 
             ' The order is loaded again for idOrden before its discount percentage is read.
             clsOrden.getOrden(idOrden)
@@ -313,6 +314,7 @@ Public Class frmInfoOrden
             grillaReparacion.Columns(1).Width = 200
             grillaReparacion.Columns(2).Width = 80
             grillaReparacion.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            grillaReparacion.Columns(2).DefaultCellStyle.Format = "0.00"
 
             clsOrden.getOrden(idOrden)
             txtporc_desc_orden.Text = Format(CDbl(clsOrden.getporc_desc_orden), "0.00")
@@ -416,6 +418,7 @@ Public Class frmInfoOrden
                 ' directly to idOrden of a new detail window.
                 myfrmInfo.idOrden = Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value
                 myfrmInfo.ShowDialog()
+                myfrmInfo.Dispose()
             End If
             Me.Cursor = Cursors.Default
 

@@ -403,7 +403,7 @@ Public Class OrdenesTests
                                Assert.Equal("Cantidad de Accesorios: 1", info.lblAccesoriosSeleccionados.Text)
                                Assert.Equal("S1", info.txtnro_serie.Text)
                                Assert.Equal(1, info.GrillaEstados.Rows.Count)
-                               Assert.Equal("Flete|100.00", info.grillaReparacion.Rows(0).Cells(1).Value & "|" & info.grillaReparacion.Rows(0).Cells(2).Value)
+                               Assert.Equal("Flete|100.00", info.grillaReparacion.Rows(0).Cells(1).Value & "|" & info.grillaReparacion.Rows(0).Cells(2).FormattedValue)
                                Assert.Equal("110.00", info.txtImporteTotal.Text)
                                Assert.Equal("Ordenes: 2", info.lblOrdenes.Text)
                                Elegir(info.Grilla, "ID", otra)
