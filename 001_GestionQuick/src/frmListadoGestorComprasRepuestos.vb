@@ -59,6 +59,7 @@ Public Class frmListadoGestorComprasRepuestos
             ' would pass the maximum and throw before the bar is reset.
             Me.BarraProgreso.Value = Me.BarraProgreso.Value + 2
 
+            Dim filtroAnterior As String = strFiltro
             strFiltro = " Filtros: "
             If Me.btnFechas.Checked = False Then
                 ' The dates use the pickers' Short format, which follows the system culture.
@@ -76,6 +77,7 @@ Public Class frmListadoGestorComprasRepuestos
                 If cboMarcas.ComboBox.SelectedValue = Nothing Then
                     MessageBox.Show("Seleccione bien la Marca. !!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Me.cboMarcas.Focus()
+                    strFiltro = filtroAnterior
                     Me.Cursor = Cursors.Default
                     ' Exit Sub skips the cursor reset after the Try block, so the cursor is
                     ' restored just above.
@@ -322,7 +324,7 @@ Public Class frmListadoGestorComprasRepuestos
     Private Sub crearArchivoTXT()
         Dim unRenglon As String
         Dim separador As String
-        Dim archi As System.IO.StreamWriter
+        Dim archi As System.IO.StreamWriter = Nothing
         Dim Regex As Object
         Try
             ' After FormD normalization an accented letter splits into its base letter and a
@@ -376,6 +378,8 @@ Public Class frmListadoGestorComprasRepuestos
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "crearArchivoTXT")
+        Finally
+            If archi IsNot Nothing Then archi.Close()
         End Try
     End Sub
 
