@@ -188,11 +188,12 @@ Public Class frmListadoHerramientas
 
             ' CurrentCell is Nothing when the grid is empty, so no detail window opens.
             If IsNothing(Grilla.CurrentCell) = False Then
-                Dim frmInfo As New frmInfoHerramienta
-                ' Cells(0) is taken by column index, not display order, so dragging columns does
-                ' not change which value is read as the ID.
-                frmInfo.idHerramienta = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
-                frmInfo.ShowDialog()
+                Using frmInfo As New frmInfoHerramienta
+                    ' Cells(0) is taken by column index, not display order, so dragging columns does
+                    ' not change which value is read as the ID.
+                    frmInfo.idHerramienta = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
+                    frmInfo.ShowDialog()
+                End Using
             End If
 
             Cursor = Cursors.Default
