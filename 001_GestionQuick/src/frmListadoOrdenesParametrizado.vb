@@ -336,6 +336,7 @@ Public Class frmListadoOrdenesParametrizado
                 ' ShowDialog blocks until the editor closes, so the current row is the same one
                 ' when the values are written back below.
                 frmEditarAbrir.ShowDialog()
+                frmEditarAbrir.Dispose()
 
                 ' This reloads by the "ID" column name, while the editor was opened with cell 0.
                 ' Both must refer to the order ID.
