@@ -248,6 +248,7 @@ Partial Public Class frmListadoRemitosCompras
 
                 ' The dialog is modal, so the cursor stays as a wait cursor until it closes.
                 frm.ShowDialog()
+                frm.Dispose()
             End If
 
             Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -268,6 +269,7 @@ Partial Public Class frmListadoRemitosCompras
             ' The grid is not reloaded after the dialog closes. A newly recorded note appears only
             ' on the next search.
             frm.ShowDialog()
+            frm.Dispose()
 
             Me.Cursor = System.Windows.Forms.Cursors.Default
         Catch ex As Exception
