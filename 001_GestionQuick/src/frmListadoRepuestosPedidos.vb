@@ -243,6 +243,7 @@ Public Class frmListadoRepuestosPedidos
                 Dim frm As New frmInfoRepuestoPedido
                 frm.idPedido = Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells("ID").Value
                 frm.ShowDialog()
+                frm.Dispose()
             End If
             Me.Cursor = Cursors.Default
         Catch ex As Exception
@@ -296,6 +297,7 @@ Public Class frmListadoRepuestosPedidos
                 Dim frm As New frmEditarRepuestoPedido
                 frm.idPedido = Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells("ID").Value
                 frm.ShowDialog()
+                frm.Dispose()
                 ' The list is reloaded whenever the edit dialog closes, whatever its result.
                 llenarGrilla()
             End If
