@@ -130,6 +130,7 @@ Public Class frmMenuPrincipal
             Dim frmFormularioLogin As New frmLogin
             frmFormularioLogin.esInicioDeSesion = False
             frmFormularioLogin.ShowDialog()
+            frmFormularioLogin.Dispose()
             ' Global_idOperario is read only after the modal login dialog has closed. Its value at
             ' that moment decides the user named in the title and the menus enabled.
             clsOperario.getOperario(Global_idOperario)
