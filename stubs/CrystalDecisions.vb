@@ -117,6 +117,16 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Sub PrintToPrinter(ByVal copias As Integer, ByVal intercalar As Boolean, ByVal desdePagina As Integer, ByVal hastaPagina As Integer)
         End Sub
 
+        ''' <summary>Unloads the report: the file and the formula are forgotten.</summary>
+        Public Sub Close()
+            FileName = ""
+            RecordSelectionFormula = ""
+        End Sub
+
+        Public Sub Dispose()
+            Close()
+        End Sub
+
         ''' <summary>What the viewer shows: the file, the formula, the parameters and the data.</summary>
         Public Function ToText() As String
             Dim texto As New System.Text.StringBuilder

@@ -22,7 +22,7 @@ Public Class frmReportes
     Private query As String
     ''' <summary>
     ''' Captured when the form is created, so Reloj_Tick can put the working folder back here every
-    ''' second while the form is open.
+    ''' second while the form is open, until the first failure.
     ''' </summary>
     Private directorioSistema As String = Directory.GetCurrentDirectory
 
@@ -64,6 +64,7 @@ Public Class frmReportes
 
                 Case Else
                     Me.Close()
+                    Exit Sub
             End Select
 
             setearServerDeReporte()
@@ -143,8 +144,18 @@ Public Class frmReportes
             Directory.SetCurrentDirectory(directorioSistema)
 
         Catch ex As Exception
+            Reloj.Stop()
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "Reloj_Tick")
         End Try
+    End Sub
+
+    Private Sub frmReportes_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If myReport IsNot Nothing Then
+            VistaPrevia.ReportSource = Nothing
+            myReport.Close()
+            myReport.Dispose()
+            myReport = Nothing
+        End If
     End Sub
 End Class
