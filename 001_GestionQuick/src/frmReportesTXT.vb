@@ -21,7 +21,8 @@ Public Class frmReportesTXT
     ' Private declarations must go here.
     Private myReport As ReportDocument
     ''' <summary>
-    ''' Taken when the form is created; Reloj_Tick restores it every second while the form is open.
+    ''' Taken when the form is created; Reloj_Tick restores it every second while the form is open,
+    ''' and stops after the first failure.
     ''' </summary>
     Private directorioSistema As String = System.IO.Directory.GetCurrentDirectory
 
@@ -52,6 +53,8 @@ Public Class frmReportesTXT
                     Me.strNombreArchivo = INIAccess.GetCarpetaReportesTXTTemp & INIAccess.GetDatosListadoStockRepuestos
                 Case Else
                     Me.Close()
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
             End Select
 
             ' Must run after strNombreArchivo is set above.
@@ -146,6 +149,15 @@ Public Class frmReportesTXT
     End Sub
 
 
+    Private Sub frmReportesTXT_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If myReport IsNot Nothing Then
+            VistaPrevia.ReportSource = Nothing
+            myReport.Close()
+            myReport.Dispose()
+            myReport = Nothing
+        End If
+    End Sub
+
     Private Sub btnImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
         Me.VistaPrevia.PrintReport()
     End Sub
@@ -158,6 +170,7 @@ Public Class frmReportesTXT
         Try
             System.IO.Directory.SetCurrentDirectory(Me.directorioSistema)
         Catch ex As Exception
+            Reloj.Stop()
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "Reloj_Tick")
         End Try
