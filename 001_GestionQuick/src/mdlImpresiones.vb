@@ -17,6 +17,7 @@ Module mdlImpresiones
         Try
             If mostrarVistaPRevia = False Then
 
+                If myReport IsNot Nothing Then myReport.Close() : myReport.Dispose()
                 myReport = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
                 ' idOrden is a Long, so the formula holds only digits, e.g. 1532 gives
                 ' "{viewOrden.id_orden} = 1532".
@@ -95,6 +96,7 @@ Module mdlImpresiones
         Try
             If mostrarVistaPRevia = False Then
 
+                If myReport IsNot Nothing Then myReport.Close() : myReport.Dispose()
                 myReport = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
                 query = "{viewOrden.id_orden} = " & idOrden
 
@@ -158,6 +160,7 @@ Module mdlImpresiones
         Try
             If mostrarVistaPrevia = False Then 'Imprimo
 
+                If myReport IsNot Nothing Then myReport.Close() : myReport.Dispose()
                 myReport = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
 
                 myReport.Load(INIAccess.GetCarpetaReportesTXT & INIAccess.GetReporteListadoClientes)
@@ -192,7 +195,7 @@ Module mdlImpresiones
                 ' below.
                 myReport.ParameterFields("Filtro").CurrentValues.AddValue(strFiltro)
 
-                myReport.PrintToPrinter(1, True, 1, 1)
+                myReport.PrintToPrinter(1, True, 0, 0)
 
             Else ''Vista Previa
                 Dim frmCRVListadoClientes As New frmReportesTXT
