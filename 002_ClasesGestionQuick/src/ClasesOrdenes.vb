@@ -638,7 +638,7 @@ Public Class clsOrdenes_Items
         'Consultar a la tabla.
         conPostgreSQL.consultas(query)
 
-        getImporteTotalOrden = CDbl(conPostgreSQL.getCampo("Importe"))
+        getImporteTotalOrden = CDbl(util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("Importe")))
         conPostgreSQL.closeConection()
     End Function
     ''' <summary>
