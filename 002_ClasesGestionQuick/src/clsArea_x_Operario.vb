@@ -30,6 +30,7 @@ Public Class clsArea_x_Operario
     Public Sub guardarArea_x_Operario()
         conPostgreSQL = New clsConectarPostgreSQL
         conPostgreSQL.openConection()
+        Try
         query = "INSERT INTO areas_x_operario "
         query = query & "(" & _
                   "fk_id_area, " & _
@@ -43,7 +44,9 @@ Public Class clsArea_x_Operario
                                  CStr(CLng(v_fk_id_operario)) & _
                                ") "
         conPostgreSQL.insercion(query)
-        conPostgreSQL.closeConection()
+        Finally
+            conPostgreSQL.closeConection()
+        End Try
     End Sub
     'FIN METODOS DE MANEJO DE DATOS
 
