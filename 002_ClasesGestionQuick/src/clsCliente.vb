@@ -75,7 +75,6 @@ Public Class clsCliente
         ' conPostgreSQL is not declared in this class, so every method here replaces the same
         ' shared connection object and closes it before returning.
         conPostgreSQL = New clsConectarPostgreSQL()
-        conPostgreSQL.openConection()
         query = "INSERT INTO clientes "
         query += "(cuit_cliente, "
         query += "des_cliente, "
@@ -120,6 +119,7 @@ Public Class clsCliente
         ' rounds decimal text; for example, "7.6" gives 8.
         query += "" & CLng(v_fk_id_cliente_categoria) & ", "
         query += "" & CLng(v_fk_id_tipo_iva) & ") "
+        conPostgreSQL.openConection()
         conPostgreSQL.insercion(query)
         conPostgreSQL.closeConection()
     End Sub
