@@ -94,12 +94,12 @@ Public Class clsClientes
         conPostgreSQL.openConection()
         query = "SELECT c.id_cliente AS ID, "
         query += "c.des_cliente "
-        ' In PostgreSQL, || with NULL gives NULL, so a missing phone or cell number makes the
-        ' whole Cliente value NULL.
+        ' In PostgreSQL, || with NULL gives NULL, so a missing phone or cell number is taken as
+        ' an empty string to keep the Cliente value.
         query += "|| ' - ' || "
-        query += "c.tel_cliente "
+        query += "COALESCE(c.tel_cliente, '') "
         query += "|| ' - ' || "
-        query += "c.cel_cliente "
+        query += "COALESCE(c.cel_cliente, '') "
         query += "AS ""Cliente"" "
         query += "FROM clientes AS c "
         query += "ORDER BY c.des_cliente "
