@@ -184,11 +184,9 @@ Public Class clsEstadisticas
         query += "to_char(o.fec_ingreso_orden, 'yy') "
         query += "|| '/' || "
         query += "date_part('month', o.fec_ingreso_orden) "
-        ' Ordering is on the numeromesano text, not on a date value.
+        ' Ordering is on the earliest intake date of each month, so months follow calendar order.
         query += "ORDER BY "
-        query += "to_char(o.fec_ingreso_orden, 'yy') "
-        query += "|| '/' || "
-        query += "date_part('month', o.fec_ingreso_orden) "
+        query += "MIN(o.fec_ingreso_orden) "
 
         Dim data As DataSet
         data = conPostgreSQL.consultas_DataSet(query)
@@ -356,9 +354,7 @@ Public Class clsEstadisticas
         query += "|| '/' || "
         query += "date_part('month', o.fec_ingreso_orden) "
         query += "ORDER BY "
-        query += "to_char(o.fec_ingreso_orden, 'yy') "
-        query += "|| '/' || "
-        query += "date_part('month', o.fec_ingreso_orden) "
+        query += "MIN(o.fec_ingreso_orden) "
 
         Dim data As DataSet
         data = conPostgreSQL.consultas_DataSet(query)
@@ -678,10 +674,8 @@ Public Class clsEstadisticas
         query += "|| '/' || "
         query += "date_part('month', o.fec_ingreso_orden) "
         query += "ORDER BY "
-        query += "to_char(o.fec_ingreso_orden, 'yy') "
-        query += "|| '/' || "
-        query += "date_part('month', o.fec_ingreso_orden) "
-        ' Unlike the other monthly series, this one is sorted descending on the numeromesano text.
+        query += "MIN(o.fec_ingreso_orden) "
+        ' Unlike the other monthly series, this one is sorted descending.
         query += "DESC "
 
         Dim data As DataSet
