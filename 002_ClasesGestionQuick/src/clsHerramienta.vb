@@ -375,7 +375,7 @@ Public Class clsHerramienta
     End Function
 
     ''' <summary>
-    ''' Adds the vendor to the match. The row being updated is not excluded, so it can match itself.
+    ''' Adds the vendor to the match. The row being updated is excluded, so it cannot match itself.
     ''' </summary>
     Public Function esHerramientaRepetidaActualizar(ByVal nro_fac_herramienta As String, ByVal idCasaVenta As Long, ByVal idHerramientaModelo As Long, ByVal id_herramienta As Long) As Boolean
         conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL
@@ -386,6 +386,7 @@ Public Class clsHerramienta
         query += "WHERE (nro_fac_herramienta = '" & textoSQL(nro_fac_herramienta) & "') "
         query += "AND (fk_id_casa_de_venta = " & idCasaVenta & ") "
         query += "AND (fk_id_herramienta_modelo = " & idHerramientaModelo & ") "
+        query += "AND (id_herramienta <> " & id_herramienta & ") "
 
         conPostgreSQL.consultas(query)
         If conPostgreSQL.estaVacio Then
