@@ -62,7 +62,6 @@ Public Class clsHerramienta_Modelo
     Public Sub guardarHerramientaModelo()
 
         conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL()
-        conPostgreSQL.openConection()
 
         query = "INSERT INTO herramientas_modelos "
         query += "(cod_herramienta_modelo, "       '1
@@ -87,6 +86,7 @@ Public Class clsHerramienta_Modelo
         query += "" & CLng(v_fk_id_herramienta_modelo_marca) & ", " '7
         query += "" & CLng(v_fk_id_herramienta_modelo_uso) & ") " '8
 
+        conPostgreSQL.openConection()
         conPostgreSQL.insercion(query)
         conPostgreSQL.closeConection()
 
@@ -140,7 +140,6 @@ Public Class clsHerramienta_Modelo
     Public Sub actualizarHerramientaModelo(ByVal idHerramientaModelo As Long)
 
         conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL()
-        conPostgreSQL.openConection()
         query = "UPDATE herramientas_modelos "
         query += "SET cod_herramienta_modelo = '" & textoSQL(v_cod_herramienta_modelo) & "', "
         query += "des_herramienta_modelo = '" & textoSQL(v_des_herramienta_modelo) & "', "
@@ -152,6 +151,7 @@ Public Class clsHerramienta_Modelo
         query += "fk_id_herramienta_modelo_uso = " & CLng(v_fk_id_herramienta_modelo_uso) & " "
         query += "WHERE (id_herramienta_modelo = " & idHerramientaModelo & ")"
 
+        conPostgreSQL.openConection()
         conPostgreSQL.actualizacion(query)
         conPostgreSQL.closeConection()
 
