@@ -25,6 +25,7 @@ Public Class clsItem_Remito_Compra
 
         conPostgreSQL = New clsConectarPostgreSQL
         conPostgreSQL.openConection()
+        Try
 
         query = "INSERT INTO Items_Remitos_Compras "
 
@@ -34,11 +35,13 @@ Public Class clsItem_Remito_Compra
         ' CDbl and CLng throw InvalidCastException on an empty string, as left by
         ' nuevoItem_Remito_Compra, so both setters must run first. The id comes from the column
         ' default.
-        query &= "VALUES (" & CDbl(v_can_item_remito_compra) & ", "
+        query &= "VALUES (" & CDbl(v_can_item_remito_compra).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         query &= "" & CLng(v_fk_id_remito_compra) & ") "
 
         conPostgreSQL.insercion(query)
+        Finally
         conPostgreSQL.closeConection()
+        End Try
 
     End Sub
 
