@@ -131,7 +131,6 @@ Public Class clsOrden
     'Realizará un INSERT de la nueva orden  
     Public Sub guardarOrden()
         conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL()
-        conPostgreSQL.openConection()
         query = "INSERT INTO ordenes "
         query = query + "(fk_id_herramienta, "
         query = query + "fk_id_cliente, "
@@ -158,6 +157,7 @@ Public Class clsOrden
         query = query + "'" & textoSQL(v_des_orden_tipo_de_servicio_inicial) & "', "
         query = query + "'" & textoSQL(v_obs_orden) & "', "
         query = query + "'" & textoSQL(v_diag_cliente_orden) & "') "
+        conPostgreSQL.openConection()
         conPostgreSQL.insercion(query)
         conPostgreSQL.closeConection()
 
@@ -257,9 +257,9 @@ Public Class clsOrden
         conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL()
         conPostgreSQL.openConection()
         query = "UPDATE ordenes "
-        ' CStr formats the Double with the current culture. The statement reads as a plain numeric
-        ' literal only where the decimal separator is a period.
-        query = query + "SET porc_desc_presupuesto = " & CStr(porcPresupuesto) & " "
+        ' The Double is formatted with the invariant culture, so the statement always reads as a
+        ' plain numeric literal with a period as decimal separator.
+        query = query + "SET porc_desc_presupuesto = " & porcPresupuesto.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
         query = query + "WHERE (id_orden = " & CStr(idOrden) & ")"
         conPostgreSQL.actualizacion(query)
         conPostgreSQL.closeConection()
@@ -270,7 +270,7 @@ Public Class clsOrden
         conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL()
         conPostgreSQL.openConection()
         query = "UPDATE ordenes "
-        query = query + "SET porc_desc_orden = " & CStr(porc) & " "
+        query = query + "SET porc_desc_orden = " & porc.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
         query = query + "WHERE (id_orden = " & CStr(idOrden) & ")"
         conPostgreSQL.actualizacion(query)
         conPostgreSQL.closeConection()
@@ -347,8 +347,8 @@ Public Class clsOrden
         query = query + "diag_tecnico_orden = '" & textoSQL(Trim(v_diag_tecnico_orden)) & "', "
         ' CDbl raises an exception on an empty string, which is what nuevaOrden leaves here, so
         ' imp_senia_orden must be set or loaded first. The number is turned into text using the
-        ' current culture.
-        query = query + "imp_senia_orden = " & CDbl(v_imp_senia_orden) & ", "
+        ' invariant culture.
+        query = query + "imp_senia_orden = " & CDbl(v_imp_senia_orden).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         ' An empty date field, as left by nuevaOrden, clears the column to NULL. The date setters
         ' cannot produce an empty value because CDate rejects "".
         If v_fec_reparado_orden = "" Then
