@@ -47,6 +47,7 @@ Public Class clsOrden_Concepto_x_Item
     Public Sub guardarOrdenConcepto_x_Item()
         conPostgreSQL = New clsConectarPostgreSQL
         conPostgreSQL.openConection()
+        Try
 
         'Inserto la nueva relacion
         query = "INSERT INTO ordenes_conceptos_x_items "
@@ -59,7 +60,9 @@ Public Class clsOrden_Concepto_x_Item
 
         conPostgreSQL.insercion(query)
 
+        Finally
         conPostgreSQL.closeConection()
+        End Try
     End Sub
 
     '********************************************************************************************************************
