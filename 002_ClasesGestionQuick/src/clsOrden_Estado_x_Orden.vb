@@ -61,6 +61,7 @@ Public Class clsOrden_Estado_x_Orden
     Public Sub guardarOrdenEstado_x_Orden()
         conPostgreSQL = New clsConectarPostgreSQL
         conPostgreSQL.openConection()
+        Try
 
         query = "INSERT INTO ordenes_estados_x_ordenes "
         query = query + "(fk_id_orden, "
@@ -69,7 +70,7 @@ Public Class clsOrden_Estado_x_Orden
         query = query + "fk_id_orden_tipo_de_servicio, "
         query = query + "fk_id_orden_estado) "
         ' CLng throws InvalidCastException on an empty or non-numeric id. In that case no query is
-        ' built and the opened connection is not closed by this method.
+        ' built, and the opened connection is still closed before the exception leaves this method.
         query = query + "VALUES (" & CLng(v_fk_id_orden) & ", "
         query = query + "" & CLng(v_fk_id_operario) & ", "
         ' The date goes in as quoted text, already formatted by setfec_orden_estado_x_orden. If it
@@ -79,7 +80,9 @@ Public Class clsOrden_Estado_x_Orden
         query = query + "" & CLng(v_fk_id_orden_estado) & ") "
 
         conPostgreSQL.insercion(query)
+        Finally
         conPostgreSQL.closeConection()
+        End Try
     End Sub
 
 #End Region
