@@ -67,6 +67,7 @@ Public Class clsOrden_Item
 
         conPostgreSQL = New clsConectarPostgreSQL
         conPostgreSQL.openConection()
+        Try
 
         query = "INSERT INTO Ordenes_Items "
         query = query + "(cantidad_orden_item, "
@@ -74,17 +75,19 @@ Public Class clsOrden_Item
         query = query + "precio_neto_orden_item, "
         query = query + "es_presupuesto, "
         query = query + "fk_id_orden) "
-        ' Doubles are turned into text by the current culture. The SQL needs a point as the
+        ' Doubles are turned into text with the invariant culture. The SQL needs a point as the
         ' decimal separator, so 2.5 must not render as 2,5.
-        query = query + "VALUES (" & CDbl(v_cantidad_orden_item) & ", "
-        query = query + "" & CDbl(v_porc_iva_orden_item) & ", "
-        query = query + "" & CDbl(v_precio_neto_orden_item) & ", "
+        query = query + "VALUES (" & CDbl(v_cantidad_orden_item).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        query = query + "" & CDbl(v_porc_iva_orden_item).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        query = query + "" & CDbl(v_precio_neto_orden_item).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         ' es_presupuesto is stored as given. getSumaItems and eliminarOrdenItem_x_idOrden compare
         ' it with 'True' or 'False', so it must be stored in that form to be found.
         query = query + "'" & Replace(v_es_presupuesto, "'", "''") & "', "
         query = query + "" & CLng(v_fk_id_orden) & ") "
         conPostgreSQL.insercion(query)
-        conPostgreSQL.closeConection()
+        Finally
+            conPostgreSQL.closeConection()
+        End Try
     End Sub
 
 #End Region
