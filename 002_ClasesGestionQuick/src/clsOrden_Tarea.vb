@@ -38,8 +38,8 @@ Public Class clsOrden_Tarea
         query = query & "VALUES ('" & Replace(v_des_orden_tarea, "'", "''") & "', "
         ' CDbl throws on an empty or non-numeric string, so both numeric setters must have
         ' received numbers before this runs.
-        query = query & "" & CDbl(v_porc_iva_orden_tarea) & ", "
-        query = query & "" & CDbl(v_precio_neto_orden_tarea) & ") "
+        query = query & "" & CDbl(v_porc_iva_orden_tarea).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        query = query & "" & CDbl(v_precio_neto_orden_tarea).ToString(System.Globalization.CultureInfo.InvariantCulture) & ") "
         conPostgreSQL.insercion(query)
         conPostgreSQL.closeConection()
 
@@ -52,8 +52,8 @@ Public Class clsOrden_Tarea
         query = ""
         query = query & "UPDATE Ordenes_Tareas "
         query = query & "SET des_orden_tarea = '" & Replace(v_des_orden_tarea, "'", "''") & "', "
-        query = query & "porc_iva_orden_tarea = " & CDbl(v_porc_iva_orden_tarea) & ", "
-        query = query & "precio_neto_orden_tarea = " & CDbl(v_precio_neto_orden_tarea) & " "
+        query = query & "porc_iva_orden_tarea = " & CDbl(v_porc_iva_orden_tarea).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        query = query & "precio_neto_orden_tarea = " & CDbl(v_precio_neto_orden_tarea).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
         query = query & "WHERE (id_orden_tarea = " & idOrdenTarea & ")"
         conPostgreSQL.actualizacion(query)
         conPostgreSQL.closeConection()
