@@ -48,6 +48,7 @@ Public Class clsOrdenes
 		' Lists orders with their budget and repair totals. Every filter is optional, and empty
 		' text or 0 leaves it out.
 		conPostgreSQL.openConection()
+		Try
 
 		'Query
 		query = "SELECT o.id_orden AS ""ID"", "
@@ -219,8 +220,10 @@ Public Class clsOrdenes
 
 		'Devuelvo el DataSet
 		Dim ds As DataSet = conPostgreSQL.consultas_DataSet(query)
-		conPostgreSQL.closeConection()
 		Return ds
+		Finally
+		conPostgreSQL.closeConection()
+		End Try
 
 	End Function
 
@@ -254,6 +257,7 @@ Public Class clsOrdenes
 		' five order dates has its own optional range, applied only when both of its bounds are
 		' given.
 		conPostgreSQL.openConection()
+		Try
 
 		'Query
 		query = "SELECT o.id_orden AS ""ID"", "
@@ -386,8 +390,8 @@ Public Class clsOrdenes
 
 		'Filtro Fecha Ingreso
 		If (Not fechaDesdeIngreso = "") And (Not fechaHastaIngreso = "") Then
-			fechaDesdeIngreso = Format(CDate(fechaDesdeIngreso), "yyyy-MM-dd") & " 00:01"
-			fechaHastaIngreso = Format(CDate(fechaHastaIngreso), "yyyy-MM-dd") & " 23:59"
+			fechaDesdeIngreso = Format(CDate(fechaDesdeIngreso), "yyyy-MM-dd") & " 00:00:00"
+			fechaHastaIngreso = Format(CDate(fechaHastaIngreso), "yyyy-MM-dd") & " 23:59:59"
 
 			query += "AND (o.fec_ingreso_orden BETWEEN '" & fechaDesdeIngreso & "' AND '" & fechaHastaIngreso & "') "
 
@@ -463,8 +467,10 @@ Public Class clsOrdenes
 
 		'Devuelvo el DataSet
 		Dim ds As DataSet = conPostgreSQL.consultas_DataSet(query)
-		conPostgreSQL.closeConection()
 		Return ds
+		Finally
+		conPostgreSQL.closeConection()
+		End Try
 
 	End Function
 
@@ -487,6 +493,7 @@ Public Class clsOrdenes
 		' by entry date within each priority. The date range applies to the promised date, not the
 		' entry date.
 		conPostgreSQL.openConection()
+		Try
 
 		'Query
 		query = "SELECT o.id_orden AS ""ID"", "
@@ -560,9 +567,11 @@ Public Class clsOrdenes
 
 		'Devuelvo el DataSet
 		Dim ds As DataSet = conPostgreSQL.consultas_DataSet(query)
-		conPostgreSQL.closeConection()
 
 		Return ds
+		Finally
+		conPostgreSQL.closeConection()
+		End Try
 
 	End Function
 
@@ -625,6 +634,7 @@ Public Class clsOrdenes
 		'Declaro una conexion a la clase
 		conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL
 		conPostgreSQL.openConection()
+		Try
 
 		'Query
 		query = "SELECT COUNT(o.id_orden) AS Cantidad "
@@ -646,9 +656,10 @@ Public Class clsOrdenes
 			valor = CLng(util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("Cantidad")))
 		End If
 
-		conPostgreSQL.closeConection()
-
 		Return valor
+		Finally
+		conPostgreSQL.closeConection()
+		End Try
 
 	End Function
 
