@@ -58,6 +58,7 @@ Public Class clsProveedor
     Public Sub guardarProveedor()
         conPostgreSQL = New clsConectarPostgreSQL()
         Call conPostgreSQL.openConection()
+        Try
 
         query = "INSERT INTO proveedores "
         query = query & "(cuit_proveedor, "
@@ -91,7 +92,9 @@ Public Class clsProveedor
 
         Call conPostgreSQL.insercion(query)
 
-        Call conPostgreSQL.closeConection()
+        Finally
+            Call conPostgreSQL.closeConection()
+        End Try
     End Sub
 
     Public Function getMensajedeError() As String
@@ -164,6 +167,7 @@ Public Class clsProveedor
     Public Sub actualizarProveedor(ByVal idProveedor As Long)
         conPostgreSQL = New clsConectarPostgreSQL()
         Call conPostgreSQL.openConection()
+        Try
 
         query = "UPDATE proveedores "
         query = query & "SET cuit_proveedor = '" & textoSQL(v_cuit_proveedor) & "', "
@@ -183,7 +187,9 @@ Public Class clsProveedor
 
         Call conPostgreSQL.actualizacion(query)
 
-        Call conPostgreSQL.closeConection()
+        Finally
+            Call conPostgreSQL.closeConection()
+        End Try
     End Sub
 
     Public Function getid_proveedor() As String
