@@ -25,9 +25,9 @@ Public Class clsRemito_Compra
     ' inicializa las variables con valores vacios 
     ' ============================================================================================
     Public Sub nuevoRemito_Compra()
-        ' Status and supplier name are not reset here, so they keep whatever getRemito_Compra last
-        ' loaded.
         v_id_remito_compra = ""
+        v_estado_remito_compra = ""
+        v_des_proveedor = ""
         v_fec_remito_compra = ""
         v_nro_suc_remito_compra = ""
         v_nro_remito_compra = ""
@@ -41,9 +41,6 @@ Public Class clsRemito_Compra
     ' ============================================================================================
     Public Sub guardarRemito_Compra()
         ' Each call opens its own connection and closes it once the statement has run.
-        conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL()
-        conPostgreSQL.openConection()
-
         query = "INSERT INTO Remitos_Compras "
         query += "(fec_remito_compra, "
         query += "nro_remito_compra, "
@@ -65,6 +62,8 @@ Public Class clsRemito_Compra
         query += "'activo', "
         query += "" & CLng(v_fk_id_proveedor) & ") "
 
+        conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL()
+        conPostgreSQL.openConection()
         conPostgreSQL.insercion(query)
         conPostgreSQL.closeConection()
     End Sub
