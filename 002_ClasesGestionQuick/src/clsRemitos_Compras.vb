@@ -81,6 +81,7 @@ Public Class clsRemitos_Compras
 
         conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL()
         conPostgreSQL.openConection()
+        Try
 
         query = "SELECT "
         ' The aliases become the DataSet column names, so renaming one changes the column that
@@ -123,7 +124,9 @@ Public Class clsRemitos_Compras
 
         getRemitos_Compras_DataSet = conPostgreSQL.consultas_DataSet(query)
 
-        conPostgreSQL.closeConection()
+        Finally
+            conPostgreSQL.closeConection()
+        End Try
     End Function
 
 
