@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Imports System.Globalization
 ''' <summary>
 ''' Holds one spare part as strings and runs its catalogue queries. Every method that touches the
 ''' database opens a new connection and closes it before returning.
@@ -42,6 +43,7 @@ Public Class clsRepuesto
         ' id_repuesto.
         conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL
         conPostgreSQL.openConection()
+        Try
 
         Me.query = "INSERT INTO repuestos "
         Me.query += "(cod_repuesto, "
@@ -59,18 +61,20 @@ Public Class clsRepuesto
         Me.query += "'" & escaparTexto(Me.v_des_repuesto) & "', "
         ' Numeric fields must hold text that CDbl or CLng can convert. An empty string, as left by
         ' nuevoRepuesto, throws before anything reaches the database.
-        Me.query += "" & CDbl(Me.v_costo_neto_repuesto) & ", "
-        Me.query += "" & CDbl(Me.v_precio_neto_repuesto) & ", "
-        Me.query += "" & CDbl(Me.v_porc_iva_repuesto) & ", "
+        Me.query += "" & CDbl(Me.v_costo_neto_repuesto).ToString(CultureInfo.InvariantCulture) & ", "
+        Me.query += "" & CDbl(Me.v_precio_neto_repuesto).ToString(CultureInfo.InvariantCulture) & ", "
+        Me.query += "" & CDbl(Me.v_porc_iva_repuesto).ToString(CultureInfo.InvariantCulture) & ", "
         Me.query += "" & CLng(Me.v_fk_id_repuesto_marca) & ", "
         Me.query += "'" & escaparTexto(Me.v_ubi_estanteria_repuesto) & "', "
         Me.query += "'" & escaparTexto(Me.v_ubi_fila_repuesto) & "', "
         Me.query += "'" & escaparTexto(Me.v_ubi_columna_repuesto) & "', "
-        Me.query += "" & CDbl(Me.v_stock_min_repuesto) & ", "
-        Me.query += "" & CDbl(Me.v_stock_ide_repuesto) & ") "
+        Me.query += "" & CDbl(Me.v_stock_min_repuesto).ToString(CultureInfo.InvariantCulture) & ", "
+        Me.query += "" & CDbl(Me.v_stock_ide_repuesto).ToString(CultureInfo.InvariantCulture) & ") "
 
         conPostgreSQL.insercion(query)
-        conPostgreSQL.closeConection()
+        Finally
+            conPostgreSQL.closeConection()
+        End Try
     End Sub
 
 
@@ -154,12 +158,12 @@ Public Class clsRepuesto
         query += "ubi_columna_repuesto = '" & escaparTexto(v_ubi_columna_repuesto) & "', "
         query += "ubi_fila_repuesto = '" & escaparTexto(v_ubi_fila_repuesto) & "', "
         query += "ubi_estanteria_repuesto = '" & escaparTexto(v_ubi_estanteria_repuesto) & "', "
-        query += "costo_neto_repuesto = " & CDbl(v_costo_neto_repuesto) & ", "
-        query += "precio_neto_repuesto = " & CDbl(v_precio_neto_repuesto) & ", "
-        query += "porc_iva_repuesto = " & CDbl(v_porc_iva_repuesto) & ", "
+        query += "costo_neto_repuesto = " & CDbl(v_costo_neto_repuesto).ToString(CultureInfo.InvariantCulture) & ", "
+        query += "precio_neto_repuesto = " & CDbl(v_precio_neto_repuesto).ToString(CultureInfo.InvariantCulture) & ", "
+        query += "porc_iva_repuesto = " & CDbl(v_porc_iva_repuesto).ToString(CultureInfo.InvariantCulture) & ", "
         query += "fk_id_repuesto_marca = " & CLng(v_fk_id_repuesto_marca) & ", "
-        query += "stock_min_repuesto = " & CDbl(v_stock_min_repuesto) & ", "
-        query += "stock_ide_repuesto = " & CDbl(v_stock_ide_repuesto) & " "
+        query += "stock_min_repuesto = " & CDbl(v_stock_min_repuesto).ToString(CultureInfo.InvariantCulture) & ", "
+        query += "stock_ide_repuesto = " & CDbl(v_stock_ide_repuesto).ToString(CultureInfo.InvariantCulture) & " "
         ' Only the row with this id is changed. A nonexistent id updates nothing.
         query += "WHERE (id_repuesto = " & (idRepuesto) & ")"
 
@@ -175,9 +179,9 @@ Public Class clsRepuesto
 
         query = "UPDATE repuestos "
         query += "SET des_repuesto = '" & escaparTexto(v_des_repuesto) & "', "
-        query += "costo_neto_repuesto = " & CDbl(v_costo_neto_repuesto) & ", "
-        query += "precio_neto_repuesto = " & CDbl(v_precio_neto_repuesto) & ", "
-        query += "porc_iva_repuesto = " & CDbl(v_porc_iva_repuesto) & " "
+        query += "costo_neto_repuesto = " & CDbl(v_costo_neto_repuesto).ToString(CultureInfo.InvariantCulture) & ", "
+        query += "precio_neto_repuesto = " & CDbl(v_precio_neto_repuesto).ToString(CultureInfo.InvariantCulture) & ", "
+        query += "porc_iva_repuesto = " & CDbl(v_porc_iva_repuesto).ToString(CultureInfo.InvariantCulture) & " "
         query += "WHERE (cod_repuesto = '" & escaparTexto(codRepuesto) & "')"
 
         conPostgreSQL.actualizacion(query)
@@ -310,7 +314,7 @@ Public Class clsRepuesto
         ' Every part of the brand is raised by porc percent of its own price. 200 with porc 10
         ' becomes 200 + 10 * 200 / 100 = 220. A negative porc lowers prices. Running it twice
         ' compounds: 200, then 220, then 242.
-        Me.query += "precio_neto_repuesto = precio_neto_repuesto + (" & porc & " * precio_neto_repuesto / 100) "
+        Me.query += "precio_neto_repuesto = precio_neto_repuesto + (" & porc.ToString(CultureInfo.InvariantCulture) & " * precio_neto_repuesto / 100) "
         Me.query += "WHERE "
         ' All parts of the brand are changed at once, with no per-part filter.
         Me.query += "fk_id_repuesto_marca = " & idMarca & " "
