@@ -62,7 +62,7 @@ Public Class clsRepuesto_Ajuste_Stock
         ' CDbl and CLng throw InvalidCastException on an empty or non-numeric string. Quantity,
         ' operator and part must all be set before saving, and an object just cleared by
         ' nuevoRepuestoAjustesStock cannot be saved as it is.
-        query = query & "" & CDbl(v_can_repuesto_ajuste_stock) & ", "
+        query = query & "" & CDbl(v_can_repuesto_ajuste_stock).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         ' Single quotes are doubled so the description stays inside its literal. A text like 4'
         ' hose goes in as 4'' hose.
         query = query & "'" & Replace(v_des_repuesto_ajuste_stock, "'", "''") & "', "
@@ -121,7 +121,7 @@ Public Class clsRepuesto_Ajuste_Stock
         'Paso3: Armo y Ejecuto la Consulta SQL
         query = "UPDATE repuestos_ajustes_stock "
         query = query & "SET fec_repuesto_ajuste_stock  = '" & v_fec_repuesto_ajuste_stock & "', "
-        query = query & "can_repuesto_ajuste_stock  = " & CDbl(v_can_repuesto_ajuste_stock) & ", "
+        query = query & "can_repuesto_ajuste_stock  = " & CDbl(v_can_repuesto_ajuste_stock).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         query = query & "des_repuesto_ajuste_stock  = '" & Replace(v_des_repuesto_ajuste_stock, "'", "''") & "', "
         ' Only the date, quantity, description and operator are written. The part of an adjustment
         ' is never changed here, whatever setfk_id_repuesto holds.
@@ -201,10 +201,10 @@ Public Class clsRepuesto_Ajuste_Stock
         v_fec_repuesto_ajuste_stock = util.obtenerValorNoNulo(conPostgreSQL.getCampo("fec_repuesto_ajuste_stock"))
         v_des_repuesto = util.obtenerValorNoNulo(conPostgreSQL.getCampo("des_repuesto"))
         v_can_repuesto_ajuste_stock = util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("can_repuesto_ajuste_stock"))
-        v_des_repuesto_ajuste_stock = util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("des_repuesto_ajuste_stock"))
+        v_des_repuesto_ajuste_stock = util.obtenerValorNoNulo(conPostgreSQL.getCampo("des_repuesto_ajuste_stock"))
         v_fk_id_repuesto = util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("fk_id_repuesto"))
         v_fk_id_operario = util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("fk_id_operario"))
-        v_des_operario = util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("des_operario"))
+        v_des_operario = util.obtenerValorNoNulo(conPostgreSQL.getCampo("des_operario"))
 
     End Sub
 
