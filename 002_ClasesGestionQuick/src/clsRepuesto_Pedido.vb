@@ -30,6 +30,7 @@ Public Class clsRepuesto_Pedido
     Public Sub guardarRepuestoPedido()
         conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL
         conPostgreSQL.openConection()
+        Try
         Me.query = "INSERT INTO repuestos_pedidos "
         Me.query &= "(fec_repuesto_pedido, "
         Me.query &= "des_repuesto_pedido, "
@@ -39,10 +40,12 @@ Public Class clsRepuesto_Pedido
         ' Single quotes are doubled so the description stays inside its SQL literal. For example,
         ' 5' hose becomes '5'' hose'.
         Me.query &= "'" & Replace(Me.v_des_repuesto_pedido, "'", "''") & "', "
-        Me.query &= "" & CDbl(Me.v_porc_desc_repuesto_pedido) & ", "
+        Me.query &= "" & CDbl(Me.v_porc_desc_repuesto_pedido).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         Me.query &= "" & CLng(Me.v_fk_id_operario) & ") "
         conPostgreSQL.insercion(Me.query)
+        Finally
         conPostgreSQL.closeConection()
+        End Try
     End Sub
 
     Public Function getMensajedeError() As String
@@ -77,7 +80,7 @@ Public Class clsRepuesto_Pedido
         Me.query &= "SET fec_repuesto_pedido  = '" & Me.v_fec_repuesto_pedido & "', "
         Me.query &= "des_repuesto_pedido  = '" & Replace(Me.v_des_repuesto_pedido, "'", "''") & "', "
         Me.query &= "fk_id_operario  = " & CLng(Me.v_fk_id_operario) & ", "
-        Me.query &= "porc_desc_repuesto_pedido  = " & CDbl(Me.v_porc_desc_repuesto_pedido) & " "
+        Me.query &= "porc_desc_repuesto_pedido  = " & CDbl(Me.v_porc_desc_repuesto_pedido).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
         Me.query &= "WHERE (id_repuesto_pedido  = " & idRepuestoPedido & ")"
         conPostgreSQL.actualizacion(Me.query)
         conPostgreSQL.closeConection()
