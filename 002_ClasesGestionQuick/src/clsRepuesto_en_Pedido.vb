@@ -44,7 +44,6 @@ Public Class clsRepuesto_en_Pedido
     Public Sub guardarRepuesto_en_Pedido()
 
         conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL 'Create object for connect to postgres
-        conPostgreSQL.openConection() 'open conexion
 
 
         query = "INSERT INTO Repuestos_en_Pedidos "
@@ -57,11 +56,12 @@ Public Class clsRepuesto_en_Pedido
         ' Quantity, net price and VAT percentage pass through CDbl, so each must hold a number
         ' before saving. Their setters store the text unchecked.
         query = query & "VALUES (" & CLng(v_fk_id_repuesto) & ", "
-        query = query & "" & CDbl(v_can_repuesto) & ", "
+        query = query & "" & CDbl(v_can_repuesto).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         query = query & "'" & v_fec_repuesto_en_pedido & "', "
-        query = query & "" & CDbl(v_precio_neto_repuesto) & ", "
-        query = query & "" & CDbl(v_porc_iva_repuesto) & ", "
+        query = query & "" & CDbl(v_precio_neto_repuesto).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        query = query & "" & CDbl(v_porc_iva_repuesto).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         query = query & "" & CLng(v_fk_id_repuesto_pedido) & ") "
+        conPostgreSQL.openConection() 'open conexion
         conPostgreSQL.insercion(query) 'execute query
         conPostgreSQL.closeConection() 'close connection
 
@@ -126,6 +126,7 @@ Public Class clsRepuesto_en_Pedido
         query = query & "rp.fec_repuesto_en_pedido, "
         query = query & "rp.precio_neto_repuesto, "
         query = query & "rp.porc_iva_repuesto, "
+        query = query & "r.cod_repuesto, "
         query = query & "r.des_repuesto "
         query = query & "FROM Repuestos_en_Pedidos AS rp, "
         query = query & "Repuestos AS r "
@@ -143,6 +144,7 @@ Public Class clsRepuesto_en_Pedido
         v_fk_id_repuesto = util.obtenerValorNoNulo(conPostgreSQL.getCampo("fk_id_repuesto"))
         v_fk_id_repuesto_pedido = util.obtenerValorNoNulo(conPostgreSQL.getCampo("fk_id_repuesto_pedido"))
         v_des_repuesto = util.obtenerValorNoNulo(conPostgreSQL.getCampo("des_repuesto"))
+        v_cod_repuesto = util.obtenerValorNoNulo(conPostgreSQL.getCampo("cod_repuesto"))
         v_fec_repuesto_en_pedido = util.obtenerValorNoNulo(conPostgreSQL.getCampo("fec_repuesto_en_pedido"))
         v_can_repuesto = util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("can_repuesto"))
         v_porc_iva_repuesto = util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("porc_iva_repuesto"))
