@@ -136,13 +136,17 @@ Public Class clsRepuestos
     Public Function getRepuestos_para_GestorCompras_DataSet(Optional ByVal fechaDesde As String = "", Optional ByVal fechaHasta As String = "", Optional ByVal FiltroRepuesto As String = "", Optional ByVal FiltroIDMarca As Long = 0, Optional ByVal FiltroConMovimientos As Boolean = False, Optional ByVal FiltroSoloPedido As Boolean = False) As DataSet
         conPostgreSQL = New clsConectarPostgreSQL
         conPostgreSQL.openConection()
+        Try
 
-        ' Dates are widened only when both are given, from the first to the last second of each
-        ' day, so a one-day range covers that whole day. CDate parses with the current culture and
-        ' throws on text it cannot read.
+        ' Dates are widened from the first to the last second of each day, so a one-day range
+        ' covers that whole day; a start with no end leaves the range open. CDate parses with the
+        ' current culture and throws on text it cannot read.
         If fechaDesde <> "" And fechaHasta <> "" Then
             fechaDesde = Format(CDate(fechaDesde), "yyyy-MM-dd") & " 00:00:00"
             fechaHasta = Format(CDate(fechaHasta), "yyyy-MM-dd") & " 23:59:59"
+        ElseIf fechaDesde <> "" Then
+            fechaDesde = Format(CDate(fechaDesde), "yyyy-MM-dd") & " 00:00:00"
+            fechaHasta = "infinity"
         End If
         fechaDesde = EscaparTexto(fechaDesde)
         fechaHasta = EscaparTexto(fechaHasta)
@@ -519,8 +523,10 @@ Public Class clsRepuestos
         & "ORDER BY r.cod_repuesto "
 
         Dim ds As DataSet = conPostgreSQL.consultas_DataSet(query)
-        conPostgreSQL.closeConection()
         Return ds
+        Finally
+            conPostgreSQL.closeConection()
+        End Try
     End Function
 
     Public Function getRepuestos_Combo_DataSet() As DataSet
