@@ -32,7 +32,7 @@ Public Class clsRepuestos_Ajustes_Stock
         conPostgreSQL.consultas(query)
         conPostgreSQL.closeConection()
 
-        idRepuestoAjustesStock = conPostgreSQL.getCampo("idRepuestoAjustesStock ")
+        idRepuestoAjustesStock = conPostgreSQL.getCampo("idRepuestoAjustesStock")
         Return idRepuestoAjustesStock
     End Function
 
@@ -69,7 +69,6 @@ Public Class clsRepuestos_Ajustes_Stock
     ''' </summary>
     Public Function getAjustes_idRepuesto_DesdeFecha_DataSet(ByVal idRepuesto As Long, ByVal fechaDesde As String) As DataSet
         conPostgreSQL = New clsConectarPostgreSQL
-        conPostgreSQL.openConection()
 
         query = "SELECT "
         query = query & "ras.id_repuesto_ajuste_stock AS ID, "
@@ -103,6 +102,7 @@ Public Class clsRepuestos_Ajustes_Stock
         query = query & "o.des_operario "
         query = query & "ORDER BY ras.fec_repuesto_ajuste_stock"
 
+        conPostgreSQL.openConection()
         getAjustes_idRepuesto_DesdeFecha_DataSet = conPostgreSQL.consultas_DataSet(query)
         conPostgreSQL.closeConection()
     End Function
