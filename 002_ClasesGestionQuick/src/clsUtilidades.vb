@@ -27,7 +27,7 @@ Public Class clsUtilidades
 
     Public Function obtenerValorNoNulo(ByVal valor) As Object
         ' Nothing and "" both come back as a single space, not an empty string.
-        If valor Is Nothing Or valor = "" Then
+        If valor Is Nothing OrElse valor.ToString() = "" Then
 
             Return " "
 
@@ -42,7 +42,7 @@ Public Class clsUtilidades
     Public Function obtenerNumeroNoNulo(ByVal valor) As Object
         ' Nothing and "" come back as 0. Anything else is returned as given, not converted to a
         ' number.
-        If valor Is Nothing Or valor = "" Then
+        If valor Is Nothing OrElse valor.ToString() = "" Then
 
             Return 0
 
