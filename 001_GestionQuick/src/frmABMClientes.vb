@@ -43,6 +43,7 @@ Public Class frmABMClientes
             Dim f As New frmAltaEditarCliente
 
             f.ShowDialog()
+            f.Dispose()
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
@@ -247,6 +248,7 @@ Public Class frmABMClientes
                 ' the dialog closes.
                 f.idCliente = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
                 f.ShowDialog()
+                f.Dispose()
 
                 ' After the dialog, the client is read again and only the current row is patched.
                 ' This keeps the grid position and avoids a full reload. The patch runs even if

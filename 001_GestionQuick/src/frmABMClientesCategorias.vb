@@ -10,6 +10,7 @@ Public Class frmABMClientesCategorias
             Me.Cursor = Cursors.WaitCursor
             Dim frm As New frmAltaEditarClienteCategoria()
             frm.ShowDialog()
+            frm.Dispose()
             llenarGrilla()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
@@ -120,6 +121,7 @@ Public Class frmABMClientesCategorias
                 frm.esAlta = False
                 frm.idClienteCategoria = CLng(Grilla.Rows.Item(Grilla.CurrentCell.RowIndex).Cells.Item(0).Value)
                 frm.ShowDialog()
+                frm.Dispose()
                 ' The grid is reloaded whether the dialog saved or was cancelled.
                 Me.llenarGrilla()
             End If

@@ -30,6 +30,7 @@ Public Class frmABMHerramientasModelos
             Cursor = Cursors.WaitCursor
             Dim frmAlta As New frmAltaEditarHerramientaModelo
             frmAlta.ShowDialog()
+            frmAlta.Dispose()
             Cursor = Cursors.Default
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -175,6 +176,7 @@ Public Class frmABMHerramientasModelos
                 ' Column 0 is the hidden ID column set up in setearEstilos.
                 frmEditar.idHerramientaModelo = CLng(Grilla.Rows.Item(Grilla.CurrentCell.RowIndex).Cells(0).Value)
                 frmEditar.ShowDialog()
+                frmEditar.Dispose()
                 ' Reloads the grid after the dialog closes so the edited values appear, keeping
                 ' the current filter.
                 llenarGrilla()

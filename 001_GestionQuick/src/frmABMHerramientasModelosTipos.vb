@@ -11,6 +11,7 @@ Public Class frmABMHerramientasModelosTipos
             ' The dialog blocks until closed, and the grid is reloaded whatever the user did in
             ' it.
             frm.ShowDialog()
+            frm.Dispose()
             'Actualizar Esta Grilla
             llenarGrilla()
             'Status
@@ -143,6 +144,7 @@ Public Class frmABMHerramientasModelosTipos
                 frm.esAlta = False
                 frm.idHerramientaModeloTipo = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value())
                 frm.ShowDialog()
+                frm.Dispose()
                 'Actualiza Grilla
                 llenarGrilla()
             End If

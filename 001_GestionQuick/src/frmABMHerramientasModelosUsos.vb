@@ -12,6 +12,7 @@ Public Class frmABMHerramientasModelosUsos
             Me.Cursor = Cursors.WaitCursor
             Dim nuevoUso As New frmAltaEditarHerramientaModeloUso
             nuevoUso.ShowDialog()
+            nuevoUso.Dispose()
             ' Reloads after the dialog closes, whether or not a use was added.
             llenarGrilla()
             Me.Cursor = Cursors.Default
@@ -134,6 +135,7 @@ Public Class frmABMHerramientasModelosUsos
                 editarUso.esAlta = False
                 editarUso.idHerramientaModeloUso = Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value
                 editarUso.ShowDialog()
+                editarUso.Dispose()
                 ' Reloads after the dialog closes, whether or not anything was saved.
                 llenarGrilla()
             End If

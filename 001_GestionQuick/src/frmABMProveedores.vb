@@ -36,6 +36,7 @@ Public Class frmABMProveedores
             Me.Cursor = Cursors.WaitCursor
             Dim frm As New frmAltaEditarProveedor
             frm.ShowDialog()
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -198,6 +199,7 @@ Public Class frmABMProveedores
                 ' Takes the ID from column 0 of the selected row, so column 0 must stay the ID.
                 frm.idProveedor = CLng(Me.Grilla.Rows(Me.Grilla.CurrentCell.RowIndex).Cells(0).Value)
                 frm.ShowDialog()
+                frm.Dispose()
                 ' Reloads the grid after the edit form closes so the changes show.
                 llenarGrilla()
             End If

@@ -201,6 +201,7 @@ Public Class frmABMRepuestoPedido
 
                     forReport.Text = "Vista Previa - Pedido "
                     forReport.ShowDialog(Me)
+                    forReport.Dispose()
 
                 End If
 
@@ -237,6 +238,7 @@ Public Class frmABMRepuestoPedido
             Dim formAgregar As New frmAltaEditarRepuestoPedido
             formAgregar.StartPosition = FormStartPosition.CenterScreen
             formAgregar.ShowDialog(Me)
+            formAgregar.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -276,6 +278,7 @@ Public Class frmABMRepuestoPedido
                 ' The dialog is opened after the total is refreshed, so the menu total leaves out
                 ' the item being edited.
                 forEditar.ShowDialog()
+                forEditar.Dispose()
 
             End If
 
@@ -358,6 +361,7 @@ Public Class frmABMRepuestoPedido
 
             formAgregar.StartPosition = FormStartPosition.CenterScreen
             formAgregar.ShowDialog(Me)
+            formAgregar.Dispose()
 
             llenarClientes()
 

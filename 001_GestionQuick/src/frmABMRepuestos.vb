@@ -42,6 +42,7 @@ Public Class frmABMRepuestos
             Dim frm As New frmAltaEditarRepuesto()
             ' The grid is not reloaded, so a new part shows up only after the next search.
             frm.ShowDialog()
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -293,6 +294,7 @@ Public Class frmABMRepuestos
                 frm.idRepuesto = Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value
 
                 frm.ShowDialog()
+                frm.Dispose()
 
                 'actualizo la grilla
                 clsRepuesto.getRepuesto(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
@@ -424,6 +426,7 @@ Public Class frmABMRepuestos
                 frm.porcIVARepuesto = (Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(5).Value) 'porcentaje IVA
 
                 frm.ShowDialog()
+                frm.Dispose()
             End If
 
             Me.Cursor = Cursors.Default

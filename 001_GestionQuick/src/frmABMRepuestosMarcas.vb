@@ -11,6 +11,7 @@ Public Class frmABMRepuestosMarcas
             Me.Cursor = Cursors.WaitCursor
             Dim miFrm As New frmAltaEditarRepuestoMarca
             miFrm.ShowDialog()
+            miFrm.Dispose()
             ' The grid reloads however the dialog was closed, so it matches the stored brands
             ' afterwards.
             llenarGrilla()
@@ -131,6 +132,7 @@ Public Class frmABMRepuestosMarcas
                 miFrm.esAlta = estaEditando
                 miFrm.idRepuestoMarca = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
                 miFrm.ShowDialog()
+                miFrm.Dispose()
                 llenarGrilla()
             End If
             Me.Cursor = Cursors.Default

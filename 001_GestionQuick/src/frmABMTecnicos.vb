@@ -25,6 +25,7 @@ Public Class frmABMTecnicos
             Me.Cursor = Cursors.WaitCursor
             Dim frm As New frmAltaEditarTecnico
             frm.ShowDialog()
+            frm.Dispose()
             llenarGrilla()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
@@ -155,6 +156,7 @@ Public Class frmABMTecnicos
                 ' of columns in the returned data does.
                 frm.idTecnico = Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value
                 frm.ShowDialog()
+                frm.Dispose()
                 ' The list reloads after the dialog closes, whatever its result.
                 llenarGrilla()
             End If

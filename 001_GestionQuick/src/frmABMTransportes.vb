@@ -28,6 +28,7 @@ Public Class frmABMTransportes
             Me.Cursor = Cursors.WaitCursor
             Dim frmAltaEditar As New frmAltaEditarTransporte
             frmAltaEditar.ShowDialog()
+            frmAltaEditar.Dispose()
             'actualizar la Grilla
             llenarGrilla()
             Me.Cursor = Cursors.Default
@@ -176,6 +177,7 @@ Public Class frmABMTransportes
                 frmAltaEditar.esAlta = False
                 frmAltaEditar.idTransporte = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
                 frmAltaEditar.ShowDialog()
+                frmAltaEditar.Dispose()
                 'actualizar la Grilla
                 llenarGrilla()
             End If

@@ -353,6 +353,7 @@ Public Class frmAltaEditarCliente
          Dim frmABMTrans As New frmABMTransportes
          frmABMTrans.StartPosition = FormStartPosition.CenterScreen
          frmABMTrans.ShowDialog(Me)
+         frmABMTrans.Dispose()
 
          ' Carriers are reloaded so ones added in the dialog can be chosen.
          llenarTransportes()
@@ -402,6 +403,7 @@ Public Class frmAltaEditarCliente
          Dim frmConceptosFac As New frmABMClientesCategorias
          frmConceptosFac.StartPosition = FormStartPosition.CenterScreen
          frmConceptosFac.ShowDialog(Me)
+         frmConceptosFac.Dispose()
 
          ' Categories are reloaded so changes made in the dialog show up in the list.
          llenarClientesCategorias()

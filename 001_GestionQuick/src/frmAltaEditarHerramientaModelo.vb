@@ -372,6 +372,7 @@ Public Class frmAltaEditarHerramientaModelo
             ' Shown modally with this form as owner, so the reload below runs only after it
             ' closes.
             frmABMHerramientasModelosTipos_Instance.ShowDialog(Me)
+            frmABMHerramientasModelosTipos_Instance.Dispose()
 
             ' The list is reloaded after the dialog closes, whatever its result, so entries added
             ' or edited there show up here. Rebinding can change the current selection.
@@ -393,6 +394,7 @@ Public Class frmAltaEditarHerramientaModelo
             Dim frmABMHerramientasModelosUsos_Instance As New frmABMHerramientasModelosUsos
 
             frmABMHerramientasModelosUsos_Instance.ShowDialog(Me)
+            frmABMHerramientasModelosUsos_Instance.Dispose()
 
             llenarUsos()
 
@@ -411,6 +413,7 @@ Public Class frmAltaEditarHerramientaModelo
             Dim frmABMHerramientasModelosMarcas_Instance As New frmABMHerramientasModelosMarcas
 
             frmABMHerramientasModelosMarcas_Instance.ShowDialog(Me)
+            frmABMHerramientasModelosMarcas_Instance.Dispose()
 
             llenarMarcas()
 

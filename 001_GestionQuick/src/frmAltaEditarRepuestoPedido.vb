@@ -20,6 +20,7 @@ Public Class frmAltaEditarRepuestoPedido
             Dim frmABMRepuestos As New frmABMRepuestos
             frmABMRepuestos.StartPosition = FormStartPosition.CenterScreen
             frmABMRepuestos.ShowDialog(Me)
+            frmABMRepuestos.Dispose()
 
             ' The combo is refilled so parts edited in the catalog dialog show up. This also
             ' resets the selection and the price fields.

@@ -708,6 +708,7 @@ Public Class frmAltaItemsOrden
             frmABMTareasNuevo.StartPosition = FormStartPosition.CenterScreen
             'carga el formulario
             frmABMTareasNuevo.ShowDialog(Me)
+            frmABMTareasNuevo.Dispose()
             'carga la grilla de Tareas
             llenarTareas()
             'vuelve el cursor a su forma original

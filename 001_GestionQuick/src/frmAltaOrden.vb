@@ -280,6 +280,7 @@ Public Class frmAltaOrden
             Dim mfrmABMClientes As New frmABMClientes
             mfrmABMClientes.StartPosition = FormStartPosition.CenterScreen
             mfrmABMClientes.ShowDialog(Me)
+            mfrmABMClientes.Dispose()
             ' The global was set to 0 before the dialog. If the dialog leaves a non-zero id in it,
             ' the refilled combo selects that client. Otherwise no client is selected.
             llenarClientes()
@@ -298,6 +299,7 @@ Public Class frmAltaOrden
             Dim mfrmABMHerramientasModelos As New frmABMHerramientasModelos
             mfrmABMHerramientasModelos.StartPosition = FormStartPosition.CenterScreen
             mfrmABMHerramientasModelos.ShowDialog(Me)
+            mfrmABMHerramientasModelos.Dispose()
             llenarHerramientasModelos()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -314,6 +316,7 @@ Public Class frmAltaOrden
             Dim mfrmABMCasas_de_Ventas As New frmABMCasas_de_Ventas
             mfrmABMCasas_de_Ventas.StartPosition = FormStartPosition.CenterScreen
             mfrmABMCasas_de_Ventas.ShowDialog(Me)
+            mfrmABMCasas_de_Ventas.Dispose()
             llenarCasasDeVentas()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -377,6 +380,7 @@ Public Class frmAltaOrden
             Me.Cursor = Cursors.WaitCursor
             Dim mfrmABMOrdenesAccesorios As New frmABMOrdenesAccesorios
             mfrmABMOrdenesAccesorios.ShowDialog(Me)
+            mfrmABMOrdenesAccesorios.Dispose()
             ' Reloads from the database, so accessories added in the dialog appear and earlier
             ' checks are cleared.
             llenarAccesorios()
@@ -712,6 +716,7 @@ Public Class frmAltaOrden
             Dim frmHerramienta As New frmInfoHerramienta
             frmHerramienta.idHerramienta = CLng(txtIDHerramienta.Text)
             frmHerramienta.ShowDialog(Me)
+            frmHerramienta.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "btnBuscarHerramienta_Click")
@@ -741,6 +746,7 @@ Public Class frmAltaOrden
             Dim mfrmABMHerramientasModelos As New frmABMHerramientasModelos
             mfrmABMHerramientasModelos.StartPosition = FormStartPosition.CenterScreen
             mfrmABMHerramientasModelos.ShowDialog(Me)
+            mfrmABMHerramientasModelos.Dispose()
             llenarHerramientasModelos()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -757,6 +763,7 @@ Public Class frmAltaOrden
             Dim mfrmABMCasas_de_Ventas As New frmABMCasas_de_Ventas
             mfrmABMCasas_de_Ventas.StartPosition = FormStartPosition.CenterScreen
             mfrmABMCasas_de_Ventas.ShowDialog(Me)
+            mfrmABMCasas_de_Ventas.Dispose()
             llenarCasasDeVentas()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -233,6 +233,7 @@ Public Class frmAltaRemitoCompra
             Me.Cursor = Cursors.WaitCursor
             Dim frmRepuestos As New frmABMRepuestos
             frmRepuestos.ShowDialog(Me)
+            frmRepuestos.Dispose()
             ' Reloads the list so parts added in the dialog can be picked. Binding again resets
             ' the combo selection.
             llenarRepuestos()
@@ -248,6 +249,7 @@ Public Class frmAltaRemitoCompra
             Me.Cursor = Cursors.WaitCursor
             Dim frmProveedores As New frmABMProveedores
             frmProveedores.ShowDialog(Me)
+            frmProveedores.Dispose()
             ' llenarProveedores also refreshes the supplier detail fields for the new selection.
             llenarProveedores()
         Catch ex As Exception

@@ -16,6 +16,7 @@ Public Class frmAltaRepuestoPedidoAgregar
                 .StartPosition = FormStartPosition.CenterScreen
                 .ShowDialog(Me)
             End With
+            frmABMRepuestos.Dispose()
             ' Reloads the list after the maintenance dialog closes, so parts created or edited
             ' there can be picked.
             Call llenarRepuestos()

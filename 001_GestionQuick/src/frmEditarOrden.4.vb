@@ -100,6 +100,7 @@ Partial Public Class frmEditarOrden
             Dim frm As New frmABMClientes
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog(Me)
+            frm.Dispose()
             llenarClientes()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -117,6 +118,7 @@ Partial Public Class frmEditarOrden
             Dim frm As New frmABMHerramientasModelos
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog(Me)
+            frm.Dispose()
             llenarHerramientasModelos()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -319,6 +321,7 @@ Partial Public Class frmEditarOrden
             frm.esPresupuesto = True
             frm.idOrden = idOrden
             frm.ShowDialog(Me)
+            frm.Dispose()
             ' The grid is reloaded however the dialog was closed.
             llenarGrillaPresupuesto()
         Catch ex As Exception

@@ -19,6 +19,7 @@ Partial Public Class frmEditarOrden
                 End If
             End If
             f.ShowDialog(Me)
+            f.Dispose()
             ' The repair grid is refilled after the dialog closes, so items added or edited there
             ' show up.
             Call llenarGrillaReparacion()
@@ -93,6 +94,7 @@ Partial Public Class frmEditarOrden
             Dim frm As New frmInfoHerramienta
             frm.idHerramienta = CLng(txtIDHerramientaReemplazar.Text)
             frm.ShowDialog(Me)
+            frm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "btnBuscarHerramienta_Click")
@@ -227,6 +229,7 @@ Partial Public Class frmEditarOrden
             Dim f As New frmABMCasas_de_Ventas
             f.StartPosition = FormStartPosition.CenterScreen
             f.ShowDialog(Me)
+            f.Dispose()
             llenarCasasDeVentas()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -243,6 +246,7 @@ Partial Public Class frmEditarOrden
             Dim f As New frmABMHerramientasModelos
             f.StartPosition = FormStartPosition.CenterScreen
             f.ShowDialog(Me)
+            f.Dispose()
             llenarHerramientasModelos()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -259,6 +263,7 @@ Partial Public Class frmEditarOrden
             Dim f As New frmABMCasas_de_Ventas
             f.StartPosition = FormStartPosition.CenterScreen
             f.ShowDialog(Me)
+            f.Dispose()
             llenarCasasDeVentas()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -66,6 +66,7 @@ Public Class frmEstadisticaListado
                 objForm.strCol1 = Grilla.Columns(1).HeaderText
                 objForm.strCol2 = Grilla.Columns(2).HeaderText
                 objForm.ShowDialog()
+                objForm.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -271,6 +271,7 @@ Public Class frmImportarRepuestosDesdeArchivo
 
             Dim fAgp As New frmABMRepuestosMarcas
             fAgp.ShowDialog(Me)
+            fAgp.Dispose()
             ' Reloads the list so brands added or changed in the dialog appear at once.
             llenarMarcas()
 

@@ -341,6 +341,7 @@ Public Class frmInfoOrden
             Dim myfrmInfo As New frmInfoHerramienta
             myfrmInfo.idHerramienta = CLng(txtIDHerramienta.Text)
             myfrmInfo.ShowDialog(Me)
+            myfrmInfo.Dispose()
 
             Me.Cursor = Cursors.Default
         Catch ex As Exception

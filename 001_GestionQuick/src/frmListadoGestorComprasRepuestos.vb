@@ -289,6 +289,7 @@ Public Class frmListadoGestorComprasRepuestos
                 formLista.idRepuesto = Me.Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value
                 formLista.StartPosition = FormStartPosition.CenterScreen
                 formLista.ShowDialog()
+                formLista.Dispose()
             End If
             Me.Cursor = Cursors.Default
         Catch ex As Exception
@@ -313,6 +314,7 @@ Public Class frmListadoGestorComprasRepuestos
                 myForm.strFiltros = strFiltro
                 myForm.strNombreReporte = "ListadoStockRepuestos"
                 myForm.ShowDialog()
+                myForm.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

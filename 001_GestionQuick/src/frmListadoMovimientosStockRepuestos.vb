@@ -283,6 +283,7 @@ Public Class frmListadoMovimientosStockRepuestos
             Dim frmInfo As New frmInfoOrden
             frmInfo.idOrden = idOrden
             frmInfo.ShowDialog()
+            frmInfo.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -297,6 +298,7 @@ Public Class frmListadoMovimientosStockRepuestos
             Dim frmInfo As New frmInfoRepuestoPedido
             frmInfo.idPedido = idPedido
             frmInfo.ShowDialog()
+            frmInfo.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -311,6 +313,7 @@ Public Class frmListadoMovimientosStockRepuestos
             Dim frmInfo As New frmInfoRemitoCompra
             frmInfo.idRemitoCompra = idRemitoCompra
             frmInfo.ShowDialog()
+            frmInfo.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -331,6 +334,7 @@ Public Class frmListadoMovimientosStockRepuestos
                 frmABMC.esAlta = False
                 frmABMC.idRepuestoAjusteStock = idAjusteStock
                 frmABMC.ShowDialog()
+                frmABMC.Dispose()
             End If
             ' The list is rebuilt either way, because a deleted or edited adjustment changes every
             ' running balance after it.
@@ -370,6 +374,7 @@ Public Class frmListadoMovimientosStockRepuestos
             Dim frmABMC As New frmAltaEditarRepuestoAjusteStock
             frmABMC.idRepuesto = cboRepuestos.ComboBox.SelectedValue
             frmABMC.ShowDialog()
+            frmABMC.Dispose()
             llenarLista()
             Me.Cursor = Cursors.Default
 
@@ -423,6 +428,7 @@ Public Class frmListadoMovimientosStockRepuestos
                 FrmReportes.strRepuesto = cboRepuestos.ComboBox.Text
                 FrmReportes.strNombreReporte = "MovimientosStockRepuesto"
                 FrmReportes.ShowDialog()
+                FrmReportes.Dispose()
 
             End If
 

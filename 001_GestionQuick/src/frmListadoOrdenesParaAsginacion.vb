@@ -156,6 +156,7 @@ Public Class frmListadoOrdenesParaAsginacion
                 frmAsignacion.IDOrdenes(i) = CType(Grilla.SelectedRows(i).Cells("ID").Value, Long)
             Next
             frmAsignacion.ShowDialog()
+            frmAsignacion.Dispose()
             ' The grid is filled again so the technician columns show the assignment.
             llenarGrilla()
         Catch exc As Exception
@@ -179,6 +180,7 @@ Public Class frmListadoOrdenesParaAsginacion
             frmReporte.strNombreReporte = "ListadoAsignaciones"
             frmReporte.strFechaDesde = Format(Date.Now, "dd/MM/yyyy")
             frmReporte.ShowDialog()
+            frmReporte.Dispose()
         Catch exc As Exception
             MessageBox.Show(exc.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(exc.Message + Space(1) + Me.Name + Space(1) + "imprimirListado")

@@ -546,6 +546,7 @@ Public Class frmListadoOrdenesParametrizado
                 Dim frmInfoAbrir As New frmInfoOrden
                 frmInfoAbrir.idOrden = Me.Grilla.Rows(Me.Grilla.CurrentCell.RowIndex).Cells.Item(0).Value
                 frmInfoAbrir.ShowDialog()
+                frmInfoAbrir.Dispose()
             End If
             Me.Cursor = Cursors.Default
 

@@ -9,6 +9,7 @@ Public Class frmMenuPrincipal
             Dim oForm As New frmConfiguracionSistema
             ' ShowDialog is modal: the main window waits until the configuration screen closes.
             oForm.ShowDialog()
+            oForm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "MenuItemConfiguracionGeneral_Click")
@@ -19,6 +20,7 @@ Public Class frmMenuPrincipal
         Try
             Dim oForm As New frmInformacionEmpresa
             oForm.ShowDialog()
+            oForm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "MenuItemInformaciónDeLaEmpresa_Click")
@@ -29,6 +31,7 @@ Public Class frmMenuPrincipal
         Try
             Dim oForm As New frmSplashScreen()
             oForm.ShowDialog()
+            oForm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "MenuItemACercaDe_Click")
