@@ -52,19 +52,23 @@ Public Class EstadisticasTests
             OrdenDel(New Date(2024, 3, dia), "Reparación", herramienta)
         Next
         OrdenDel(New Date(2024, 3, 7), "Reparación", otra)
+        OrdenDel(New Date(2024, 9, 3), "Reparación", herramienta)
+        OrdenDel(New Date(2024, 10, 3), "Reparación", herramienta)
         EnPantalla(Sub()
                        Dim pantalla As frmEstadisticasModelosHerramientas = Abrir(Of frmEstadisticasModelosHerramientas)(Principal.MenuItemEstadisticasModelosDeHerramientas)
                        pantalla.dtMesAnoDesdeRanking.Value = mes
                        pantalla.dtMesAnoHastaRanking.Value = mes
                        pantalla.dtMesAnoDesde_Evolucion.Value = mes
-                       pantalla.dtMesAnoHasta_Evolucion.Value = mes
+                       pantalla.dtMesAnoHasta_Evolucion.Value = New Date(2024, 10, 15)
                        pantalla.CboModelosHerramientasEvolucion.SelectedValue = CLng(Valor("SELECT fk_id_herramienta_modelo FROM herramientas WHERE id_herramienta = @p0", herramienta))
                        Dim abiertas As List(Of Form) = Pulsarlos(pantalla, {"btnGraficoRanking", "btnListadoRanking", "btnGraficoEvolucion", "btnListadoEvolucion"})
                        SinErrores(abiertas, 4)
                        Assert.Equal({Codigo(herramienta) & "=3", Codigo(otra) & "=1"}, Filas(abiertas(1)))
-                       Assert.Equal({"MAR/24=3"}, Filas(abiertas(3)))
-                       Assert.EndsWith("(3).", abiertas(2).Text)
-                       Assert.EndsWith("(3).", abiertas(3).Text)
+                       ' The evolution follows the calendar, October after September.
+                       Assert.Equal({"MAR/24=3", "SEP/24=1", "OCT/24=1"}, Filas(abiertas(3)))
+                       Assert.Equal({"MAR/24", "SEP/24", "OCT/24"}, CType(abiertas(2), frmEstadisticasGrafico).Chart1.Series(1).Points.Select(Function(p) p.AxisLabel))
+                       Assert.EndsWith("(5).", abiertas(2).Text)
+                       Assert.EndsWith("(5).", abiertas(3).Text)
                        ' A listing's preview: its lines, its title and its two column headers.
                        Dim vista As String = Nothing
                        Con(Sub() CType(abiertas(1), frmEstadisticaListado).MenuItemVistaPrevia.PerformClick(), Sub(f) vista = CType(f, frmReportesTXT).VistaPrevia.Text)

@@ -294,10 +294,13 @@ Public Class OrdenesTests
                                items.txtporc_iva.Text = "0"
                                items.btnAgregar.PerformClick()
                                Assert.Equal("413.00", items.txtTotalGeneral.Text)
-                               ' Editing a line takes it out of the list and off the totals.
+                               ' Editing a line takes it out of the list and off the totals, and puts its
+                               ' price back in the concept tab.
+                               items.TabItems.SelectedTab = items.TabTareas
                                items.ListaItems.Items(2).Selected = True
                                items.MenuItemListaEditarItem.PerformClick()
                                Assert.Equal(2, items.ListaItems.Items.Count)
+                               Assert.Equal("50.00", items.txtprecio_neto.Text)
                                items.txtporc_desc_orden.Text = "X"
                                items.btnConfirmar.PerformClick()
                                Assert.Equal("El porcentaje de Descuento/Recargo General ingresado no es correcto!. ", Mensajes.Last())
@@ -431,6 +434,18 @@ Public Class OrdenesTests
                        Con(Sub() orden.Close())
                        Assert.Equal({"Guardar Cambios en Orden.", "Guardar Cambios en Orden."}, Mensajes)
                        Assert.Equal("Bobinado quemado", Valor("SELECT diag_tecnico_orden FROM ordenes WHERE id_orden = @p0", idOrden))
+                       ' Yes with a save that fails keeps the form open, with its changes.
+                       orden = BuscarOrden(CStr(idOrden))
+                       orden.txtdiag_tecnico_orden.Text = "Carbones gastados"
+                       orden.TabOrden.SelectedTab = orden.TabHerramienta
+                       orden.TabHerramientas.SelectedTab = orden.TabHerramientaReemplazar
+                       orden.txtIDHerramientaReemplazar.Text = "999999"
+                       Con(Sub() orden.Close())
+                       Assert.Equal("La herramienta no está cargada !!", Mensajes.Last())
+                       Assert.True(orden.Visible)
+                       Respuesta = DialogResult.No
+                       Con(Sub() orden.Close())
+                       Assert.False(orden.Visible)
                    End Sub)
     End Sub
 

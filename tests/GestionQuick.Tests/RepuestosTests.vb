@@ -168,6 +168,8 @@ Public Class RepuestosTests
     Public Sub RegistraUnRemitoConRepuestosYConceptos()
         Dim codigo As String = Unico("R")
         Dim idRepuesto As Long = NuevoRepuesto(codigo)
+        ' Listed before it, so the part list does not start with this test's part.
+        NuevoRepuesto(Unico("A"))
         Dim proveedor As Long = Id("id_proveedor", "INSERT INTO proveedores (des_proveedor, fk_id_tipo_iva) VALUES (@p0, 1)", Unico("Proveedor"))
         EnPantalla(Sub()
                        Dim alta As frmAltaRemitoCompra = Abrir(Of frmAltaRemitoCompra)(Principal.MenuItemAgregarRemitosCompras)
@@ -185,6 +187,17 @@ Public Class RepuestosTests
                        alta.txtdes_concepto.Text = "Flete"
                        alta.txtcan_item.Text = "1"
                        alta.btnAgregar.PerformClick()
+                       Assert.Equal(2, alta.ListaItems.Items.Count)
+                       ' The first part of the list is not taken for the concept line: no question.
+                       alta.TabuladorRepuestos.SelectedTab = alta.TabAgregarRepuestos
+                       Application.DoEvents()
+                       alta.CboRepuestosCodigo.SelectedIndex = 0
+                       alta.txtcan_item.Text = "1"
+                       Respuesta = DialogResult.No
+                       alta.btnAgregar.PerformClick()
+                       Assert.Equal(3, alta.ListaItems.Items.Count)
+                       alta.ListaItems.Items(2).Selected = True
+                       DobleClic(alta.ListaItems)
                        Assert.Equal(2, alta.ListaItems.Items.Count)
                        Respuesta = DialogResult.No
                        alta.btnConfirmar.PerformClick()
@@ -347,9 +360,11 @@ Public Class RepuestosTests
         Dim idMarca As Long = Id("id_repuesto_marca", "INSERT INTO repuestos_marcas (des_repuesto_marca) VALUES (@p0)", Unico("Marca"))
         EnPantalla(Sub()
                        Dim importar As frmImportarRepuestosDesdeArchivo = Abrir(Of frmImportarRepuestosDesdeArchivo)(Principal.MenuItemImportarRepuestos)
+                       ElegirArchivo(importar, nuevo & ";Escobilla;15;;;9;21", existente & ";Carbon nuevo;40;;;30;10.5")
                        ElegirArchivo(importar, nuevo & ";Escobilla;15;;;9;21", existente & ";Carbon nuevo;abc;;;9;21")
-                       Assert.Equal({"Ha ocurrido el error: PRECIO INCORRECTO, COLUMNA 3 FILA: 2"}, Mensajes)
                        Assert.False(importar.Grupo2Fase.Visible)
+                       ElegirArchivo(importar, nuevo & ";Escobilla", existente & ";Carbon nuevo;40;;;30;10.5")
+                       Assert.Equal({"Ha ocurrido el error: PRECIO INCORRECTO, COLUMNA 3 FILA: 2", "Ha ocurrido el error: CANTIDAD DE COLUMNAS INCORRECTA FILA: 1"}, Mensajes)
                        ElegirArchivo(importar, nuevo & ";Escobilla;15;;;9;21", existente & ";Carbon nuevo;40;;;30;10.5")
                        importar.CboMarcas.SelectedValue = idMarca
                        importar.btnActualizarDatos.PerformClick()
@@ -397,6 +412,8 @@ Public Class RepuestosTests
                                                                  CType(f, frmAltaEditarRepuestoPedido).btnAceptar.PerformClick()
                                                              End Sub)
                        Assert.Equal("  $ 252.00", Principal.btnPedidos.Text)
+                       ' Sorted, the grid no longer shows the lines in the table's order.
+                       carrito.Grilla.Sort(carrito.Grilla.Columns("Cantidad"), System.ComponentModel.ListSortDirection.Descending)
                        Elegir(carrito.Grilla, "ID", otro)
                        Con(Sub() Pulsar(carrito.MenuEliminar))
                        carrito.nudPorc_Desc.Value = 10
