@@ -2,7 +2,7 @@ Imports Npgsql
 
 ''' <summary>
 ''' Connection to the system's PostgreSQL database. Each caller opens it, runs one statement and
-''' closes it. The rows of the last query stay in memory, so they are read after closeConection.
+''' closes it; a statement that fails closes it before the error goes on. The rows of the last query stay in memory, so they are read after closeConection.
 ''' The connection string is section [BaseDeDatos] of config.ini, keys strConexion1, strConexion2,
 ''' ... joined in order.
 ''' </summary>
@@ -53,9 +53,14 @@ Public Class clsConectarPostgreSQL
 
     Public Sub consultas(ByVal query As String)
         tabla = New DataTable
-        Using adaptador As New NpgsqlDataAdapter(query, conexion)
-            adaptador.Fill(tabla)
-        End Using
+        Try
+            Using adaptador As New NpgsqlDataAdapter(query, conexion)
+                adaptador.Fill(tabla)
+            End Using
+        Catch
+            closeConection()
+            Throw
+        End Try
         restaurarNombres(query, tabla)
         intFila = 0
         intTotalFilas = tabla.Rows.Count
@@ -63,9 +68,14 @@ Public Class clsConectarPostgreSQL
 
     Public Function consultas_DataSet(ByVal query As String) As DataSet
         Dim myDataSet As New DataSet
-        Using adaptador As New NpgsqlDataAdapter(query, conexion)
-            adaptador.Fill(myDataSet, "TablaMultiple")
-        End Using
+        Try
+            Using adaptador As New NpgsqlDataAdapter(query, conexion)
+                adaptador.Fill(myDataSet, "TablaMultiple")
+            End Using
+        Catch
+            closeConection()
+            Throw
+        End Try
         restaurarNombres(query, myDataSet.Tables("TablaMultiple"))
         AddHandler myDataSet.Tables("TablaMultiple").ColumnChanging, AddressOf blancoComoVacio
         intTotalFilas = myDataSet.Tables("TablaMultiple").Rows.Count
@@ -105,9 +115,14 @@ Public Class clsConectarPostgreSQL
     End Sub
 
     Private Sub ejecutar(ByVal query As String)
-        Using comando As New NpgsqlCommand(query, conexion)
-            comando.ExecuteNonQuery()
-        End Using
+        Try
+            Using comando As New NpgsqlCommand(query, conexion)
+                comando.ExecuteNonQuery()
+            End Using
+        Catch
+            closeConection()
+            Throw
+        End Try
     End Sub
 
     ''' <summary>
