@@ -297,7 +297,7 @@ Public Class clsRepuesto
         v_precio_neto_repuesto = util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("precio_neto_repuesto"))
         v_stock_ide_repuesto = util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("stock_ide_repuesto"))
         v_stock_min_repuesto = util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("stock_min_repuesto"))
-        v_des_repuesto_marca = util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("des_repuesto_marca"))
+        v_des_repuesto_marca = util.obtenerValorNoNulo(conPostgreSQL.getCampo("des_repuesto_marca"))
         v_fk_id_repuesto_marca = util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("fk_id_repuesto_marca"))
         v_ubi_fila_repuesto = util.obtenerValorNoNulo(conPostgreSQL.getCampo("ubi_fila_repuesto"))
         v_ubi_estanteria_repuesto = util.obtenerValorNoNulo(conPostgreSQL.getCampo("ubi_estanteria_repuesto"))

@@ -127,10 +127,10 @@ Public Class clsRepuesto_Pedido
         ' already loaded.
         Me.v_id_repuesto_pedido = Me.util.obtenerValorNoNulo(conPostgreSQL.getCampo("id_repuesto_pedido"))
         Me.v_fec_repuesto_pedido = Me.util.obtenerValorNoNulo(conPostgreSQL.getCampo("fec_repuesto_pedido"))
-        Me.v_des_repuesto_pedido = Me.util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("des_repuesto_pedido"))
+        Me.v_des_repuesto_pedido = Me.util.obtenerValorNoNulo(conPostgreSQL.getCampo("des_repuesto_pedido"))
         Me.v_porc_desc_repuesto_pedido = Me.util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("porc_desc_repuesto_pedido"))
         Me.v_fk_id_operario = Me.util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("fk_id_operario"))
-        Me.v_des_operario = Me.util.obtenerNumeroNoNulo(conPostgreSQL.getCampo("des_operario"))
+        Me.v_des_operario = Me.util.obtenerValorNoNulo(conPostgreSQL.getCampo("des_operario"))
     End Sub
     ''' <summary>
     ''' True when any pedido still references the operator, so the operator should not be deleted. A
