@@ -101,6 +101,7 @@ Public Module Pantalla
     Public Sub Con(ByVal accion As Action, Optional ByVal alAbrir As Action(Of Form) = Nothing)
         Dim anterior As Action(Of Form) = manejador
         manejador = alAbrir
+        vistos.RemoveAll(Function(f) Not f.Visible)
         Try
             ConReloj(accion)
             ' A dialog's failure comes first: what follows from it is only its consequence.
