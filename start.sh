@@ -5,6 +5,6 @@ set -euo pipefail
 cd "$(dirname "$0")"
 pg_ctlcluster 15 main status >/dev/null 2>&1 || pg_ctlcluster 15 main start
 bash db/create.sh
-dotnet build 001_GestionQuick/src/GestionQuick.vbproj -nologo -v q -clp:ErrorsOnly
-cd 001_GestionQuick/src/bin/Debug/net48
+dotnet build GestionQuick/src/GestionQuick.vbproj -nologo -v q -clp:ErrorsOnly
+cd GestionQuick/src/bin/Debug/net48
 MONO_IOMAP=all exec mono GestionQuick.exe

@@ -7,7 +7,7 @@ pg_ctlcluster 15 main status >/dev/null 2>&1 || pg_ctlcluster 15 main start
 bash db/create.sh gestionquick_test --recreate
 dotnet build tests/GestionQuick.Tests/GestionQuick.Tests.vbproj -nologo -v q -clp:ErrorsOnly
 out=tests/GestionQuick.Tests/bin/Debug/net48
-cp 001_GestionQuick/src/config.ini "$out/"
+cp GestionQuick/src/config.ini "$out/"
 sed -i 's/Database=gestionquick;/Database=gestionquick_test;/' "$out/config.ini"
 # The program reads config.ini and loads libkernel32.so beside the running .exe: the runner's copy.
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
