@@ -113,8 +113,8 @@ Public Class frmAltaOrden
             ' store on both tool tabs.
             llenarCasasDeVentas()
             ' The text shown here and the limit checked on save in the old-number tab both use
-            ' 20708. Change them together.
-            lblNumeroAnterior.Text = "Menor a " & CStr(20708L)
+            ' GlobalPrimerNumeroHerramientaCargada.
+            lblNumeroAnterior.Text = "Menor a " & CStr(GlobalPrimerNumeroHerramientaCargada)
             dtfec_compra.Value = Date.Now
             dtfec_compra_anterior.Value = Date.Now
             ' The purchase date is sent only when its box is checked. Both pickers start
@@ -469,7 +469,7 @@ Public Class frmAltaOrden
                         Exit Sub
                     End If
                     'se verifica que el nro no sea mayor al de control 
-                    If CLng(txtIDNroAnterior.Text) >= 20708L Then
+                    If CLng(txtIDNroAnterior.Text) >= GlobalPrimerNumeroHerramientaCargada Then
                         MessageBox.Show("El número ingresado esdemasiado alto", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         txtIDNroAnterior.Select(0, txtIDNroAnterior.Text.Length)
                         txtIDNroAnterior.Focus()

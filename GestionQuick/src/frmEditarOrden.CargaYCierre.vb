@@ -142,7 +142,7 @@ Partial Public Class frmEditarOrden
 
             llenarDatosHerramienta(clsOrden.getfk_id_herramienta)
 
-            lblNumeroAnterior.Text = "Menor a " & CStr(20708L)
+            lblNumeroAnterior.Text = "Menor a " & CStr(GlobalPrimerNumeroHerramientaCargada)
 
             llenarGrillaEstados()
 

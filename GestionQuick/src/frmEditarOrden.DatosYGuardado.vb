@@ -220,7 +220,7 @@ Partial Public Class frmEditarOrden
                     Exit Function
                 End If
                 ' IDs from 20708 up are rejected, e.g. 20707 passes and 20708 fails.
-                If CLng(txtIDNroAnterior.Text) >= 20708 Then
+                If CLng(txtIDNroAnterior.Text) >= GlobalPrimerNumeroHerramientaCargada Then
                     MessageBox.Show("El número ingresado esdemasiado alto", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     TabOrden.SelectedTab = TabHerramienta
                     TabHerramientas.SelectedTab = TabHerramientaNumeroAnterior
