@@ -127,9 +127,8 @@ Public Class frmABMRepuestosMarcas
             If Not IsNothing(Grilla.CurrentCell) Then
                 ' False sent as esAlta opens the dialog for an existing brand, identified by the
                 ' id below.
-                Const estaEditando As Boolean = False
                 Dim miFrm As New frmAltaEditarRepuestoMarca
-                miFrm.esAlta = estaEditando
+                miFrm.esAlta = False
                 miFrm.idRepuestoMarca = CLng(Grilla.Rows(Grilla.CurrentCell.RowIndex).Cells(0).Value)
                 miFrm.ShowDialog()
                 miFrm.Dispose()
