@@ -166,7 +166,7 @@ Public Class frmAltaRepuestoPedidoAgregar
                 ' 10.1928 is stored instead of the entered 10.10. With 0% VAT the rounded total
                 ' already is the net.
                 If CDbl(txtporc_iva_repuesto.Text) <> 0.0 Then
-                    iva_100 = CDbl(CDbl(txtporc_iva_repuesto.Text) / 100) + 1
+                    iva_100 = CDbl(txtporc_iva_repuesto.Text) / 100 + 1
                     precio_costo_repuesto_real = CDbl(precio_costo_repuesto_real_con_iva) / iva_100
                 Else
                     precio_costo_repuesto_real = precio_costo_repuesto_real_con_iva

@@ -96,7 +96,7 @@ Public Class frmEditarRepuestoPedido
             Dim frmAlta As New frmAltaRepuestoPedidoAgregar
             ' The add form gets this order's id to attach new parts to it.
             frmAlta.idRepuestoPedido = idPedido
-            Call frmAlta.ShowDialog(CType(Me, IWin32Window))
+            Call frmAlta.ShowDialog(Me)
             frmAlta.Dispose()
             ' Reloads whatever the dialog result was, so added parts show up and the total is
             ' recomputed.
