@@ -2,7 +2,8 @@ Imports Npgsql
 
 ''' <summary>
 ''' Connection to the system's PostgreSQL database. Each caller opens it, runs one statement and
-''' closes it; a statement that fails closes it before the error goes on. The rows of the last query stay in memory, so they are read after closeConection.
+''' closes it; a statement that fails closes it before the error goes on. The rows of the last
+''' query stay in memory, so they are read after closeConection.
 ''' The connection string is section [BaseDeDatos] of config.ini, keys strConexion1, strConexion2,
 ''' ... joined in order.
 ''' </summary>
