@@ -1,6 +1,9 @@
 -- Schema of the GestionQuick database: every table and column that the program's SQL reads or
 -- writes, with the reference rows that no screen creates. Ids are serial; the program reads new
--- ids back with MAX. Checks such as "in use" and "repeated" are the program's own.
+-- ids back from its inserts. Checks such as "in use" and "repeated" are the program's own.
+-- Operators' passwords are bcrypt hashes made with pgcrypto's crypt().
+
+CREATE EXTENSION IF NOT EXISTS pgcrypto;
 
 CREATE TABLE tipos_iva (
     id_tipo_iva bigserial PRIMARY KEY,
@@ -342,5 +345,5 @@ INSERT INTO ordenes_tipos_de_servicios (des_orden_tipo_de_servicio, es_reparacio
 INSERT INTO areas (des_area) VALUES ('ESTADISTICAS');
 
 -- The first operator, to log in with: admin / admin.
-INSERT INTO operarios (des_operario, nombre_usuario, contrasena_usuario) VALUES ('Administrador', 'admin', 'admin');
+INSERT INTO operarios (des_operario, nombre_usuario, contrasena_usuario) VALUES ('Administrador', 'admin', crypt('admin', gen_salt('bf')));
 INSERT INTO areas_x_operario (fk_id_area, fk_id_operario) VALUES (1, 1);

@@ -5,7 +5,7 @@ Imports Npgsql
 ''' closes it; a statement that fails closes it before the error goes on. The rows of the last
 ''' query stay in memory, so they are read after closeConection.
 ''' The connection string is section [BaseDeDatos] of config.ini, keys strConexion1, strConexion2,
-''' ... joined in order.
+''' ... joined in order. A statement may take values: @p0, @p1, ... are the values after it, in order.
 ''' </summary>
 Public Class clsConectarPostgreSQL
 
@@ -52,10 +52,11 @@ Public Class clsConectarPostgreSQL
         If conexion IsNot Nothing Then conexion.Close()
     End Sub
 
-    Public Sub consultas(ByVal query As String)
+    Public Sub consultas(ByVal query As String, ByVal ParamArray valores() As Object)
         tabla = New DataTable
         Try
             Using adaptador As New NpgsqlDataAdapter(query, conexion)
+                agregarValores(adaptador.SelectCommand, valores)
                 adaptador.Fill(tabla)
             End Using
         Catch
@@ -107,23 +108,30 @@ Public Class clsConectarPostgreSQL
         ejecutar(query)
     End Sub
 
-    Public Sub actualizacion(ByVal query As String)
-        ejecutar(query)
+    Public Sub actualizacion(ByVal query As String, ByVal ParamArray valores() As Object)
+        ejecutar(query, valores)
     End Sub
 
     Public Sub eliminacion(ByVal query As String)
         ejecutar(query)
     End Sub
 
-    Private Sub ejecutar(ByVal query As String)
+    Private Sub ejecutar(ByVal query As String, ByVal ParamArray valores() As Object)
         Try
             Using comando As New NpgsqlCommand(query, conexion)
+                agregarValores(comando, valores)
                 comando.ExecuteNonQuery()
             End Using
         Catch
             closeConection()
             Throw
         End Try
+    End Sub
+
+    Private Sub agregarValores(ByVal comando As NpgsqlCommand, ByVal valores() As Object)
+        For i As Integer = 0 To valores.Length - 1
+            comando.Parameters.AddWithValue("p" & i, valores(i))
+        Next
     End Sub
 
     ''' <summary>

@@ -65,7 +65,8 @@ Public Class clsCasa_de_Venta
                                     "'" & textoSQL(v_loc_casa_de_venta) & "', " & _
                                      "'" & textoSQL(v_prov_casa_de_venta) & "', " & _
                                       "'" & textoSQL(v_tel_casa_de_venta) & "') "
-        conPostgreSQL.insercion(query)
+        conPostgreSQL.consultas(query & "RETURNING id_casa_de_venta")
+        v_id_casa_de_venta = conPostgreSQL.getCampo("id_casa_de_venta")
         conPostgreSQL.closeConection()
     End Sub
     'FIN METODOS DE MANEJO DE DATOS

@@ -120,7 +120,8 @@ Public Class clsCliente
         query += "" & CLng(v_fk_id_cliente_categoria) & ", "
         query += "" & CLng(v_fk_id_tipo_iva) & ") "
         conPostgreSQL.openConection()
-        conPostgreSQL.insercion(query)
+        conPostgreSQL.consultas(query & "RETURNING id_cliente")
+        v_id_cliente = conPostgreSQL.getCampo("id_cliente")
         conPostgreSQL.closeConection()
     End Sub
 

@@ -29,7 +29,8 @@ Public Class clsConcepto_Compra
         query += "(des_concepto_compra) "
         ' Doubling quotes keeps a description like O'Neil inside the literal as O''Neil.
         query += "VALUES ('" & Replace(Me.v_des_concepto_compra, "'", "''") & "') "
-        conPostgreSQL.insercion(query)
+        conPostgreSQL.consultas(query & "RETURNING id_concepto_compra")
+        Me.v_id_concepto_compra = conPostgreSQL.getCampo("id_concepto_compra")
         conPostgreSQL.closeConection()
     End Sub
 
@@ -40,6 +41,10 @@ Public Class clsConcepto_Compra
     Sub limpiarMensajedeError()
         Me.MensajedeError = ""
     End Sub
+
+    Function getid_concepto_compra() As String
+        getid_concepto_compra = Me.v_id_concepto_compra
+    End Function
 
     Sub setdes_concepto_compra(ByVal des_concepto_compra As String)
         Me.v_des_concepto_compra = des_concepto_compra

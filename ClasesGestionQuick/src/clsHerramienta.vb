@@ -84,7 +84,8 @@ Public Class clsHerramienta
         Else
             query += "" & CLng(v_fk_id_casa_de_venta) & ") "
         End If
-        conPostgreSQL.insercion(query)
+        conPostgreSQL.consultas(query & "RETURNING id_herramienta")
+        v_id_herramienta = conPostgreSQL.getCampo("id_herramienta")
 
         conPostgreSQL.closeConection()
     End Sub

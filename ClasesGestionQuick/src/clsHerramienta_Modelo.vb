@@ -87,7 +87,8 @@ Public Class clsHerramienta_Modelo
         query += "" & CLng(v_fk_id_herramienta_modelo_uso) & ") " '8
 
         conPostgreSQL.openConection()
-        conPostgreSQL.insercion(query)
+        conPostgreSQL.consultas(query & "RETURNING id_herramienta_modelo")
+        v_id_herramienta_modelo = conPostgreSQL.getCampo("id_herramienta_modelo")
         conPostgreSQL.closeConection()
 
     End Sub

@@ -38,7 +38,8 @@ Public Class clsItem_Remito_Compra
         query &= "VALUES (" & CDbl(v_can_item_remito_compra).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         query &= "" & CLng(v_fk_id_remito_compra) & ") "
 
-        conPostgreSQL.insercion(query)
+        conPostgreSQL.consultas(query & "RETURNING id_item_remito_compra")
+        v_id_item_remito_compra = conPostgreSQL.getCampo("id_item_remito_compra")
         Finally
         conPostgreSQL.closeConection()
         End Try

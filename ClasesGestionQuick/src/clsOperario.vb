@@ -31,9 +31,10 @@ Public Class clsOperario
         query &= "contrasena_usuario) "
         query &= "VALUES ('" & Replace(v_des_operario, "'", "''") & "', "
         query &= "'" & Replace(v_nombre_usuario, "'", "''") & "', "
-        query &= "'" & Replace(v_contrasena_usuario, "'", "''") & "') "
+        query &= "crypt(@p0, gen_salt('bf'))) "
 
-        conPostgreSQL.insercion(query)
+        conPostgreSQL.consultas(query & "RETURNING id_operario", v_contrasena_usuario)
+        v_id_operario = conPostgreSQL.getCampo("id_operario")
         conPostgreSQL.closeConection()
 
     End Sub
@@ -72,10 +73,11 @@ Public Class clsOperario
         query = "UPDATE operarios "
         query &= "SET des_operario = '" & Replace(v_des_operario, "'", "''") & "', "
         query &= "nombre_usuario = '" & Replace(v_nombre_usuario, "'", "''") & "', "
-        query &= "contrasena_usuario = '" & Replace(v_contrasena_usuario, "'", "''") & "' "
+        ' The password is kept as a bcrypt hash; the hash itself, as getOperario loaded it, keeps it.
+        query &= "contrasena_usuario = CASE WHEN contrasena_usuario = @p0 THEN contrasena_usuario ELSE crypt(@p0, gen_salt('bf')) END "
         query &= "WHERE (id_operario = " & idOperario & ")"
 
-        conPostgreSQL.actualizacion(query)
+        conPostgreSQL.actualizacion(query, v_contrasena_usuario)
         conPostgreSQL.closeConection()
 
     End Sub
@@ -130,9 +132,9 @@ Public Class clsOperario
         query &= "o.area_operario "
         query &= "FROM operarios AS o "
         query &= "WHERE (o.nombre_usuario = '" & Replace(strNombre, "'", "''") & "') "
-        query &= "AND (o.contrasena_usuario = '" & Replace(strContrasena, "'", "''") & "') "
+        query &= "AND (o.contrasena_usuario = crypt(@p0, o.contrasena_usuario)) "
 
-        conPostgreSQL.consultas(query)
+        conPostgreSQL.consultas(query, strContrasena)
 
         Dim resultado As Boolean
         If conPostgreSQL.estaVacio Then

@@ -158,7 +158,8 @@ Public Class clsOrden
         query = query + "'" & textoSQL(v_obs_orden) & "', "
         query = query + "'" & textoSQL(v_diag_cliente_orden) & "') "
         conPostgreSQL.openConection()
-        conPostgreSQL.insercion(query)
+        conPostgreSQL.consultas(query & "RETURNING id_orden")
+        v_id_orden = conPostgreSQL.getCampo("id_orden")
         conPostgreSQL.closeConection()
 
     End Sub

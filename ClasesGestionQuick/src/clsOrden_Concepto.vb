@@ -43,14 +43,14 @@ Public Class clsOrden_Concepto
 
         'Inserto el nuevo Concepto
         query = "INSERT INTO ordenes_conceptos "
-        ' Only the description is inserted. The new id is not read back, so getid_orden_concepto
-        ' keeps its previous value.
+        ' Only the description is inserted. The new id is read back for getid_orden_concepto.
         query &= "(des_orden_concepto) "
         ' Single quotes are doubled so the text stays inside the SQL literal: Cambio d'equipo is
         ' sent as 'Cambio d''equipo'.
         query &= "VALUES ('" & Replace(v_des_orden_concepto, "'", "''") & "') "
 
-        conPostgreSQL.insercion(query)
+        conPostgreSQL.consultas(query & "RETURNING id_orden_concepto")
+        v_id_orden_concepto = conPostgreSQL.getCampo("id_orden_concepto")
 
         conPostgreSQL.closeConection()
     End Sub

@@ -84,7 +84,8 @@ Public Class clsOrden_Item
         ' it with 'True' or 'False', so it must be stored in that form to be found.
         query = query + "'" & Replace(v_es_presupuesto, "'", "''") & "', "
         query = query + "" & CLng(v_fk_id_orden) & ") "
-        conPostgreSQL.insercion(query)
+        conPostgreSQL.consultas(query & "RETURNING id_orden_item")
+        v_id_orden_item = conPostgreSQL.getCampo("id_orden_item")
         Finally
             conPostgreSQL.closeConection()
         End Try

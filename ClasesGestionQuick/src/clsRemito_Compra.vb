@@ -64,7 +64,8 @@ Public Class clsRemito_Compra
 
         conPostgreSQL = New ClasesConexionGestionQuick.clsConectarPostgreSQL()
         conPostgreSQL.openConection()
-        conPostgreSQL.insercion(query)
+        conPostgreSQL.consultas(query & "RETURNING id_remito_compra")
+        v_id_remito_compra = conPostgreSQL.getCampo("id_remito_compra")
         conPostgreSQL.closeConection()
     End Sub
 

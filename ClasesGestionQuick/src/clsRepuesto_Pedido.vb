@@ -42,7 +42,8 @@ Public Class clsRepuesto_Pedido
         Me.query &= "'" & Replace(Me.v_des_repuesto_pedido, "'", "''") & "', "
         Me.query &= "" & CDbl(Me.v_porc_desc_repuesto_pedido).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         Me.query &= "" & CLng(Me.v_fk_id_operario) & ") "
-        conPostgreSQL.insercion(Me.query)
+        conPostgreSQL.consultas(Me.query & "RETURNING id_repuesto_pedido")
+        Me.v_id_repuesto_pedido = conPostgreSQL.getCampo("id_repuesto_pedido")
         Finally
         conPostgreSQL.closeConection()
         End Try

@@ -159,7 +159,7 @@ Public Class frmABMRepuestoPedido
                 clsRepuesto_Pedido.guardarRepuestoPedido()
 
                 'Traigo el ID del pedido master creado
-                IDRepuesto_Pedido = clsRepuestos_Pedidos.MaximoValor
+                IDRepuesto_Pedido = clsRepuesto_Pedido.getid_repuesto_pedido
 
                 'Recorro la grilla donde estan los datos de la/s tabla/s child o hija/s 
                 For i = 0 To GlobalDatasetItemsPedido.Tables("Items").Rows.Count - 1

@@ -10,8 +10,8 @@ Public Class frmAltaEditarCasa_de_Venta
 
     Private Sub frmAltaEditarCasa_de_Venta_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' This runs on every close, including Cancel or Esc. After an add it holds the id read
-            ' by MaximoValor; after an edit it holds the id passed in. If an add is cancelled
+            ' This runs on every close, including Cancel or Esc. After an add it holds the id the
+            ' insert gave back; after an edit it holds the id passed in. If an add is cancelled
             ' before saving, it keeps whatever the caller set, or 0 by default.
             GlobalIDCasaDeVenta = idCasa_de_Venta
 
@@ -173,9 +173,8 @@ Public Class frmAltaEditarCasa_de_Venta
 
             clsCasa_de_Venta.guardarCasa_de_Venta()
 
-            ' This relies on the new row holding the highest value right after
-            ' guardarCasa_de_Venta. Another insert in between would give a different id.
-            idCasa_de_Venta = clsCasas_de_Ventas.MaximoValor()
+            ' The new row's id, as the insert gave it back.
+            idCasa_de_Venta = clsCasa_de_Venta.getid_casa_de_venta()
 
             strMensaje = "La Casa de Venta ha sido agregada con éxito !!."
             strMensaje += vbLf & vbLf

@@ -234,9 +234,8 @@ Public Class frmAltaEditarCliente
             End If
 
             clsCliente.guardarCliente()
-            ' The new customer's id is taken as the current maximum after the insert, so this
-            ' assumes the row just saved holds the highest id.
-            idCliente = CLng(clsClientes.MaximoValor)
+            ' The new customer's id, as the insert gave it back.
+            idCliente = CLng(clsCliente.getid_cliente)
 
             strMensaje = "El Cliente ha sido agregado con éxito !!."
             strMensaje = strMensaje & vbLf & vbLf

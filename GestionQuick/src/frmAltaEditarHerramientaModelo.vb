@@ -230,7 +230,7 @@ Public Class frmAltaEditarHerramientaModelo
             clsHerramienta_Modelo.guardarHerramientaModelo()
 
             ' Keeps the id of the new record so FormClosing can pass it to the caller.
-            idHerramientaModelo = clsHerramientas_Modelos.MaximoValor
+            idHerramientaModelo = clsHerramienta_Modelo.getid_herramienta_modelo
 
             strMensaje = "El Modelo ha sido agregado con éxito !!."
             strMensaje += ControlChars.Lf & ControlChars.Lf

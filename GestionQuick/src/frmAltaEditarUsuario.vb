@@ -134,7 +134,7 @@ Public Class frmAltaEditarUsuario
             clsOperario.guardarOperario()
 
 
-            idOperario = CLng(clsOperarios.MaximoValor())
+            idOperario = CLng(clsOperario.getid_operario())
             Call clsArea_x_Operario.eliminarAreas_x_Operario(idOperario)
             For j = 0 To Lista.Items.Count - 1
                 If Lista.Items(j).Checked Then

@@ -985,7 +985,7 @@ Public Class frmAltaItemsOrden
                 clsOrden_Item.setfk_id_orden(idOrden)
                 clsOrden_Item.guardarOrdenItem()
                 'recupera la clave de la orden_item grabada
-                lngIDOrdenItem = clsOrdenes_Items.MaximoValor()
+                lngIDOrdenItem = clsOrden_Item.getid_orden_item()
 
                 strTipoInsert = ListaItems.Items(i).SubItems(6).Text
                 Select Case strTipoInsert
@@ -1007,7 +1007,7 @@ Public Class frmAltaItemsOrden
                         clsOrden_Concepto.setdes_orden_concepto(ListaItems.Items(i).SubItems(2).Text)
                         clsOrden_Concepto.guardarOrdenConcepto()
                         ' traigo cual fue la última modificada o insertada
-                        lngIDOrdenConcepto = clsOrdenes_Conceptos.MaximoValor
+                        lngIDOrdenConcepto = clsOrden_Concepto.getid_orden_concepto
                         'items
                         clsOrden_Concepto_x_Item.nuevoOrdenConcepto_x_Item()
                         clsOrden_Concepto_x_Item.setfk_id_orden_item(lngIDOrdenItem)

@@ -537,10 +537,9 @@ Public Class frmAltaOrden
             mdlDefinicionClases.clsOrden.setprioridad_orden(cboPrioridad.Text)
             mdlDefinicionClases.clsOrden.setobs_orden(txtobs_orden.Text)
             mdlDefinicionClases.clsOrden.guardarOrden()
-            ' The new order's id is read back as the current maximum. The state row and the
-            ' accessory rows below are linked to this value, so keep this read directly after
-            ' guardarOrden.
-            idOrden = CLng(mdlDefinicionClases.clsOrdenes.MaximoValor())
+            ' The new order's id, as the insert gave it back. The state row and the accessory
+            ' rows below are linked to this value.
+            idOrden = CLng(mdlDefinicionClases.clsOrden.getid_orden())
             If TabHerramienta.SelectedTab.Name = TabExistente.Name Then
                 'Como no se usan Herramientas en la orden se eliminan las que no poseen orden
                 clsHerramientas.eliminarHerramientasSinOrdenes()
@@ -606,8 +605,7 @@ Public Class frmAltaOrden
     End Sub
 
     ''' <summary>
-    ''' Saves a new tool from the Nueva tab. Its id is then read back as the maximum, so this read
-    ''' must follow guardarHerramienta directly.
+    ''' Saves a new tool from the Nueva tab. Its id is the one the insert gives back.
     ''' </summary>
     Private Sub agregarHerramienta()
         Try
@@ -627,7 +625,7 @@ Public Class frmAltaOrden
             End If
             mdlDefinicionClases.clsHerramienta.setfec_fab_herramienta(CStr(txtfec_fab_herramienta.Text.Trim))
             mdlDefinicionClases.clsHerramienta.guardarHerramienta()
-            idHerramienta = CLng(clsHerramientas.MaximoValor())
+            idHerramienta = CLng(mdlDefinicionClases.clsHerramienta.getid_herramienta())
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TXTAccess.escribirLineaError(ex.Message & Space(1) & Me.Name & Space(1) & "agregarHerramienta")

@@ -514,10 +514,9 @@ Public Class frmAltaRemitoCompra
             clsRemito_Compra.setobs_remito_compra(txtobs_remito_compra.Text)
             clsRemito_Compra.guardarRemito_Compra()
 
-            ' Takes the new header's ID as the current maximum, so it must run right after
-            ' guardarRemito_Compra and before any item is saved. The items below link to this
+            ' The new header's ID, as the insert gave it back. The items below link to this
             ' value.
-            Mayor_idRemitoCompra = clsRemitos_Compras.MaximoValor()
+            Mayor_idRemitoCompra = clsRemito_Compra.getid_remito_compra()
 
             For i = 0 To Me.ListaItems.Items.Count - 1
 
@@ -529,7 +528,7 @@ Public Class frmAltaRemitoCompra
 
                 ' Read straight after each item is saved, before its concept or spare part link,
                 ' which needs this ID as its foreign key.
-                Mayor_idItemRemitoCompra = clsItems_Remitos_Compras.MaximoValor()
+                Mayor_idItemRemitoCompra = clsItem_Remito_Compra.getid_item_remito_compra()
 
                 Select Case Me.ListaItems.Items(i).SubItems(2).Text
                     Case "concepto"
@@ -538,8 +537,8 @@ Public Class frmAltaRemitoCompra
                         clsConcepto_Compra.guardarConcepto_Compra()
 
                         ' A concept row is inserted for every concept line, even when two lines
-                        ' carry the same text. The link row then takes the highest concept ID.
-                        Mayor_idConceptoCompra = clsConceptos_Compras.MaximoValor()
+                        ' carry the same text. The link row then takes the new concept's ID.
+                        Mayor_idConceptoCompra = clsConcepto_Compra.getid_concepto_compra()
 
                         clsConcepto_x_Item_Remito_Compra.nuevoConcepto_x_Item_Remito_Compra()
                         clsConcepto_x_Item_Remito_Compra.setfk_id_item_remito_compra(Mayor_idItemRemitoCompra)

@@ -44,6 +44,9 @@ Public Class OrdenesTests
         Dim existente As Long = CLng(Valor("SELECT fk_id_herramienta FROM ordenes WHERE id_orden = @p0", NuevaOrden("Reparación")))
         Dim idModelo As Long = CLng(Valor("SELECT fk_id_herramienta_modelo FROM herramientas WHERE id_herramienta = @p0", existente))
         Valor("INSERT INTO ordenes_accesorios (des_orden_accesorio) VALUES ('Maletin')")
+        ' Another workstation's order and tool, saved just after this one's: higher ids.
+        Valor("UPDATE ordenes SET id_orden = id_orden + 1000000000 WHERE id_orden = @p0", NuevaOrden("Reparación"))
+        Valor("UPDATE herramientas SET id_herramienta = id_herramienta + 1000000000 WHERE id_herramienta = @p0", NuevaHerramienta())
         EnPantalla(Sub()
                        Dim alta As frmAltaOrden = Abrir(Of frmAltaOrden)(Principal.MenuItemAgregarOrden)
                        alta.cboHerramientasModelos.SelectedValue = idModelo
@@ -72,6 +75,7 @@ Public Class OrdenesTests
         Assert.Equal(3L, Valor("SELECT count(*) FROM ordenes o JOIN ordenes_estados e ON e.id_orden_estado = o.fk_id_orden_estado AND e.inicial " &
                                "WHERE o.fk_id_cliente = @p0 AND EXISTS (SELECT 1 FROM ordenes_estados_x_ordenes x WHERE x.fk_id_orden = o.id_orden) " &
                                "AND EXISTS (SELECT 1 FROM ordenes_accesorios_x_ordenes a WHERE a.fk_id_orden = o.id_orden)", idCliente))
+        Valor("DELETE FROM ordenes WHERE id_orden > 1000000000")
     End Sub
 
     <Fact>

@@ -171,6 +171,9 @@ Public Class RepuestosTests
         ' Listed before it, so the part list does not start with this test's part.
         NuevoRepuesto(Unico("A"))
         Dim proveedor As Long = Id("id_proveedor", "INSERT INTO proveedores (des_proveedor, fk_id_tipo_iva) VALUES (@p0, 1)", Unico("Proveedor"))
+        ' Another workstation's note, line and concept, saved just after this one's: higher ids.
+        Valor("INSERT INTO remitos_compras (id_remito_compra) VALUES (1000000000); INSERT INTO items_remitos_compras (id_item_remito_compra) VALUES (1000000000); " &
+              "INSERT INTO conceptos_compras (id_concepto_compra) VALUES (1000000000)")
         EnPantalla(Sub()
                        Dim alta As frmAltaRemitoCompra = Abrir(Of frmAltaRemitoCompra)(Principal.MenuItemAgregarRemitosCompras)
                        alta.CboProveedores.SelectedValue = proveedor
@@ -205,6 +208,7 @@ Public Class RepuestosTests
                    End Sub)
         Assert.Equal("Flete", Valor("SELECT c.des_concepto_compra FROM conceptos_compras c JOIN conceptos_x_items_remitos_compras x ON x.fk_id_concepto_compra = c.id_concepto_compra " &
                                     "JOIN items_remitos_compras i ON i.id_item_remito_compra = x.fk_id_item_remito_compra JOIN remitos_compras r ON r.id_remito_compra = i.fk_id_remito_compra WHERE r.fk_id_proveedor = @p0", proveedor))
+        Valor("DELETE FROM remitos_compras WHERE id_remito_compra = 1000000000; DELETE FROM conceptos_compras WHERE id_concepto_compra = 1000000000")
     End Sub
 
     ''' <summary>Fills in the part form with the given code and brand, 10 cost, 20 price, 21% IVA, shelf E9.</summary>
@@ -382,6 +386,8 @@ Public Class RepuestosTests
         Dim otro As Long = NuevoRepuesto(Unico("R"))
         Comprar(idRepuesto, 10)
         Dim cliente As String = CStr(Valor("SELECT des_cliente FROM clientes WHERE id_cliente = @p0", NuevoCliente()))
+        ' Another workstation's parts order, saved just after this one's: a higher id.
+        Valor("INSERT INTO repuestos_pedidos (id_repuesto_pedido) VALUES (1000000000)")
         EnPantalla(Sub()
                        Principal.btnPedidos.Checked = True
                        Application.DoEvents()
@@ -428,6 +434,7 @@ Public Class RepuestosTests
                        Assert.Equal(6D, Stock(codigo))
                        Assert.Equal("  $ 0.00", Principal.btnPedidos.Text)
                    End Sub)
+        Valor("DELETE FROM repuestos_pedidos WHERE id_repuesto_pedido = 1000000000")
     End Sub
 
     <Fact>
@@ -500,6 +507,8 @@ Public Class RepuestosTests
         Comprar(idRepuesto, 10)
         Dim idOrden As Long = NuevaOrden("Reparación")
         Valor("UPDATE ordenes SET fec_reparado_orden = now() WHERE id_orden = @p0", idOrden)
+        ' Another workstation's item, saved just after this one's: a higher id.
+        Valor("INSERT INTO ordenes_items (id_orden_item) VALUES (1000000000)")
         EnPantalla(Sub()
                        Principal.txtIDOrden.Text = CStr(idOrden)
                        Pulsar(Principal.btnBuscarOrden)
@@ -514,6 +523,7 @@ Public Class RepuestosTests
                        Assert.Equal("242.00", orden.txtImporteTotal.Text)
                        Assert.Equal(8D, Stock(codigo))
                    End Sub)
+        Valor("DELETE FROM ordenes_items WHERE id_orden_item = 1000000000")
     End Sub
 
     <Fact>

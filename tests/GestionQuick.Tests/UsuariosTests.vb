@@ -4,7 +4,7 @@ Imports GestionQuick
 Public Class UsuariosTests
 
     Private Function NuevoOperario(ByVal nombre As String, ByVal usuario As String, Optional ByVal conEstadisticas As Boolean = False) As Long
-        Dim idOperario As Long = Id("id_operario", "INSERT INTO operarios (des_operario, nombre_usuario, contrasena_usuario) VALUES (@p0, @p1, 'clave')", nombre, usuario)
+        Dim idOperario As Long = Id("id_operario", "INSERT INTO operarios (des_operario, nombre_usuario, contrasena_usuario) VALUES (@p0, @p1, crypt('clave', gen_salt('bf')))", nombre, usuario)
         If conEstadisticas Then Valor("INSERT INTO areas_x_operario (fk_id_area, fk_id_operario) SELECT id_area, @p0 FROM areas WHERE des_area = 'ESTADISTICAS'", idOperario)
         Return idOperario
     End Function
@@ -53,6 +53,8 @@ Public Class UsuariosTests
     <Fact>
     Public Sub AgregaUnOperarioConSusAreas()
         Dim nombre As String = Unico("Operario")
+        ' Another workstation's operator, saved just after this one: a higher id.
+        Valor("INSERT INTO operarios (id_operario, des_operario) VALUES (1000000000, @p0)", Unico("Operario"))
         EnPantalla(Sub()
                        Dim pantalla As frmABMUsuarios = Abrir(Of frmABMUsuarios)(Principal.MenuABMOperarios)
                        Respuesta = DialogResult.No
@@ -67,9 +69,15 @@ Public Class UsuariosTests
                                alta.btnAceptar.PerformClick()
                            End Sub)
                        Assert.Contains(nombre, Columna(pantalla.Grilla, "Descripción"))
-                       Assert.Equal("ESTADISTICAS", Valor("SELECT a.des_area FROM areas a JOIN areas_x_operario x ON x.fk_id_area = a.id_area JOIN operarios o ON o.id_operario = x.fk_id_operario WHERE o.des_operario = @p0 AND o.contrasena_usuario = 'clave'", nombre))
+                       ' The password is kept as its hash, which the login checks.
+                       Assert.Equal("ESTADISTICAS", Valor("SELECT a.des_area FROM areas a JOIN areas_x_operario x ON x.fk_id_area = a.id_area JOIN operarios o ON o.id_operario = x.fk_id_operario " &
+                                                          "WHERE o.des_operario = @p0 AND o.contrasena_usuario <> 'clave' AND o.contrasena_usuario = crypt('clave', o.contrasena_usuario)", nombre))
                        pantalla.Close()
+                       CerrarSesionEIngresar(nombre, "clave")
+                       Assert.Contains("Usuario: " & nombre, Principal.Text)
+                       CerrarSesionEIngresar("admin", "admin")
                    End Sub)
+        Valor("DELETE FROM operarios WHERE id_operario = 1000000000")
     End Sub
 
     <Fact>
@@ -118,6 +126,22 @@ Public Class UsuariosTests
                        Assert.Equal(0L, Valor("SELECT count(*) FROM areas_x_operario WHERE fk_id_operario = @p0", idOperario))
                        Assert.Contains(nombre & " editado", Columna(pantalla.Grilla, "Descripción"))
                        pantalla.Close()
+                       ' The password boxes were left as loaded: the password stays. A new one replaces it.
+                       CerrarSesionEIngresar(nombre, "clave")
+                       Assert.Contains("Usuario: " & nombre & " editado", Principal.Text)
+                       CerrarSesionEIngresar("admin", "admin")
+                       pantalla = Abrir(Of frmABMUsuarios)(Principal.MenuABMOperarios)
+                       Elegir(pantalla.Grilla, "ID", idOperario)
+                       Con(Sub() Pulsar(pantalla.btnEditar),
+                           Sub(f)
+                               CType(f, frmAltaEditarUsuario).txtContrasena.Text = "nueva"
+                               CType(f, frmAltaEditarUsuario).txtConfirmarContrasena.Text = "nueva"
+                               CType(f, frmAltaEditarUsuario).btnAceptar.PerformClick()
+                           End Sub)
+                       pantalla.Close()
+                       CerrarSesionEIngresar(nombre, "nueva")
+                       Assert.Contains("Usuario: " & nombre & " editado", Principal.Text)
+                       CerrarSesionEIngresar("admin", "admin")
                    End Sub)
     End Sub
 
