@@ -17,7 +17,7 @@ if [ -z "$(psql_pg "-c \"SELECT 1 FROM pg_database WHERE datname = '$db'\"")" ];
     PGPASSWORD=gestionquick psql -v ON_ERROR_STOP=1 -q -h 127.0.0.1 -U gestionquick -d "$db" -f "$here/schema.sql"
 else
     # A database made before passwords were hashed: each password still in plain text is hashed.
-    PGPASSWORD=gestionquick psql -v ON_ERROR_STOP=1 -q -h 127.0.0.1 -U gestionquick -d "$db" \
+    PGPASSWORD=gestionquick PGOPTIONS=--client-min-messages=warning psql -v ON_ERROR_STOP=1 -q -h 127.0.0.1 -U gestionquick -d "$db" \
         -c "CREATE EXTENSION IF NOT EXISTS pgcrypto" \
         -c "UPDATE operarios SET contrasena_usuario = crypt(contrasena_usuario, gen_salt('bf')) WHERE contrasena_usuario NOT LIKE '\$2a\$%'"
 fi
