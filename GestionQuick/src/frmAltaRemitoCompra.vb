@@ -514,8 +514,7 @@ Public Class frmAltaRemitoCompra
             clsRemito_Compra.setobs_remito_compra(txtobs_remito_compra.Text)
             clsRemito_Compra.guardarRemito_Compra()
 
-            ' The new header's ID, as the insert gave it back. The items below link to this
-            ' value.
+            ' The new header's ID, as the insert gave it back. The items below link to this value.
             Mayor_idRemitoCompra = clsRemito_Compra.getid_remito_compra()
 
             For i = 0 To Me.ListaItems.Items.Count - 1
